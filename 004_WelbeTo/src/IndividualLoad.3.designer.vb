@@ -1,0 +1,4 @@
+Partial Class IndividualLoad
+    Inherits System.Windows.Forms.Form
+
+End Class

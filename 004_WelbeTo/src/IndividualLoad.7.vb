@@ -1,0 +1,4 @@
+Partial Public Class IndividualLoad
+    Inherits System.Windows.Forms.Form
+
+End Class

@@ -1,0 +1,9 @@
+Partial Public Class Main
+    Inherits Form
+
+#Region "WrapperProperties"
+
+
+#End Region
+
+End Class

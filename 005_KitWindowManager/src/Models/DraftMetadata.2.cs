@@ -1,0 +1,22 @@
+namespace KitWindowManager.Models
+{
+    public class DraftMetadata
+    {
+        public static string CoverArticleId = "0000";
+        public string CodAdu { get; set; }
+        public string Agent { get; set; }
+        public string Iddt { get; set; }
+        public bool? DeclareIB { get; set; }
+        public bool? DeclareDocuments { get; set; } = false;
+        public int ArticleCount { get; set; }
+        public string Regime { get; set; }
+
+        public int SubItemsCount { get; set; }
+        public bool ValidBulk { get; set; }
+        public bool ValidIB { get; set; }
+        public bool ValidCover { get; set; }
+        public string InvalidArticles { get; set; }
+        public string ManifestId { get; set; }
+        public bool HasInvalidArticles { get; set; } = true;
+    }
+}

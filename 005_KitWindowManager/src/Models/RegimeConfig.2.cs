@@ -1,0 +1,12 @@
+namespace KitWindowManager.Models
+{
+    public class RegimeConfig
+    {
+        public string Regime { get; set; }
+        public string StorageTypeConfig { get; set; }
+        /// <summary>
+        /// Puerta Letra
+        /// </summary>
+        public bool IsOutputStorageType { get { return "S".Equals(StorageTypeConfig); } }
+    }
+}

@@ -1,0 +1,7 @@
+namespace KitWindowManager.Models
+{
+    public class SIMDocument : SIMReferenceTable
+    {
+        public string PresentationMoment { get; set; }
+    }
+}
