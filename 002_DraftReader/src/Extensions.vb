@@ -51,6 +51,7 @@ Public Module Extensions
 #End Region
 
     'date
+    <Extension()>
     Public Function ToIso(ByVal val As DateTime) As String
         Return val.ToString("yyyy-MM-dd HH:mm:ss")
     End Function

@@ -129,6 +129,22 @@ Public Class TablesForIniFile
     ''' <returns></returns>
     ''' <remarks></remarks>
     Public Property IsNulleable() As Boolean
+    ''' <summary>
+    ''' Kind of value of the column, from Type: String is text, Decimal and Int32 are numbers,
+    ''' and DateTime (every other SQL type, see TraducType) is a date.
+    ''' </summary>
+    Public ReadOnly Property DataType() As DataType
+        Get
+            Select Case Type
+                Case TypeCode.String
+                    Return Model.Types.DataType.String
+                Case TypeCode.Decimal, TypeCode.Int32
+                    Return Model.Types.DataType.Number
+                Case Else
+                    Return Model.Types.DataType.Date
+            End Select
+        End Get
+    End Property
 #End Region
 End Class
 Public Class WebRequest

@@ -21,7 +21,7 @@ Partial Public MustInherit Class SIMFileReader
     ''' <summary>
     ''' It needs at least two arguments: {0} is the field and {1} is the table.
     ''' </summary>
-    Private Function ErrRequired(ParamArray params As String()) As String
+    Private Function ErrRequired(ParamArray params As Object()) As String
         Return String.Format("Debe indicar un valor para el campo {0} de la tabla {1}.", params)
     End Function
 
@@ -114,7 +114,7 @@ Partial Public MustInherit Class SIMFileReader
                     value = lineOfCode.Substring(indexToCut + 1, lineOfCode.Length - indexToCut - 1)?.Trim
                     ' Nullability comes from the group table (DDT or ART), not from the section
                     ' itself. It is Nothing when Tables has no entry for that group.
-                    Dim isNull = Tables.Find(Function(t) t.Table = varTable)?.IsNulleable
+                    Dim isNull = Tables.Find(Function(t) t.TableName = varTable)?.IsNulleable
                     ' The open block is numberOfBlock - 1, because numberOfBlock was advanced
                     ' right after its header. A key=value line before any header finds no block,
                     ' so it throws and the catch wraps it.
@@ -206,7 +206,7 @@ Partial Public MustInherit Class SIMFileReader
         Return pStr.FiltraCharsSuf(pCCPL.Equals("CCPL=CON-INV-TRI-OPC1", StringComparison.OrdinalIgnoreCase) AndAlso pStr.StartsWith("MCPL=", StringComparison.OrdinalIgnoreCase))
     End Function
 
-    Protected Sub AddError(pNart As String, ByVal pSource As String, pDesc As String)
+    Protected Sub AddError(pNart As String, Optional ByVal pSource As String = "", Optional pDesc As String = "")
         ListOfErrors.Add(New LectureErrors With {
                                     .Causante = pSource,
                                     .Descripcion = pDesc,
@@ -241,7 +241,7 @@ Partial Public MustInherit Class SIMFileReader
         ' category, so article errors are not reported while DDT errors exist.
         Dim ddtNotFound = IniFile.Where(Function(r) Not r.NameOfTable.Equals("DDT") And
                                         r.AsignedTo.Equals("DDT") AndAlso
-                                        Tables.Any(Function(t) t.Table.Equals(r.NameOfTable)) = False).ToList
+                                        Tables.Any(Function(t) t.TableName.Equals(r.NameOfTable)) = False).ToList
 
         If (ddtNotFound IsNot Nothing) AndAlso ddtNotFound.Count > 0 Then
             For index = 0 To ddtNotFound.Count - 1
@@ -253,7 +253,7 @@ Partial Public MustInherit Class SIMFileReader
 
         Dim articuloNotFound = IniFile.Where(Function(r) Not r.NameOfTable.Equals("ART") And
                                              r.AsignedTo.Equals("ART") AndAlso
-                                             Tables.Any(Function(t) t.Table.Equals(r.NameOfTable)) = False).ToList
+                                             Tables.Any(Function(t) t.TableName.Equals(r.NameOfTable)) = False).ToList
 
         If (articuloNotFound IsNot Nothing) AndAlso articuloNotFound.Count > 0 Then
             For index = 0 To articuloNotFound.Count - 1

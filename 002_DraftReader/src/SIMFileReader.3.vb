@@ -11,7 +11,7 @@ Partial Public MustInherit Class SIMFileReader
         ChargeFields()
         ' Find keeps only the first unknown field of each block, so a block with several unknown
         ' columns reports one per run.
-        Dim ListaNoValida As List(Of FieldIniStructure) = IniFile.Select(Function(z) z.Fields.Find(Function(d) Not Tables.Any(Function(k) k.NumberOfBlock = d.NumberOfBlock AndAlso k.Table = d.Table AndAlso k.Field = d.Field AndAlso k.Field.Equals(d.Field)))).Where(Function(y) y IsNot Nothing).ToList()
+        Dim ListaNoValida As List(Of FieldIniStructure) = IniFile.Select(Function(z) z.Fields.Find(Function(d) Not Tables.Any(Function(k) k.TableName = d.Table AndAlso k.Column = d.Field AndAlso k.Column.Equals(d.Field)))).Where(Function(y) y IsNot Nothing).ToList()
         If ListaNoValida IsNot Nothing AndAlso ListaNoValida.Count > 0 Then
             For i = 0 To ListaNoValida.Count - 1
                 AddError(ListaNoValida.Item(i).ItemNumber, String.Empty, String.Format("La columna {0} indicada en la tabla {1} no es una columna válida. Línea Nº {2}", ListaNoValida.Item(i).Field, ListaNoValida.Item(i).Table, ListaNoValida.Item(i).NumberOfLine))
@@ -19,7 +19,7 @@ Partial Public MustInherit Class SIMFileReader
             Return False
         End If
         '------------
-        Dim ListaRepetidos As List(Of FieldIniStructure) = IniFile.Select(Function(z) z.Fields.Where(Function(d) Tables.Any(Function(k) k.NumberOfBlock = d.NumberOfBlock AndAlso k.Table = d.Table AndAlso k.Field = d.Field AndAlso k.Field.Equals(d.Field)))).SelectMany(Function(d) d).GroupBy(Function(x) (New With {Key .Field = x.Field, Key .NumberOfBlock = x.NumberOfBlock})).Where(Function(d) d.Count > 1).SelectMany(Function(d) d).ToList()
+        Dim ListaRepetidos As List(Of FieldIniStructure) = IniFile.Select(Function(z) z.Fields.Where(Function(d) Tables.Any(Function(k) k.TableName = d.Table AndAlso k.Column = d.Field AndAlso k.Column.Equals(d.Field)))).SelectMany(Function(d) d).GroupBy(Function(x) (New With {Key .Field = x.Field, Key .NumberOfBlock = x.NumberOfBlock})).Where(Function(d) d.Count > 1).SelectMany(Function(d) d).ToList()
         ' Duplicates are grouped by field and block number, not by table. Every occurrence is
         ' reported, so a field given twice yields two errors.
         If ListaRepetidos IsNot Nothing AndAlso ListaRepetidos.Count > 0 Then

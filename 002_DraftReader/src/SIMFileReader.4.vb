@@ -4,9 +4,6 @@ Imports DraftReader.Model
 Partial Public MustInherit Class SIMFileReader
 
 #Region "Properties"
-    Private Property Tables As List(Of TablesForIniFile)
-    Public Property IniFile As List(Of Model.IniFile)
-    Public Property ListOfErrors As List(Of Model.LectureErrors)
 
 #End Region
 
@@ -63,7 +60,7 @@ Partial Public MustInherit Class SIMFileReader
 
         'Verificacion de Numeros
         Dim lstNumber = From d In IniFile
-                        Select fields = d.Fields.FindAll(Function(f) Tables.Any(Function(t) t.Name = f.Table AndAlso t.DataType = DataType.Number))
+                        Select fields = d.Fields.FindAll(Function(f) Tables.Any(Function(t) t.TableName = f.Table AndAlso t.Column = f.Field AndAlso t.DataType = DataType.Number))
                         Where Not fields Is Nothing AndAlso fields.Count > 0
 
         ' lstNumber is a deferred LINQ query; Count runs it once and the loop runs it again.
@@ -81,7 +78,7 @@ Partial Public MustInherit Class SIMFileReader
 
         'Verificacion de Fechas
         Dim lstDate = From d In IniFile
-                        Select fields = d.Fields.FindAll(Function(f) Tables.Any(Function(t) t.Name = f.Table AndAlso t.DataType = DataType.Date))
+                        Select fields = d.Fields.FindAll(Function(f) Tables.Any(Function(t) t.TableName = f.Table AndAlso t.Column = f.Field AndAlso t.DataType = DataType.Date))
                         Where Not fields Is Nothing AndAlso fields.Count > 0
 
         If lstDate.Count > 0 Then
@@ -98,7 +95,7 @@ Partial Public MustInherit Class SIMFileReader
 
         'Verificacion de String
         Dim lstString = From d In IniFile
-                        Select fields = d.Fields.FindAll(Function(f) Tables.Any(Function(t) t.Name = f.Table AndAlso t.DataType = DataType.String))
+                        Select fields = d.Fields.FindAll(Function(f) Tables.Any(Function(t) t.TableName = f.Table AndAlso t.Column = f.Field AndAlso t.DataType = DataType.String))
                         Where Not fields Is Nothing AndAlso fields.Count > 0
 
 
@@ -153,7 +150,7 @@ Partial Public MustInherit Class SIMFileReader
             Exit Sub
         End If
 
-        Dim lTable = Tables.Find(Function(z) z.Name.Equals(pItem.Table))
+        Dim lTable = Tables.Find(Function(z) z.TableName.Equals(pItem.Table) AndAlso z.Column.Equals(pItem.Field))
 
         If Digits = 0 Then Digits = lTable.Digits
 
@@ -193,7 +190,7 @@ Partial Public MustInherit Class SIMFileReader
     ''' </summary>
     Private Sub EsStringValido(pItem As FieldIniStructure, Optional large As Long = 0)
 
-        Dim lTable = Tables.Find(Function(z) z.Name.Equals(pItem.Table))
+        Dim lTable = Tables.Find(Function(z) z.TableName.Equals(pItem.Table) AndAlso z.Column.Equals(pItem.Field))
 
         If large = 0 Then large = lTable.Digits
 

@@ -179,7 +179,7 @@ Partial Public MustInherit Class SIMFileReader
             End If
 
 
-            If Not IndicatorsEnum.Forbidden.Key.Equals(GetIndicator("NDDTIMMIOE")) AndAlso WasInformed("CDDTIVA") AndAlso Not lstPTR.Any(Function(p) p.CPTRPAI = CDDTIVA.Value) Then AddError(0, , ErrFieldInvalid(CDDTIVA))
+            If Not IndicatorsEnum.Forbidden.Key.Equals(GetIndicator("NDDTIMMIOE")) AndAlso WasInformed("CDDTIVA") AndAlso Not lstPTR.Any(Function(p) p.CPTRNAT = CDDTIVA.Value) Then AddError(0, , ErrFieldInvalid(CDDTIVA))
 
             If Not IndicatorsEnum.Forbidden.Key.Equals(CDDTPAIDST?.Indicator.Key) AndAlso WasInformed("CDDTPAIDST") AndAlso
                Not dicPAY.ContainsKey(CDDTPAIDST?.Value) Then
@@ -192,7 +192,7 @@ Partial Public MustInherit Class SIMFileReader
             End If
 
             If Not IndicatorsEnum.Forbidden.Key.Equals(CDDTMOT?.Indicator.Key) AndAlso WasInformed("CDDTMOT") AndAlso
-               Not lstMOT.Any(Function(m) m.CMOTMED = CDDTMOT.Value) Then AddError(0, , ErrFieldInvalid(CDDTMOT))
+               Not lstMOT.Any(Function(m) m.CMOTMOT = CDDTMOT.Value) Then AddError(0, , ErrFieldInvalid(CDDTMOT))
 
 
             If Not IndicatorsEnum.Forbidden.Key.Equals(GetIndicator("IDAL")) AndAlso WasInformed("IDAL") Then
@@ -273,7 +273,7 @@ Partial Public MustInherit Class SIMFileReader
     Protected Function GetIndicator(ByVal pColumn As String, Optional ByVal pNart As Long = 0) As String
         ' Looks only at header-level GEA blocks: block "1000" with the given item number, 0 for
         ' the header.
-        Dim ColValor As FieldIniStructure = (From ini As IniFile In IniFile.FindAll(Function(c) c.NumberOfBlock = "1000" AndAlso c.NartNumber = pNart AndAlso c.NameOfTable = "GEA")
+        Dim ColValor As FieldIniStructure = (From ini As IniFile In IniFile.FindAll(Function(c) c.NumberOfBlock = "1000" AndAlso c.ItemNumber = pNart AndAlso c.NameOfTable = "GEA")
                                              Select ini.Fields.Find(Function(d) d.Field = "CGEAIND" AndAlso d.Value = pColumn)).Where(Function(r) r IsNot Nothing).FirstOrDefault
         ' A column with no CGEAIND entry in the header GEA block counts as Forbidden, so every
         ' check guarded by GetIndicator is skipped for it.
@@ -281,18 +281,17 @@ Partial Public MustInherit Class SIMFileReader
     End Function
 
     Protected Function IsRequired(ByVal pColumn As String, Optional ByVal pNart As Long = 0) As Boolean
-        Dim ColValor As FieldIniStructure = (From ini As IniFile In IniFile.FindAll(Function(c) c.NumberOfBlock = "1000" AndAlso c.NartNumber = pNart AndAlso c.NameOfTable = "GEA")
+        Dim ColValor As FieldIniStructure = (From ini As IniFile In IniFile.FindAll(Function(c) c.NumberOfBlock = "1000" AndAlso c.ItemNumber = pNart AndAlso c.NameOfTable = "GEA")
                                              Select ini.Fields.Find(Function(d) d.Field = "CGEAFOCMOD" AndAlso d.Value = pColumn)).Where(Function(r) r IsNot Nothing).FirstOrDefault
         ' Missing entry or missing indicator means not required.
         Return If(ColValor?.Indicator Is Nothing, False, IndicatorsEnum.Required.Key.Equals(ColValor.Indicator.Key))
     End Function
 
     Protected Function WasInformed(ByVal pColumn As String, Optional ByVal pNart As Long = 0) As Boolean
-        Dim ColValor As FieldIniStructure = (From ini As IniFile In IniFile.FindAll(Function(c) c.NumberOfBlock = "1000" AndAlso c.NartNumber = pNart AndAlso c.NameOfTable = "GEA")
+        Dim ColValor As FieldIniStructure = (From ini As IniFile In IniFile.FindAll(Function(c) c.NumberOfBlock = "1000" AndAlso c.ItemNumber = pNart AndAlso c.NameOfTable = "GEA")
                                              Select ini.Fields.Find(Function(d) d.Field = "CGEAFOCMOD" AndAlso d.Value = pColumn)).Where(Function(r) r IsNot Nothing).FirstOrDefault
-        ' True only when the CGEAFOCMOD entry exists and its NumberOfLine is neither Nothing nor
-        ' 0.
-        Return If(ColValor Is Nothing OrElse ColValor.NumberOfLine Is Nothing, False, Not ColValor.NumberOfLine.Equals(0))
+        ' True only when the CGEAFOCMOD entry exists and its NumberOfLine is not 0.
+        Return If(ColValor Is Nothing, False, Not ColValor.NumberOfLine.Equals(0))
     End Function
 
     Private Function SumItems(ByVal pColumn As String) As Decimal?

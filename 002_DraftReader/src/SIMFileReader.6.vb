@@ -10,7 +10,7 @@ Partial Public MustInherit Class SIMFileReader
         Dim invoices = IniFile.FindAll(Function(x) x.NumberOfBlock.ToString().Equals(pNart))
         Dim invoiceBlocks = invoices.Select(Function(x) x.NumberOfBlock).Distinct()
         Dim lstCellToSum = (From x In IniFile.FindAll(
-                                Function(x) x.IsInvoice AndAlso x.Fields.Exists(Function(y) y.Field.Equals(pColumn) AndAlso
+                                Function(x) x.IsSBT AndAlso x.Fields.Exists(Function(y) y.Field.Equals(pColumn) AndAlso
                                                        (String.IsNullOrEmpty(pNart) OrElse invoiceBlocks.Contains(y.NumberOfBlock))))
                             Select x.Fields.Find(Function(y) y.Field.Equals(pColumn))).ToList()
         ' Returns Nothing, not zero, when no row holds the column, so callers can tell an absent
@@ -25,7 +25,7 @@ Partial Public MustInherit Class SIMFileReader
     ''' </summary>
     Private Sub ValidateGenGea(obj As [Object], pNameTable As String, pColumnsInResource As List(Of TablesForIniFile), Optional pNart As Long = 0)
         For Each prop As System.Reflection.PropertyInfo In obj.[GetType]().GetProperties()
-            Dim column = pColumnsInResource.Find(Function(x) prop.Name.Equals(x.PropertyName))
+            Dim column = pColumnsInResource.Find(Function(x) prop.Name.Equals(x.Column))
             If column IsNot Nothing AndAlso Not String.IsNullOrEmpty(column.Column) Then
                 ' Columns in ExceptionColumns are always treated as optional, whatever the
                 ' property says. Other mapped properties must hold a value, because ToString is
@@ -90,7 +90,7 @@ Partial Public MustInherit Class SIMFileReader
                     End If
                     Select Case fieldICPLDIF.Value
                         Case "D"
-                            Dim objZcp = lstZCP.Find(Function(x) x.CCPL.Equals(fieldCCPL.Value))
+                            Dim objZcp = lstZCP.Find(Function(x) x.CZCP.Equals(fieldCCPL.Value))
                             If objZcp Is Nothing Then
                                 AddError(pNart, "", ErrFieldInvalid(fieldCCPL))
                             Else
@@ -249,7 +249,7 @@ Partial Public MustInherit Class SIMFileReader
 
                 If fieldTrc Is Nothing Then
                     AddError(0, "", ErrRequired({"CTRCTIPDOC", trc.NameOfTable}))
-                ElseIf Not lstPTR.Any(Function(x) x.CPTRCODPTR.Trim().Equals(fieldTrc.Value?.Trim())) Then
+                ElseIf Not lstPTR.Any(Function(x) x.CPTRNAT.Trim().Equals(fieldTrc.Value?.Trim())) Then
                     AddError(fieldTrc.ItemNumber, "", ErrFieldInvalid(fieldTrc))
                 End If
             Next

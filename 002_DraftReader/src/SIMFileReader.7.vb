@@ -120,7 +120,7 @@ Partial Public MustInherit Class SIMFileReader
                 AddError(0, "", ErrRequired({"CCCM", "CCM"}))
             Else
                 'Valido que el código del EE sea valido (Tabla PTR)
-                If Not lstPTR.Any(Function(r) r.CodEn = CCCM.Value) Then
+                If Not lstPTR.Any(Function(r) r.CPTRNAT = CCCM.Value) Then
                     AddError(CCCM.ItemNumber, "", ErrFieldInvalid(CCCM))
                 End If
             End If

@@ -14,7 +14,7 @@ Partial Public MustInherit Class SIMFileReader
         If CodDestinacion Is Nothing Then
             AddError(article.ItemNumber, String.Empty, ErrRequired({"CARTTYP", "ART", article.NumberOfLine}))
         Else
-            If (Not lstPTR.Any(Function(p) p.Codigo = CodDestinacion.Value)) Then
+            If (Not lstPTR.Any(Function(p) p.CPTRNAT = CodDestinacion.Value)) Then
                 AddError(article.ItemNumber, String.Empty, ErrFieldInvalid(CodDestinacion))
             End If
         End If

@@ -157,7 +157,7 @@ Partial Public MustInherit Class SIMFileReader
         Dim FechaOperacion As Date = db.GetOperationDate()
         ' Only the STA row in effect on the operation date is used: DSTAEFF on or before that date
         ' and DSTAFIN after it.
-        Dim objSTA As STA = db.QueryDB(Of STA)(String.Format("Select * from STA where DSTAEFF<= '{0}' AND DSTAFIN > '{0}'", FechaOperacion.ToIso())).Find(Function(r) r.CSTA = ista)
+        Dim objSTA As STA = db.QueryDB(Of STA)(String.Format("Select * from STA where DSTAEFF<= '{0}' AND DSTAFIN > '{0}'", FechaOperacion.ToIso())).Find(Function(r) r.ISTA = ista)
         Dim CPTRNAT_ZFREG As String = lstPTR.FirstOrDefault(Function(r) r.CTPT = "ESN" And r.APTR = 3)?.CPTRNAT
         Dim CPTRNAT_AFUERIS As String = lstPTR.FirstOrDefault(Function(r) r.CTPT = "TABON" And r.APTR = 1)?.CPTRNAT
         Dim CPTRNAT_INGRES_TIPEMS As String = lstPTR.FirstOrDefault(Function(r) r.CTPT = "TIPEMS" And r.APTR = 3)?.CPTRNAT
@@ -224,7 +224,7 @@ Partial Public MustInherit Class SIMFileReader
                                    .Value = "0"})
                 End If
 
-                If Me.lstSTA.Exists(Function(z) z.CSTA = $"AR028") Then
+                If Me.lstSTA.Exists(Function(z) z.ISTA = $"AR028") Then
                     If WasInformed("IDCNAPU", article.ItemNumber) Then
                         'no validamos nada. bien informado
                     Else

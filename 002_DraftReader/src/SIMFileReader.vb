@@ -294,7 +294,7 @@ Partial Public MustInherit Class SIMFileReader
         Dim NewTFI As TablesForIniFile
         ' Entries are appended and Tables is never cleared, so a second call duplicates every
         ' column.
-        For Each data In DataTables
+        For Each data As SchemaColumns In DataTables
             NewTFI = New TablesForIniFile
             NewTFI.TableName = data.TABLE_NAME
             NewTFI.Column = data.COLUMN_NAME

@@ -29,6 +29,14 @@ Public Class IniFile
     ''' </summary>
     Public Property Fields As List(Of FieldIniStructure)
     Public Property ItemNumber As Long
+    ''' <summary>
+    ''' True for the subitem (invoice line) blocks, the [SBT] sections of an item.
+    ''' </summary>
+    Public ReadOnly Property IsSBT As Boolean
+        Get
+            Return "SBT".Equals(NameOfTable)
+        End Get
+    End Property
 End Class
 
 End Namespace
