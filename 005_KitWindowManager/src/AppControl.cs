@@ -766,13 +766,13 @@ namespace KitWindowManager
             }
         }
 
-        public void SendClick(IntPtr wHnd, string controlText, string controlClass)
+        public void SendClick(IntPtr wHnd, string controlText, string controlClass = null)
         {
             var ctrlHnd = GetControlHandle(wHnd, controlText, controlClass);
             SendClick(wHnd, ctrlHnd);
         }
 
-        public void SendClickWait(IntPtr wHnd, string controlText, string controlClass, bool activateWindow = false)
+        public void SendClickWait(IntPtr wHnd, string controlText, string controlClass = null, bool activateWindow = false)
         {
             var ctrlHnd = GetControlHandle(wHnd, controlText, controlClass);
             SendClickWait(wHnd, ctrlHnd, activateWindow);

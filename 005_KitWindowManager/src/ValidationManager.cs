@@ -8,7 +8,6 @@ using System.IO;
 using System.Text;
 
 using AutomationLib;
-using AutoItX3Lib;
 using KitWindowManager.Extensions;
 using KitWindowManager.Helpers;
 using KitWindowManager.Models;
@@ -1124,7 +1123,7 @@ namespace KitWindowManager
 
         public Dictionary<IntPtr, WindowInfo> GetApplicationWindows()
         {
-            Dictionary<IntPtr, WindowInfo> res = apps.GetApplicationWindows();
+            IDictionary<IntPtr, WindowInfo> res = apps.GetApplicationWindows();
             // Removes helper windows by exact title match. Every other window in the application
             // is returned.
             Dictionary<IntPtr, WindowInfo> filtered = res.Where(w => !WindowsNameToIgnore.Any(z => z == w.Value.Title)).ToDictionary(t => t.Key, t => t.Value);

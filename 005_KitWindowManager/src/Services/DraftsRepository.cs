@@ -24,6 +24,11 @@ namespace KitWindowManager.Services
             Logger = logger;
         }
 
+        public List<DraftMetadata> FindAll() => throw new NotImplementedException();
+        public void Save() => throw new NotImplementedException();
+        public void Add(DraftMetadata instance) => throw new NotImplementedException();
+        public DraftMetadata FindById(string id) => throw new NotImplementedException();
+
         /// <summary>
         /// Returns every row matching the id, so the list can be empty; callers decide what more
         /// than one row means.

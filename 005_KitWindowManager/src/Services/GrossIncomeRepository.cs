@@ -15,6 +15,10 @@ namespace KitWindowManager.Services
             Logger = logger;
         }
 
+        public System.Collections.Generic.List<GrossIncome> FindAll() => throw new NotImplementedException();
+        public void Save() => throw new NotImplementedException();
+        public void Add(GrossIncome instance) => throw new NotImplementedException();
+
         /// <summary>
         /// Returns null when the draft has no CIB row.
         /// </summary>

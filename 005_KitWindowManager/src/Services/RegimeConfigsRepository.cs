@@ -16,6 +16,10 @@ namespace KitWindowManager.Services
             Logger = logger;
         }
 
+        public System.Collections.Generic.List<RegimeConfig> FindAll() => throw new NotImplementedException();
+        public void Save() => throw new NotImplementedException();
+        public void Add(RegimeConfig instance) => throw new NotImplementedException();
+
         public RegimeConfig FindById(string regime)
         {
             try

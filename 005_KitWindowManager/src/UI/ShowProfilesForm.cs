@@ -9,7 +9,6 @@ namespace KitWindowManager.UI
     using System.Windows.Forms;
     using Newtonsoft.Json;
     using System.IO;
-    using KitWindowManager.Common;
     using KitWindowManager.Extensions;
     public partial class ShowProfilesForm : Form
     {
