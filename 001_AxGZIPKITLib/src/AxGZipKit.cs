@@ -2,7 +2,7 @@ using System;
 using System.Runtime.InteropServices;
 using System.Windows.Forms;
 using System.ComponentModel;
-using AxHost = System.Windows.Forms.AxHost;
+using AxHost = GZipKit.AxHost;
 namespace AxGZIPKITLib
 {
 	[DefaultEvent("Progress")]

@@ -64,6 +64,30 @@ namespace GZIPKITLib
   [System.Runtime.InteropServices.GuidAttribute("6BB57A44-A199-11D3-9833-000021C76EA2")]
   public interface _DGZipKit
   {
+    [System.Runtime.InteropServices.DispIdAttribute(1)]
+    string ZipFile { get; set; }
+    
+    [System.Runtime.InteropServices.DispIdAttribute(2)]
+    string Comment { get; set; }
+    
+    [System.Runtime.InteropServices.DispIdAttribute(3)]
+    short LevelCompress { get; set; }
+    
+    [System.Runtime.InteropServices.DispIdAttribute(4)]
+    bool OverWrite { get; set; }
+    
+    [System.Runtime.InteropServices.DispIdAttribute(5)]
+    short UnOption { get; set; }
+    
+    [System.Runtime.InteropServices.DispIdAttribute(6)]
+    bool UnWithoutPath { get; set; }
+    
+    [System.Runtime.InteropServices.DispIdAttribute(12)]
+    string get_Files(int pIndex);
+    
+    [System.Runtime.InteropServices.DispIdAttribute(12)]
+    void set_Files(int pIndex, string param0);
+    
     [System.Runtime.InteropServices.DispIdAttribute(7)]
     [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.PreserveSig | System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
     void ClearFiles();
@@ -137,6 +161,24 @@ namespace GZIPKITLib
   using System;
   using System.Runtime.InteropServices;
   
+  /// <summary>
+  /// The managed view of _DGZipKitEvents: handlers are added as .NET events, and the event provider
+  /// advises the component's connection point for them.
+  /// </summary>
+  [System.Runtime.InteropServices.ComEventInterfaceAttribute(typeof(_DGZipKitEvents), typeof(_DGZipKitEvents_EventProvider))]
+  [System.Runtime.InteropServices.TypeLibTypeAttribute(((System.Int16)(16)))]
+  [System.Runtime.InteropServices.ComVisibleAttribute(false)]
+  public interface _DGZipKitEvents_Event
+  {
+    event _DGZipKitEvents_ProgressEventHandler Progress;
+  }
+}
+
+namespace GZIPKITLib
+{
+  using System;
+  using System.Runtime.InteropServices;
+  
   
   [System.Runtime.InteropServices.TypeLibTypeAttribute(((System.Int16)(34)))]
   [System.Runtime.InteropServices.GuidAttribute("6BB57A46-A199-11D3-9833-000021C76EA2")]
@@ -144,6 +186,32 @@ namespace GZIPKITLib
   [System.Runtime.InteropServices.ComSourceInterfacesAttribute("GZIPKITLib._DGZipKitEvents\0\0")]
   [System.Runtime.InteropServices.ClassInterfaceAttribute(((System.Int16)(0)))]
   public class GZipKitClass : _DGZipKit, GZipKit, _DGZipKitEvents_Event {
+    public virtual extern event _DGZipKitEvents_ProgressEventHandler Progress;
+    
+    [System.Runtime.InteropServices.DispIdAttribute(1)]
+    public virtual extern string ZipFile { get; set; }
+    
+    [System.Runtime.InteropServices.DispIdAttribute(2)]
+    public virtual extern string Comment { get; set; }
+    
+    [System.Runtime.InteropServices.DispIdAttribute(3)]
+    public virtual extern short LevelCompress { get; set; }
+    
+    [System.Runtime.InteropServices.DispIdAttribute(4)]
+    public virtual extern bool OverWrite { get; set; }
+    
+    [System.Runtime.InteropServices.DispIdAttribute(5)]
+    public virtual extern short UnOption { get; set; }
+    
+    [System.Runtime.InteropServices.DispIdAttribute(6)]
+    public virtual extern bool UnWithoutPath { get; set; }
+    
+    [System.Runtime.InteropServices.DispIdAttribute(12)]
+    public virtual extern string get_Files(int pIndex);
+    
+    [System.Runtime.InteropServices.DispIdAttribute(12)]
+    public virtual extern void set_Files(int pIndex, string param0);
+    
     /// <summary>
     /// These extern members have no managed body. The runtime forwards each call to the COM object,
     /// so their DispIds must stay in step with _DGZipKit.

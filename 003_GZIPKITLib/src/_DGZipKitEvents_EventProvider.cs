@@ -136,7 +136,7 @@ namespace GZIPKITLib
         public void
         Dispose()
         {
-            Finalize();
+            Release();
             GC.SuppressFinalize(this);
         }
     }
