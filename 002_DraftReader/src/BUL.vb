@@ -10,9 +10,9 @@ Public Class BUL
     Public Property CBULNATEMB As String
     Public Property LBULNUMCLS As String
     Public Property QBULUMMBRT As Decimal?
-    Public Property QBULDECLAR As Decimal?
-    Public Property QBULDSP As Decimal?
-    Public Property QBULDSO As Decimal?
+    Public Property QBULDECLAR As Integer?
+    Public Property QBULDSP As Integer?
+    Public Property QBULDSO As Integer?
     Public Property CBULUNTMSR As String
 
 End Class

@@ -173,7 +173,7 @@ Public Class WebRequest
             strParams.Append(kvp.Key + kvp.Value)
         Next
         'create request and set parameters
-        Dim request As HttpWebRequest = TryCast(HttpWebRequest.Create(String.Format("{0}?{1}", url, strParams.ToString)), HttpWebRequest)
+        Dim request As HttpWebRequest = TryCast(HttpWebRequest.Create(ServiceAddress(String.Format("{0}?{1}", url, strParams.ToString))), HttpWebRequest)
         request.Method = "POST"
         request.ContentType = "application/x-www-form-urlencoded"
 
@@ -203,7 +203,7 @@ Public Class WebRequest
     ''' <returns>Response</returns>
     Public Shared Function WSpostJson(Of T)(url As String, json As Object, Optional timeout As Integer = 300000) As T
         ServicePointManager.ServerCertificateValidationCallback = AddressOf AcceptAllCertifications
-        Dim request As HttpWebRequest = TryCast(HttpWebRequest.Create(url), HttpWebRequest)
+        Dim request As HttpWebRequest = TryCast(HttpWebRequest.Create(ServiceAddress(url)), HttpWebRequest)
         request.Method = "POST"
         request.ContentType = "application/json"
         request.Headers.Add("Authorization", "Basic " + Convert.ToBase64String(Encoding.GetEncoding("ISO-8859-1").GetBytes(GetData(serviceUser) + ":" + GetData(servicePassword))))
@@ -237,7 +237,7 @@ Public Class WebRequest
             strParams.Append(kvp.Key + kvp.Value)
         Next
         'create request and set parameters
-        Dim request As HttpWebRequest = TryCast(HttpWebRequest.Create(String.Format("{0}{1}", url, strParams.ToString)), HttpWebRequest)
+        Dim request As HttpWebRequest = TryCast(HttpWebRequest.Create(ServiceAddress(String.Format("{0}{1}", url, strParams.ToString))), HttpWebRequest)
 
         request.Headers.Add("Authorization", "Basic " + Convert.ToBase64String(Encoding.GetEncoding("ISO-8859-1").GetBytes(GetData(serviceUser) + ":" + GetData(servicePassword))))
 
@@ -265,7 +265,7 @@ Public Class WebRequest
             strParams.Append(kvp.Key + kvp.Value)
         Next
         'create request and set parameters
-        Dim request As HttpWebRequest = TryCast(HttpWebRequest.Create(String.Format("{0}?{1}", url, strParams.ToString)), HttpWebRequest)
+        Dim request As HttpWebRequest = TryCast(HttpWebRequest.Create(ServiceAddress(String.Format("{0}?{1}", url, strParams.ToString))), HttpWebRequest)
         request.Method = "POST"
         request.ContentType = "application/x-www-form-urlencoded"
         request.Timeout = 300000
@@ -308,7 +308,7 @@ Public Class WebRequest
     Public Shared Function WSpostJsonDownloadFile(url As String, json As Object, pathAndName As String, Optional timeout As Integer = 300000) As Boolean
         ServicePointManager.ServerCertificateValidationCallback = AddressOf AcceptAllCertifications
 
-        Dim request As HttpWebRequest = TryCast(HttpWebRequest.Create(url), HttpWebRequest)
+        Dim request As HttpWebRequest = TryCast(HttpWebRequest.Create(ServiceAddress(url)), HttpWebRequest)
         request.Method = "POST"
         request.ContentType = "application/json"
         request.Headers.Add("Authorization", "Basic " + Convert.ToBase64String(Encoding.GetEncoding("ISO-8859-1").GetBytes(GetData(serviceUser) + ":" + GetData(servicePassword))))
@@ -332,6 +332,16 @@ Public Class WebRequest
             Return True
         End If
         Return False
+    End Function
+
+    ''' <summary>
+    ''' The environment variable WELBETO_SERVICE_HOST, when set (a scheme, host and port such as
+    ''' http://127.0.0.1:5080), takes the place of the scheme, host and port of a service address.
+    ''' </summary>
+    Public Shared Function ServiceAddress(url As String) As String
+        Dim host As String = Environment.GetEnvironmentVariable("WELBETO_SERVICE_HOST")
+        If String.IsNullOrEmpty(host) Then Return url
+        Return New Uri(host).GetLeftPart(UriPartial.Authority) & New Uri(url).PathAndQuery
     End Function
 
     Private Shared Function AcceptAllCertifications(ByVal sender As Object, ByVal certification As X509Certificate, ByVal chain As X509Chain, ByVal sslPolicyErrors As SslPolicyErrors) As Boolean

@@ -1,0 +1,38 @@
+// Stand-in for SQL Server: the few T-SQL forms the project's queries use that MariaDB (sql_mode=MSSQL)
+// does not take as they are, rewritten into MariaDB's own.
+using System.Text.RegularExpressions;
+
+namespace TdsServer
+{
+    public static class SqlTranslator
+    {
+        const RegexOptions Opt = RegexOptions.IgnoreCase | RegexOptions.Singleline;
+        // STUFF((SELECT ',' + X FROM ... ORDER BY Y FOR XML PATH('')),1,1,'') joins X in one string.
+        static readonly Regex StuffForXml = new Regex(@"STUFF\(\(\s*SELECT\s+'([^']*)'\s*\+\s*(.+?)\s+FROM\s+(.+?)\s+ORDER\s+BY\s+(.+?)\s+FOR\s+XML\s+PATH\(''\)\s*\)\s*,\s*1\s*,\s*\d+\s*,\s*''\s*\)", Opt);
+        static readonly Regex GetDate = new Regex(@"\bGETDATE\s*\(\s*\)", Opt);
+        // CONVERT(datetime, X, 103): X is text in the form dd/mm/yyyy.
+        static readonly Regex Convert103 = new Regex(@"\bCONVERT\s*\(\s*(?:datetime|date)\s*,\s*([^(),]+?)\s*,\s*103\s*\)", Opt);
+        // KitSQL.dbo.ART, [dbo].[ART], KitSQL..ART: MariaDB has databases but no schemas inside them.
+        static readonly Regex Dbo = new Regex(@"(?:\[dbo\]|\bdbo)\.", Opt);
+        static readonly Regex DoubleDot = new Regex(@"([\w\]])\.\.", Opt);
+        static readonly Regex TranCount = new Regex(@"@@TRANCOUNT\b", Opt);
+
+        public static string Translate(string sql, int tranCount)
+        {
+            sql = StuffForXml.Replace(sql, "(SELECT GROUP_CONCAT($2 ORDER BY $4 SEPARATOR '$1') FROM $3)");
+            sql = GetDate.Replace(sql, "NOW()");
+            sql = Convert103.Replace(sql, "STR_TO_DATE($1, '%d/%m/%Y')");
+            sql = Dbo.Replace(sql, "");
+            sql = DoubleDot.Replace(sql, "$1.");
+            return TranCount.Replace(sql, tranCount.ToString());
+        }
+
+        /// <summary>A table or procedure name as MariaDB knows it: no schema, no brackets.</summary>
+        public static string ObjectName(string name)
+        {
+            name = Translate(name.Trim(), 0);
+            int dot = name.LastIndexOf('.');
+            return (dot >= 0 ? name.Substring(dot + 1) : name).Trim('[', ']', '"', '`');
+        }
+    }
+}
