@@ -84,9 +84,8 @@ Partial Public MustInherit Class SIMFileReader
     End Sub
 
     ''' <summary>
-    ''' Without an article this checks the DDT header, which must carry NART "0000". With one, it
-    ''' checks the ART table whose ItemNumber matches that article. Only the lowest-numbered block
-    ''' is used.
+    ''' Without an article this checks the header's CCM table, which must carry NART "0000". With
+    ''' one, it checks the CCM table of that article. Only the lowest-numbered block is used.
     ''' </summary>
     Public Sub VerificarCCM(Optional article As IniFile = Nothing)
         Dim vIdentifier As String
@@ -99,7 +98,7 @@ Partial Public MustInherit Class SIMFileReader
             vAttachedTo = 0
         End If
 
-        Dim lstCCMH = IniFile.Where(Function(d) d.NameOfTable = vIdentifier And d.ItemNumber = vAttachedTo).OrderBy(Function(d) d.NumberOfBlock).FirstOrDefault
+        Dim lstCCMH = IniFile.Where(Function(d) d.NameOfTable = "CCM" And d.AsignedTo.Contains(vIdentifier) And d.ItemNumber = vAttachedTo).OrderBy(Function(d) d.NumberOfBlock).FirstOrDefault
         If Not lstCCMH Is Nothing Then
             Dim NART = GetItem(lstCCMH, "NART")
             Dim CCCM = GetItem(lstCCMH, "CCCM")
@@ -215,7 +214,7 @@ Partial Public MustInherit Class SIMFileReader
         End If
         ' Unlike VerificarCCM, every matching block is processed. Errors are attached to the
         ' article number, or to 0 for the header, not to the field's own item number.
-        Dim lstCCMH = IniFile.Where(Function(d) d.NameOfTable = vIdentifier And d.ItemNumber = vAttachedTo).OrderBy(Function(d) d.NumberOfBlock).ToList
+        Dim lstCCMH = IniFile.Where(Function(d) d.NameOfTable = "DVD" And d.AsignedTo.Contains(vIdentifier) And d.ItemNumber = vAttachedTo).OrderBy(Function(d) d.NumberOfBlock).ToList
         For Each DVD In lstCCMH
 
             Dim CDVDDOC = GetItem(DVD, "CDVDDOC")

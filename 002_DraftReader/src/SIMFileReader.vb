@@ -179,7 +179,7 @@ Partial Public MustInherit Class SIMFileReader
         End Set
     End Property
 
-    Private Property ExceptionColumns As String() = {"CDDTTRANSP", "CDDTMDETRN", "CDDTMRQNUM", "NDDTIMMTRN", "CDDTPAYTRN", "DDDTVENEMB", "NARTAPU", "IDDTAPU", "CARTTYP", "IDSO"}
+    Private Property ExceptionColumns As String() = {"CDDTTRANSP", "CDDTMDETRN", "CDDTMRQNUM", "NDDTIMMTRN", "CDDTPAYTRN", "DDDTVENEMB", "NARTAPU", "IDDTAPU", "CARTTYP", "IDSO", "ISTA"}
     Private fieldsART As String()
     Private fieldsDDT As String()
     Private fieldsNecesaryART As String() = {"NART", "NARTEXT", "CARTUNTEST", "QARTUNTEST", "CARTUNDE", "QARTDE", "CARTPAGREG", "IEXT", "LISTA"}
@@ -302,7 +302,7 @@ Partial Public MustInherit Class SIMFileReader
             ' For strings this is the character length, e.g. varchar(35) gives 35. Otherwise it is
             ' the numeric precision, e.g. numeric(15,3) gives Digits 15 and Decimals 3, or 0 when
             ' there is no precision, as with date types.
-            NewTFI.Digits = If(NewTFI.Type.Equals(TypeCode.String), data.CHARACTER_MAXIMUM_LENGTH, If(data.NUMERIC_PRECISION.HasValue, data.NUMERIC_PRECISION, 0))
+            NewTFI.Digits = If(NewTFI.Type.Equals(TypeCode.String), data.CHARACTER_MAXIMUM_LENGTH, If(data.NUMERIC_PRECISION, 0))
             NewTFI.Decimals = data.NUMERIC_SCALE
             ' Only the exact value "NO" marks a column as required; any other value makes it
             ' nullable.

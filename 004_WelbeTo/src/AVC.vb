@@ -377,7 +377,7 @@ Public Class AVC
                                                         txtLocalidad.Text,
                                                         txtTelefono.Text,
                                                         GetKitID.GetKITID(),
-                                                        Usuario.IDU,
+                                                        b.ab.ko,
                                                         ETADDT,
                                                         txtFOfic.Text,
                                                         txtObs.Text)

@@ -4,7 +4,7 @@ Imports DraftReader.Extensions
 Imports WelbeTo.Logging
 
 Public Class AduanasService
-    Private Database As New Database(ConnectionString, LogUtils.Logger(GetType(AduanasService)))
+    Private Database As New Database(AppGlobals.ConectionString, LogUtils.Logger(GetType(AduanasService)))
 
     Public Function GetAduanas() As List(Of BUR)
         Dim operationDate = Database.GetOperationDate()

@@ -16,7 +16,7 @@ Public Class Bultos
         _lvwColumnSorter = New ListViewColumnSorter(lvBUL)
         cuit = pCuit
         aduana = pAduana
-        _db = New Database(My.Settings.username, Logging.LogUtils.Logger(GetType(Bultos)))
+        _db = New Database(AppGlobals.ConectionString, Logging.LogUtils.Logger(GetType(Bultos)))
     End Sub
 
     ''' <summary>
@@ -166,7 +166,7 @@ Public Class Bultos
 
                 Cursor = Cursors.WaitCursor
                 Dim bulsrv As New BULService
-                bulsrv.RegistrarTitulo(cboDocumento.SelectedValue, txtNumero.Text, txtMani.Text, cboAduana.SelectedValue, cuit, GetKitID.GetKITID(), My.Settings.username)
+                bulsrv.RegistrarTitulo(cboDocumento.SelectedValue, txtNumero.Text, txtMani.Text, cboAduana.SelectedValue, cuit, GetKitID.GetKITID(), b.ab.ko)
                 Cursor = Cursors.Default
 
                 ScreenUtils.ShowMessageInfo(My.Resources.MSJ_BUL_AGREGADO)

@@ -17,7 +17,7 @@ Public Class LNAService
             .Iddtext = Iddtext,
             .IdentPuesto = GetKitID.GetKITID(),
             .CUITDespachante = CUITDespachante,
-            .NroCliente = Client,
+            .NroCliente = b.ab.ko,
             .FechaOficializacion = FechaOficializacion,
             .Observaciones = Observaciones,
             .FileAnexo = Convert.ToBase64String(fileAnexo),
@@ -42,7 +42,7 @@ Public Class LNAService
 
         Dim model As New LNAEnviar With {
             .CUITDespachante = cuit,
-            .Cliente = Client,
+            .Cliente = b.ab.ko,
             .IdentPuesto = GetKitID.GetKITID(),
             .Clave = clave,
             .Token = token,

@@ -27,7 +27,7 @@ Public Class MOASIMIs
         Me.cuit = pCuit
         Me.aduana = pAduana
 
-        db = New Database(INILocalDefault._ODBC, Logging.LogUtils.Logger(GetType(Bultos)))
+        db = New Database(AppGlobals.ConectionString, Logging.LogUtils.Logger(GetType(Bultos)))
     End Sub
 
     Private Sub MOASIMIs_Load(sender As Object, e As EventArgs) Handles MyBase.Load
@@ -59,7 +59,7 @@ Public Class MOASIMIs
     Private Sub LoadCombos()
         Dim fecha As Date = db.GetOperationDate()
         ' The reference date comes from db.GetOperationDate, not from the local clock.
-        Dim QUERY_ADUANAS As String = $"SELECT * FROM BUR  WHERE (CBDDESAN) <> '0' AND CBDDESAN IS NOT NULL AND (CBDHASAN) = '0' AND (LBUR) NOT LIKE '%CARGAS%' AND {fecha.ToIso()} BETWEEN CBDDESAN AND CBDHASAN"
+        Dim QUERY_ADUANAS As String = $"SELECT * FROM BUR  WHERE (CBDDESAN) <> '0' AND CBDDESAN IS NOT NULL AND (CBDHASAN) = '0' AND (LBUR) NOT LIKE '%CARGAS%' AND '{fecha.ToIso()}' BETWEEN CBDDESAN AND CBDHASAN"
         Dim QUERY_ESTADOS As String = "SELECT * FROM PTR WHERE (LPTRNAT) <> 'SIN ESPECIFICAR'"
 
         Dim ciListaTablasAduanas As List(Of BUR) = db.QueryDB(Of BUR)(QUERY_ADUANAS)
@@ -345,7 +345,7 @@ Public Class MOASIMIs
                                                             ' stay fixed. SetBackColorFechaLnaDias skips the
                                                             ' empty text.
                                                             lv.SubItems.Add(If(dddife IsNot Nothing, dddife.ToString, Nothing))
-                                                        Else : lv.SubItems.Add(Nothing)
+                                                        Else : lv.SubItems.Add(CStr(Nothing))
                                                         End If
                                                         SetBackColorFechaLnaDias(lv.SubItems(lv.SubItems.Count - 1).Text, lv.SubItems(lv.SubItems.Count - 1))
 
@@ -367,7 +367,7 @@ Public Class MOASIMIs
                                                             Dim ddla As String = Nothing
                                                             ddla = DateDiff(DateInterval.Day, CDate(DateToString(Date.Now, DEFAULT_DATE_SHORT_FORMAT)), CDate(simi.FechaVencimientoLA.DateToString(DEFAULT_DATE_SHORT_FORMAT))).ToString
                                                             lv.SubItems.Add(If(ddla IsNot Nothing, ddla.ToString, Nothing))
-                                                        Else : lv.SubItems.Add(Nothing)
+                                                        Else : lv.SubItems.Add(CStr(Nothing))
                                                         End If
                                                         SetBackColorFechaLnaDias(lv.SubItems(lv.SubItems.Count - 1).Text, lv.SubItems(lv.SubItems.Count - 1))
 
@@ -424,7 +424,7 @@ Public Class MOASIMIs
                                                             Dim dddjcp As String = Nothing
                                                             dddjcp = DateDiff(DateInterval.Day, CDate(DateToString(Date.Now, DEFAULT_DATE_SHORT_FORMAT)), CDate(simi.FechaVencimientoDJCP.DateToString(DEFAULT_DATE_SHORT_FORMAT))).ToString
                                                             lv.SubItems.Add(If(dddjcp IsNot Nothing, dddjcp.ToString, Nothing))
-                                                        Else : lv.SubItems.Add(Nothing)
+                                                        Else : lv.SubItems.Add(CStr(Nothing))
                                                         End If
                                                         SetBackColorFechaLnaDias(lv.SubItems(lv.SubItems.Count - 1).Text, lv.SubItems(lv.SubItems.Count - 1))
 
@@ -551,9 +551,9 @@ Public Class MOASIMIs
     Private Sub lvSIMI_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles lvSIMI.DoubleClick
         If lvSIMI.SelectedItems.Count > 0 Then
             Dim ss As Object = New MOASIMIsIntervenciones
-            ' ss is typed Object, so LoadData is bound late at run time, and a wrong name or
+            ' ss is typed Object, so ShowDialog(simi) is bound late at run time, and a wrong name or
             ' signature only fails when a row is double-clicked.
-            ss.LoadData(lvSIMI.SelectedItems(0).Tag)
+            ss.ShowDialog(lvSIMI.SelectedItems(0).Tag)
         End If
     End Sub
 

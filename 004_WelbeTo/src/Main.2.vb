@@ -18,7 +18,7 @@ Partial Public Class Main
 
     Private IsReflex As Boolean
     Private IsPreMaria As Boolean
-    Private NotificationForm As Notifications
+    Private NotificationForm As New Notifications
 
 
     Private oDatabase As DraftReader.Database
@@ -87,7 +87,7 @@ Partial Public Class Main
                             .ConnectionStringVB6 = Vb6Database.ConectionString
                         }
 
-                    KitOperations.ValidationManager = New ValidationManager(parameters, WelbeTo.Logging.LogUtils.LoggerKitWindowManager())
+                    KitOperations.ValidationManager = New KitWindowManager.ValidationManager(parameters, WelbeTo.Logging.LogUtils.LoggerKitWindowManager())
                     Dim canProcess = ValidateRegistryUsers()
                     If Not canProcess Then
                         ' Caught below, this disables the options and skips saving LastConection.
@@ -432,7 +432,7 @@ Partial Public Class Main
 
 #Region "FORMULARIO EN MODO OCULTO"
 
-    Private Sub ActualizarNotificaciones(sender As Object, e As EventArgs)
+    Private Sub ActualizarNotificaciones(sender As Object, e As EventArgs) Handles TimerNotifications.Tick
         Try
             ' Fetch only while no notification is showing; errors are ignored so the next tick
             ' retries.

@@ -381,7 +381,7 @@ Public Class OptionsForm
         ' still shown.
         Try
             'abro el registro en HKCU
-            Dim reg As String = RegWelbeTo
+            Dim reg As String = My.Resources.RegWelbeTo
             Dim regKey As Microsoft.Win32.RegistryKey
             regKey = My.Computer.Registry.CurrentUser.OpenSubKey(reg, True)
             If Not (regKey Is Nothing) Then

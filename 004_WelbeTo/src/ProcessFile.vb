@@ -57,7 +57,7 @@ Public Class ProcessFile
         _pIdentificadorExternoReflex = pIdentificadorExternoReflex
 
         ' Used only to look up the selected DDT's destination values before a run starts.
-        _databasereflex = New Database(My.Settings.OrigenReflexConnectionString, LogUtils.Logger(GetType(ProcessFile)))
+        _databasereflex = New Database(AppGlobals.ConectionString, LogUtils.Logger(GetType(ProcessFile)))
     End Sub
 
 

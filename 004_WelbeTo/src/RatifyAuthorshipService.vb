@@ -12,7 +12,7 @@ Public Class RatifyAuthorshipService
     Public Function RegistrarDeclaracionesParaAutoria(declaration As String) As jsonGenericResponse
 
         Dim model As New RatificarAutoriaRegistrar With {
-            .Cliente = Client,
+            .Cliente = b.ab.ko,
             .Iddtext = declaration,
             .IdentPuesto = GetKitID.GetKITID()
         }
@@ -72,7 +72,7 @@ Public Class RatifyAuthorshipService
 
         Dim model As New RatificarAutoriaEnviar With {
             .CUITDespachante = cuit,
-            .Cliente = Client,
+            .Cliente = b.ab.ko,
             .IdentPuesto = GetKitID.GetKITID(),
             .Clave = clave,
             .Token = token,

@@ -18,7 +18,7 @@ Public Class ReflexForm
         ' Agregue cualquier inicialización después de la llamada a InitializeComponent().
         cuit = pCuit
         aduana = pAduana
-        objDatabase = New DraftReader.Database(AppParams.idDataBase, Logging.LogUtils.Logger(GetType(ReflexForm)))
+        objDatabase = New DraftReader.Database(AppGlobals.ConectionString, Logging.LogUtils.Logger(GetType(ReflexForm)))
     End Sub
 #End Region
 #Region "Load"
@@ -63,7 +63,7 @@ Public Class ReflexForm
 
     Private Sub Transferencia(pIddt As jsonReflexDeclaracion, pADu As String, pDest As String, pId As String)
         Dim consIDDT = New ReflexService
-        Dim detGene = consIDDT.GenerateFile(pIddt.CuitDespDst, pIddt.Aduana, pIddt.Iddt, AppParams.UserCuit, pADu, pDest, pIddt.AutoCancelable)
+        Dim detGene = consIDDT.GenerateFile(pIddt.CuitDespDst, pIddt.Aduana, pIddt.Iddt, b.ab.ko, pADu, pDest, pIddt.AutoCancelable)
         ' A missing generation result ends the transfer quietly and shows no message.
         If detGene Is Nothing Then
             Return
@@ -151,7 +151,7 @@ Public Class ReflexForm
                 If Not String.IsNullOrEmpty(txtIDDTTransf.Text) Then
                     consIDDT.ConsultaTransferencia(pIDDT, cuit)
                 Else
-                    consIDDT.Transferir(pIDDT, AppParams.UserCuit, cuit, cuit)
+                    consIDDT.Transferir(pIDDT, b.ab.ko, cuit, cuit)
                 End If
                 ' The status is saved before the server is queried again, so the declaration
                 ' appears in the list even if the later steps fail.

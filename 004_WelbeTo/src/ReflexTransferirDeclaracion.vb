@@ -1,5 +1,7 @@
 Public Class ReflexTransferirDeclaracion
 
+    Public Const RemoteAddress As String = "https://api.portal.example/WelbeToCoreEncrypt/Reflex/Transferir"
+
     Public Sub New()
         ' VerificaDespacho starts True; a caller has to set it False explicitly to skip the check.
         VerificaDespacho = True

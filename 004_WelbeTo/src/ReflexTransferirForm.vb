@@ -9,7 +9,7 @@ Public Class ReflexTransferirForm
         InitializeComponent()
         cuit = pCuit
         aduana = pAduana
-        db = New Database(GlobalVariables.BdReflex, Logging.LogUtils.Logger(GetType(ReflexForm)))
+        db = New Database(AppGlobals.ConectionString, Logging.LogUtils.Logger(GetType(ReflexForm)))
     End Sub
 
     ''' <summary>
@@ -105,7 +105,7 @@ Public Class ReflexTransferirForm
             Try
                 Me.Cursor = Cursors.WaitCursor
                 Dim _service As ReflexService = New ReflexService()
-                _service.Transferir(txtIDDT.Text, GlobalVariables.IdUsusario, cuit, txtCuit.Text)
+                _service.Transferir(txtIDDT.Text, b.ab.ko, cuit, txtCuit.Text)
 
                 txtIDDT.Clear()
                 txtCuit.Clear()

@@ -5,6 +5,13 @@ Public Class SIGEmbalajeService
     ''' service must accept.
     ''' </summary>
     Const url As String = "https://b2b.example/WelbeToCoreEncrypt/Senasa/"
+    Const ApiRegistrarVinc As String = url & "RegistrarVinc"
+    Const ApiConsultarAfipLogeado As String = url & "ConsultarAfipLogeado"
+    Const ApiConsultarVinc As String = url & "ConsultarVinc"
+    Const ApiConsultarAllDeclaraciones As String = url & "ConsultarAllDeclaraciones"
+    Const ApiDetenerVinculacion As String = url & "DetenerVinculacion"
+    Const ApiEnviarVinc As String = url & "EnviarVinc"
+    Const ApiDownloadPDF As String = url & "DownloadPDF"
 
 #Region "Vinculación Senasa"
 
@@ -15,7 +22,7 @@ Public Class SIGEmbalajeService
     Public Function GuardaVinculacionDeDeclaracion(ByVal data As jsonSenasaConsulta) As jsonGenericResponse
 
         Dim reg = New SenasaRegistrar With {
-            .NroCliente = codcliente,
+            .NroCliente = b.ab.ko,
             .CUITDespachante = data.CUITDespachante,
             .Iddtext = data.Iddtext,
             .IdentPuesto = GetKitID.GetKITID(),
@@ -98,7 +105,7 @@ Public Class SIGEmbalajeService
 
         Dim reg = New SenasaEnviar With {
             .CUITDespachante = cuit,
-            .Cliente = codcliente,
+            .Cliente = b.ab.ko,
             .IdentPuesto = GetKitID.GetKITID(),
             .Clave = clave,
             .Token = token,

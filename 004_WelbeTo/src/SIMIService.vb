@@ -1,6 +1,8 @@
 Public Class SIMIService
 
     Const url As String = "https://b2b.example/WelbeToCoreEncrypt/SIMIS/"
+    Const ApiConsultarTodasLasSIMIs As String = url & "ConsultarTodasLasSIMIs"
+    Const ApiConsultarTodasLasIntervencionesSIMI As String = url & "ConsultarTodasLasIntervencionesSIMI"
 
     ''' <summary>
     ''' Declaraciones SIMI

@@ -5,7 +5,7 @@ Public Class ScreenUtils
     ''' caption is the assembly description.
     ''' </summary>
     Public Shared Sub ShowCriticalError(ex As Exception)
-        MsgBox(String.Format(Strings.generalException, ex.Message),
+        MsgBox(String.Format(My.Resources.generalException, ex.Message),
              MsgBoxStyle.Critical,
              My.Application.Info.Description)
     End Sub

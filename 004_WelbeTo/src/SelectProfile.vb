@@ -49,8 +49,8 @@ Public Class SelectProfile
     Private Sub SelectProfile_MouseDown(sender As Object, e As MouseEventArgs) Handles PanelTitle.MouseDown
         ' The form has no border, so dragging the title panel is how it moves. Mouse capture is
         ' released first so the move can take over the drag.
-        CommonFields.Manager.ReleaseCapture()
-        CommonFields.Manager.MoveForm(Me.Handle)
+        KitOperations.ValidationManager.ReleaseCapture()
+        KitOperations.ValidationManager.MoveForm(Me.Handle)
     End Sub
 
     ''' <summary>
@@ -79,7 +79,7 @@ Public Class SelectProfile
 
     Private Sub FillProfilesList()
         ' A Nothing result leaves the list empty without raising an error.
-        Dim lista As KitWindowManager.Models.Profiles = CommonFields.Manager.GetAllProfiles()
+        Dim lista As KitWindowManager.Models.Profiles = KitOperations.ValidationManager.GetAllProfiles()
 
         ' If profiles list is not empty
         If lista IsNot Nothing Then
@@ -97,7 +97,7 @@ Public Class SelectProfile
 
     Private Sub LoadListView()
         ' Carga las cuentas existentes en el registro
-        Dim Reg As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.CurrentUser.OpenSubKey(CommonConstants.RegSolvelix & Global.WelbeTo.My.Resources.strings.LoadPerfil, False)
+        Dim Reg As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.CurrentUser.OpenSubKey(My.Resources.RegSolvelix & Global.WelbeTo.My.Resources.strings.LoadPerfil, False)
         Dim itemProfile As ListViewItem
         If Reg IsNot Nothing Then
             For Each account As String In Reg.GetSubKeyNames()
@@ -131,13 +131,13 @@ Public Class SelectProfile
     Private Sub SaveNewProfile(sender As Object, e As EventArgs) Handles btnNewProfile.Click
         Dim frm As New InputBoxForm()
         Do
-            frm.ShowDialog(My.Resources.strings.ProfileNew, My.Resources.strings.ProfileNameNew, "InputedProfileName", My.Resources.strings.ProfileNameQ, True, DataTypeConstants.String, frm.Result)
+            frm.ShowDialog(My.Resources.strings.ProfileNew, My.Resources.strings.ProfileNameNew, My.Resources.strings.InputedProfileName, My.Resources.strings.ProfileNameQ, True, DataTypeConstants.String, frm.Result)
             Dim Results As List(Of ListViewItem) = lvPerfiles.Items.Cast(Of ListViewItem).ToList()
 
             ' A name is accepted only when no list item has exactly that text.
             If Not Results.Exists(Function(e1) e1.Text = frm.Result) Then
                 perfil = frm.Result
-                CommonFields.Manager.AddProfileName(perfil)
+                KitOperations.ValidationManager.AddProfileName(perfil)
                 Exit Do
             End If
 

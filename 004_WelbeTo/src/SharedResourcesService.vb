@@ -11,7 +11,7 @@ Public Class SharedResourcesService
     Public Function ConsultarRecursos() As List(Of jsonRecursosConsultarTodos)
 
         Dim model As New RecursosConsultarTodos With {
-            .Cliente = Client,
+            .Cliente = b.ab.ko,
             .IdentPuestoDestino = GetKitID.GetKITID()
         }
 

@@ -1,6 +1,7 @@
 Public Class SubAccountService
 
     Const url As String = "https://b2b.example/WelbeToCoreEncrypt/SubAccount/"
+    Const ApiSubAccount As String = url & "ConsultarTodas"
 
     ''' <summary>
     ''' The filters are passed through as strings. OperarComo comes from the current Usuario, not

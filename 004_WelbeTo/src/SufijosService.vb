@@ -1,6 +1,7 @@
 Public Class SufijosService
 
     Const url As String = "https://b2b.example/WelbeToCoreEncrypt/Sufijos/"
+    Const ApiConsultarSufijos As String = url & "ConsultarSufijos"
 
     Public Function ConsultarSufijosParaElItem() As List(Of jsonSufijosConsultarTodos)
         ' This query sends no request data.

@@ -1,6 +1,13 @@
 Public Class TokenService
 
     Const url As String = "https://b2b.example/WelbeToCoreEncrypt/Token/"
+    Const ApiRegistrarToken As String = url & "RegistrarToken"
+    Const ApiTokenVirtualConsultar As String = url & "TokenVirtualConsultar"
+    Const ApiTokenFisicoConsultar As String = url & "TokenFisicoConsultar"
+    Const ApiTokenFisicoConsultarCant As String = url & "TokenFisicoConsultarCant"
+    Const ApiRegistrarTokenFisico As String = url & "RegistrarTokenFisico"
+    Const ApiLogearEnAFIP As String = url & "LogearEnAFIP"
+    Const ApiConsultarAfipLogeado As String = url & "ConsultarAfipLogeado"
 
     Public Shared Function RegisterTKN(CuitDesp As String, tkn As Byte()) As jsonGenericResponse
 
@@ -22,7 +29,7 @@ Public Class TokenService
 
         Dim reg = New TokenVirtualConsultar With {
             .CUITDespachante = CuitDesp,
-            .Cliente = codcliente
+            .Cliente = b.ab.ko
         }
 
         Dim response = WSget(Of TokenVirtualConsultar, jsonTokenVirtualConsultar)(ApiTokenVirtualConsultar, reg, 300000)
@@ -35,7 +42,7 @@ Public Class TokenService
 
         Dim reg = New TokenFisicoConsultar With {
             .CUITDespachante = CuitDesp,
-            .Cliente = codcliente,
+            .Cliente = b.ab.ko,
             .IdentPuestoUso = GetKitID.GetKITID()
         }
 
@@ -53,7 +60,7 @@ Public Class TokenService
 
         Dim reg = New TokenFisicoConsultarCantidad With {
             .CUITDespachante = CuitDesp,
-            .Cliente = codcliente
+            .Cliente = b.ab.ko
         }
 
         Dim response = WSget(Of TokenFisicoConsultarCantidad, jsonTokenFisicoCantidad)(ApiTokenFisicoConsultarCant, reg, 300000)
@@ -99,7 +106,7 @@ Public Class TokenService
 
         Dim reg = New AFIPRegistrarLogin With {
             .CUIT = cuit,
-            .Cliente = codcliente,
+            .Cliente = b.ab.ko,
             .IdentPuesto = GetKitID.GetKITID(),
             .Token = token,
             .Clave = clave,

@@ -28,7 +28,7 @@ Public Class WebRequestEncryped
     Public Shared Function WSpostJson(Of TRequest, TResponse)(url As String, obj As TRequest, Optional timeout As Integer = 300000) As TResponse
 
         Try
-            Dim request As HttpWebRequest = WebRequest.Create(url)
+            Dim request As HttpWebRequest = WebRequest.Create(DraftReader.WebRequest.ServiceAddress(url))
 
             request.Method = Constants.HttpCommunication.HttpMethodPost
             request.ContentType = Constants.HttpCommunication.ContentTypeJson
@@ -84,7 +84,7 @@ Public Class WebRequestEncryped
     ''' </summary>
     Public Shared Function WSget(Of TResponse)(url As String, Optional timeout As Integer = 300000) As TResponse
         Try
-            Dim request As HttpWebRequest = WebRequest.Create(url)
+            Dim request As HttpWebRequest = WebRequest.Create(DraftReader.WebRequest.ServiceAddress(url))
             request.Headers.Add(Constants.HttpCommunication.AuthorizationParam, Constants.HttpCommunication.AuthorizationType + Convert.ToBase64String(System.Text.Encoding.GetEncoding(Constants.HttpCommunication.Encoding).GetBytes(GetValueFromEnumerable(AppSecret) + Constants.HttpCommunication.DoubleDot + GetValueFromEnumerable(MasterPassphrase))))
             request.Timeout = timeout
 
@@ -117,7 +117,7 @@ Public Class WebRequestEncryped
             ' The payload is encrypted with the URL flag and placed into the address through the
             ' UrlWithDataInString format.
             Dim urlReq As String = String.Format(Constants.HttpCommunication.UrlWithDataInString, url, Encryption.EncryptSerializedObject(Of TRequest)(obj, True))
-            Dim request As HttpWebRequest = WebRequest.Create(urlReq)
+            Dim request As HttpWebRequest = WebRequest.Create(DraftReader.WebRequest.ServiceAddress(urlReq))
             request.Headers.Add(Constants.HttpCommunication.AuthorizationParam, Constants.HttpCommunication.AuthorizationType + Convert.ToBase64String(System.Text.Encoding.GetEncoding(Constants.HttpCommunication.Encoding).GetBytes(GetValueFromEnumerable(AppSecret) + Constants.HttpCommunication.DoubleDot + GetValueFromEnumerable(MasterPassphrase))))
             request.Timeout = timeout
 
@@ -155,7 +155,7 @@ Public Class WebRequestEncryped
     Public Shared Function WSpostJsonDownloadFile(Of TRequest)(url As String, obj As TRequest, pathAndName As String, Optional timeout As Integer = 300000) As Boolean
 
         Try
-            Dim request As HttpWebRequest = WebRequest.Create(url)
+            Dim request As HttpWebRequest = WebRequest.Create(DraftReader.WebRequest.ServiceAddress(url))
 
             request.Method = Constants.HttpCommunication.HttpMethodPost
             request.ContentType = Constants.HttpCommunication.ContentTypeJson

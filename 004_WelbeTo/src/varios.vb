@@ -23,6 +23,7 @@ Public Class ACVConsultaDeclaraciones
 End Class
 
 Public Class AFIPConsultarLogin
+    Public Const RemoteAddress As String = "https://api.portal.example/WelbeToCoreEncrypt/AFIP/ConsultarLogin"
     Public Property IdentPuesto As String
 End Class
 

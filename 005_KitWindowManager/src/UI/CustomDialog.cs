@@ -14,13 +14,11 @@ namespace KitWindowManager.UI
             this.WindowState = FormWindowState.Maximized;
         }
 
-        /// <summary>
-        /// base.OnLoad is not called, so Load event handlers never run.
-        /// </summary>
         protected override void OnLoad(EventArgs e)
         {
             this.WindowState = FormWindowState.Normal;
             this.CenterToScreen();
+            base.OnLoad(e);
         }
     }
 }

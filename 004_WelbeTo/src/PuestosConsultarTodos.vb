@@ -1,0 +1,3 @@
+Public Class PuestosConsultarTodos
+    Public Property Cliente As String
+End Class

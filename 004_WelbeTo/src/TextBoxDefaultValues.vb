@@ -1,0 +1,6 @@
+''' <summary>
+''' What the load-notice boxes hold before the user writes in them.
+''' </summary>
+Public Class TextBoxDefaultValues
+    Public Const Hora As String = "09:00"
+End Class

@@ -1,0 +1,3 @@
+Public Class jsonAVCRegistrar
+    Public Property IdentificadorAVC As String
+End Class
