@@ -107,14 +107,19 @@ Public Class AppGlobals
     End Sub
 
     ''' <summary>
-    ''' Validates each declaration (key: its IDDT) in the Kit and returns what the Kit answered,
-    ''' one entry per declaration, until the user cancels.
+    ''' Validates each declaration (key: its IDDT, value: the profile chosen for it) in the Kit,
+    ''' which must be open at its menu (b.KitWindowUtils.PreconditionsAreOK throws otherwise), and
+    ''' returns what the Kit answered, one entry per declaration, until the user cancels.
     ''' </summary>
     Public Shared Function LoadAllDataResult(declarations As Dictionary(Of String, String), path As String, muestraResultado As Boolean) As List(Of ReadFiles)
         Dim results As New List(Of ReadFiles)
+        b.KitWindowUtils.PreconditionsAreOK(b.KitWindowUtils.Precondition.NonSelectedDDT)
         For Each declaration In declarations
             If CancellationToken.IsCancellationRequested Then Exit For
-            KitOperations.ValidationManager.ValidateDeclaration(New KitWindowManager.Models.DraftExtras With {.DraftID = declaration.Key})
+            KitOperations.ValidationManager.ValidateDeclaration(New KitWindowManager.Models.DraftExtras With {
+                .DraftID = declaration.Key, .ProfileName = declaration.Value,
+                .TemplateInteractions = KitOperations.ValidationManager.GetProfile(declaration.Value)?.Responses,
+                .ActionToExecuteBeforeArticlesValidation = AddressOf b.KitWindowUtils.ShowProgressValidationAuto})
             Dim responses = KitOperations.ValidationManager.Responses
             Dim errors As New List(Of Result)
             If responses?.ProcessError IsNot Nothing Then

@@ -16,7 +16,7 @@ Public Class CloneDeclaration
         _Sorters.Add(New ListViewColumnSorter(lvDecAProc))
         CDDTAGR = pCuit
         CDDTBUR = pAduana
-        db = New DraftReader.Database(cnRC, Logging.LogUtils.Logger(GetType(CloneDeclaration)))
+        db = New DraftReader.Database(AppGlobals.ConectionString, Logging.LogUtils.Logger(GetType(CloneDeclaration)))
     End Sub
     Private Function GetAduanas(aduanas As List(Of BUR)) As Object
         Dim resp As New List(Of Object)

@@ -37,4 +37,10 @@ Partial Public Class Constants
     ''' </summary>
     Public Const C_SCOMMA As String = ";"
 
+    ''' <summary>
+    ''' The members of a Generic pair that a combo box shows (Value) and gives (Key).
+    ''' </summary>
+    Public Const Key As String = "Key"
+    Public Const Value As String = "Value"
+
 End Class

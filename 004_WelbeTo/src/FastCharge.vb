@@ -24,7 +24,7 @@ Public Class FastCharge
         sortedLvValues.Add(New ListViewColumnSorter(Me.lvDocumento))
         sortedLvValues.Add(New ListViewColumnSorter(Me.lvSufijos))
         Me.iddt = pIDDT
-        db = New Database(My.Settings.connStr, LogUtils.Logger(GetType(FastCharge)))
+        db = New Database(AppGlobals.ConectionString, LogUtils.Logger(GetType(FastCharge)))
     End Sub
 
     Private Sub FastCharge_Load(sender As Object, e As EventArgs) Handles Me.Load

@@ -10,12 +10,7 @@ Partial Public Class IndividualLoad
     ''' </summary>
     Private czn As List(Of SBT)
 
-    Private Property iddt As String
-
-    ''' <summary>
-    ''' Lista de las partidas guardadaas
-    ''' </summary>
-    Private Property lvItemsSaved As List(Of ListViewItem)
+    ' iddt and lvItemsSaved (the saved items) are declared in IndividualLoad.vb.
 
 #End Region
 

@@ -38,10 +38,10 @@ Public Module KitOperations
 
     ''' <summary>
     ''' Called by KitWindowManager when the Kit's articles validation window opens (True) or
-    ''' closes (False); logged here.
+    ''' closes (False): the profile choice is shown or hidden with it.
     ''' </summary>
     Public Sub ExistsArticlesValidationWindow(exists As Boolean)
-        WelbeTo.Logging.LogUtils.Logger(GetType(KitWindowManager.ValidationManager)).LogDebug("Ventana de validación de artículos: {0}", exists)
+        b.KitWindowUtils.SelectProfileAutomaticInThread(exists)
     End Sub
 
 End Module

@@ -133,13 +133,13 @@ Public Class MOASIMIs
 
     Private Function AduanasList(list As List(Of BUR))
         Dim rtn As New List(Of Object)()
-        rtn.AddRange(From _obj In list Select New Generic.KeyValuePair(Of String, String)(_obj.CBUR, String.Format(STR_RS_XXXX_XX_XX_XX_XX_XX_XX_XX, _obj.CBUR, _obj.LBUR)))
+        rtn.AddRange(From _obj In list Select CObj(New Generic.KeyValuePair(Of String, String)(_obj.CBUR, String.Format(STR_RS_XXXX_XX_XX_XX_XX_XX_XX_XX, _obj.CBUR, _obj.LBUR))))
         Return rtn
     End Function
 
     Private Function EstadosList(list As List(Of PTR))
         Dim rtn As New List(Of Object)()
-        rtn.AddRange(From _obj In list Select New Generic.KeyValuePair(Of String, String)(_obj.CPTRNAT, String.Format(STR_RS_XXXX_XX_XX_XX_XX_XX_XX_XX, _obj.CPTRNAT, _obj.LPTRNAT)))
+        rtn.AddRange(From _obj In list Select CObj(New Generic.KeyValuePair(Of String, String)(_obj.CPTRNAT, String.Format(STR_RS_XXXX_XX_XX_XX_XX_XX_XX_XX, _obj.CPTRNAT, _obj.LPTRNAT))))
         Return rtn
     End Function
 

@@ -388,6 +388,7 @@ Partial Public Class Main
             End If
         Catch ex As Exception
             AppGlobals.SaveSettings(False, Nothing)
+            ShowBtnFiles(True)
             ' When muestraResultado is False, errors are rethrown to the caller instead of shown.
             If muestraResultado Then
                 ScreenUtils.ShowCriticalError(ex)

@@ -12,7 +12,7 @@ Public Class Passage
         Me.lvwColumnSorter = New ListViewColumnSorter(Me.lvDeclaraciones)
         Me.cuit = pCUIT
         Me.bur = pBUR
-        Me.dbEngine = New DraftReader.Database(ConnectionString, Logging.LogUtils.Logger(GetType(Passage)))
+        Me.dbEngine = New DraftReader.Database(AppGlobals.ConectionString, Logging.LogUtils.Logger(GetType(Passage)))
     End Sub
 
 

@@ -77,7 +77,7 @@ Public Module Perfil
     End Function
 
     Private Function GetPerfilesSaveRegistries() As String()
-        Dim listaDDT = (New DraftReader.Database() With {.ConectionString = BaseDatos.LinkCache}).QueryDB(Of DraftReader.DDT)(LibSIM.Generales.SelectAllDdt)
+        Dim listaDDT = (New DraftReader.Database() With {.ConectionString = AppGlobals.ConectionString}).QueryDB(Of DraftReader.DDT)(LibSIM.Generales.SelectAllDdt)
 
         Return listaDDT.Select(Function(iDDT) iDDT.IDDT).ToArray()
     End Function

@@ -1,4 +1,3 @@
-Imports System.IO
 Imports KitWindowManager.Models
 
 ''' <summary>
@@ -7,16 +6,11 @@ Imports KitWindowManager.Models
 Public Module PrintManager
 
     ''' <summary>
-    ''' Prints the sheets asked to a PDF in the folder of the registry value ProvisorioOUT (the
-    ''' program's folder when it is not set).
+    ''' Prints the sheets asked, one PDF per partial, into the folder the user's environment names
+    ''' for the declaration's kind (b.Printing).
     ''' </summary>
     Public Sub StartPrint(properties As PrinterProperties)
-        Dim folder As String = If(Regedit.RegGetString(Regedit.APL.WELBETO, "ProvisorioOUT"), Application.StartupPath)
-        Directory.CreateDirectory(folder)
-        Dim printPath As String = Path.Combine(folder, If(properties.PDFName, properties.Iddt) & ".pdf")
-        If Not KitOperations.ValidationManager.PrintDraft(printPath, properties.Iddt, properties.DesdePages, properties.HastaPages, properties.CoverPages, properties.PartialHasta) Then
-            Throw New WelbeToException(KitOperations.ValidationManager.Responses?.ProcessError?.Value)
-        End If
+        b.Printing.PrintDeclarationPDF(properties)
     End Sub
 
     ''' <summary>

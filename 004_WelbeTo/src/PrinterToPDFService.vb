@@ -127,7 +127,7 @@ Module PrinterToPDFService
             Next
 
             Dim objPrint As New CPrint()
-            objPrint.Init(DatabaseADO.ConectionString)
+            objPrint.Init(Vb6Database.ConectionString)
 
             objPrint.SetHojaDesde = dsd
             objPrint.SetHojaHasta = hst
@@ -213,7 +213,7 @@ Module PrinterToPDFService
 
                 ' On Windows XP the target directory is written under the AutoSave subkey;
                 ' elsewhere it goes on the printer key itself.
-                If InStr(GetOSName(), "Windows XP") > 0 Then
+                If InStr(My.Computer.Info.OSFullName, "Windows XP") > 0 Then
                     Dim regitryAutoSave As Microsoft.Win32.RegistryKey =
                     My.Computer.Registry.CurrentUser.OpenSubKey(My.Resources.RegPDFCreator & "\" & key & "\AutoSave", True)
                     regitryAutoSave.SetValue("TargetDirectory", Path.GetTempPath().Replace("\", "\\"))

@@ -16,7 +16,7 @@ Public Class RecoverBackup
         Me.sortColumns.Add(New ListViewColumnSorter(Me.lvDecAProc))
         Me.cFile = pFile
         Me.cPath = pPath
-        Me.mDB = New Database(Gbl.MConnection, Logging.LogUtils.Logger(GetType(RecoverBackup)))
+        Me.mDB = New Database(AppGlobals.ConectionString, Logging.LogUtils.Logger(GetType(RecoverBackup)))
     End Sub
 
     ''' <summary>
@@ -86,7 +86,7 @@ Public Class RecoverBackup
         For i As Integer = 0 To Main.GZip.CountFiles() - 1
             ' The archive lists entries with their folders, but they are extracted flat into
             ' cPath, so only the last segment names the file to delete.
-            Dim parts() As String = Main.GZip.Files(i).Split(New Char() {"\"c})
+            Dim parts() As String = Main.GZip.get_Files(i).Split(New Char() {"\"c})
 
             File.Delete(Me.cPath + parts(parts.Length - 1))
         Next i

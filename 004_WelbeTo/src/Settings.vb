@@ -33,6 +33,10 @@ Public Class Settings
     ''' Process name of the Kit in Reflex operation.
     ''' </summary>
     Public Const Exe_Reflex As String = "KitReflex"
+    ''' <summary>
+    ''' True: the program works on the SIM database the licence call gave (deposit passages write to it).
+    ''' </summary>
+    Public Shared IsWebClientModeOn As Boolean = True
 
     ''' <summary>
     ''' The Kit's tariff and client files, written to the system folder.

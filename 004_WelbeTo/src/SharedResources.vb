@@ -23,7 +23,7 @@ Public Class SharedResources
         Me.listViewSorter = New ListViewColumnSorter(Me.lvResources)
         Me.CDDTAGR = pCuit
         Me.CDDTBUR = pAduana
-        Me.Database = New Global.DraftReader.Database(Constants.ConnectionString, Logging.LogUtils.Logger(GetType(SharedResources)))
+        Me.Database = New Global.DraftReader.Database(AppGlobals.ConectionString, Logging.LogUtils.Logger(GetType(SharedResources)))
 
     End Sub
 
@@ -199,7 +199,7 @@ Public Class SharedResources
             End If
 
             'Chequeo de conexion a ziim
-            Dim pattYiim As Process() = Process.GetProcessesByName(WelbeTo.Constants.ProcessName)
+            Dim pattYiim As Process() = Process.GetProcessesByName(AppGlobals.KitExeName)
             ' Any running process with this name satisfies the check. Only the first match is
             ' looked at.
             Dim pZiim As Process = pattYiim.FirstOrDefault()
@@ -208,7 +208,7 @@ Public Class SharedResources
             End If
 
             'Chequeo de conexion a aduana
-            Dim CDDTBUR As String = Globals.CommunicationService.GetConnectedBur()
+            Dim CDDTBUR As String = KitOperations.ValidationManager.GetConnectedBur()
             ' The local CDDTBUR shadows the property. Me.CDDTBUR is the value given to the form
             ' and must equal the connected one. An empty result means there is no connection.
             If Not String.IsNullOrEmpty(CDDTBUR) Then
@@ -242,19 +242,15 @@ Public Class SharedResources
                     ' succeeds. If anything in between throws, the counter is unchanged and the
                     ' next download reads the same number.
                     Dim nextId = Me.Database.GetNextNroInt
-                    ' DateParseHandling.None keeps date-like JSON strings as text instead of
-                    ' letting Json.NET turn them into DateTime values, so columns receive the text
-                    ' exactly as it was stored.
-                    Dim ds As DataSet = JsonConvert.DeserializeObject(Of DataSet)(json.ObjetoSerializado,
-                                                                                                New JsonSerializerSettings() With {.DateParseHandling = DateParseHandling.None})
+                    Dim ds As DataSet = JsonConvert.DeserializeObject(Of DataSet)(json.ObjetoSerializado)
 
                     ' The provisional reference is built from the operation date in a fixed
-                    ' format, this form's CDDTBUR, the CODDATIM1 value of the first header row,
+                    ' format, this form's CDDTBUR, the ISTA value of the first header row,
                     ' the next internal number padded to six digits, and a fixed suffix. For
                     ' example, nextId 42 contributes "000042". Every table below is stamped with
                     ' this same value, so it must exist before any row is rewritten.
                     Dim MRNProv As String = Me.Database.GetOperationDate.ToString(DRBrokerStrings.BR1152) & Me.CDDTBUR &
-                                                                   ds.Tables(ConstDataClass).Rows(0).Item("CODDATIM1") & nextId.ToString.PadLeft(6, "0"c) & DRBrokerStrings.BR326
+                                                                   ds.Tables(ConstDataClass).Rows(0).Item("ISTA") & nextId.ToString.PadLeft(6, "0"c) & DRBrokerStrings.BR326
 
                     ' Only row 0 of the header table is rewritten. The downloaded data must
                     ' contain that table with at least one row. Otherwise an exception ends the

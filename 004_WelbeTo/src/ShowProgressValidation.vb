@@ -156,7 +156,7 @@ Public Class ShowProgressValidation
         Try
 
             ' The dialog closes once the validation window no longer exists.
-            If WinApi.CheckIfTotalValidationWindowExist Then
+            If KitOperations.ValidationManager.CheckIfTotalValidationWindowExist Then
 
                 ' RunWorkerAsync throws while a run is active, so the tick is skipped until that
                 ' run ends.
@@ -182,7 +182,7 @@ Public Class ShowProgressValidation
     Private Sub GetProcessItem(sender As Object, e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorkerUpdate.DoWork
 
         Try
-            Dim process As String = WinApi.GetItemNumberProcessInTotalValidation(ValidationHandle)
+            Dim process As String = KitOperations.ValidationManager.GetItemNumberProcessInTotalValidation(ValidationHandle)
 
             If Not String.IsNullOrEmpty(process) Then
 

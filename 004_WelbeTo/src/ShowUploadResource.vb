@@ -29,7 +29,7 @@ Public Class ShowUploadResource
         CDDTAGR = pCuit
         CDDTBUR = pAduana
 
-        db = New Database(App.CommandLineArgs, Logging.LogUtils.Logger(GetType(ShowUploadResource)))
+        db = New Database(AppGlobals.ConectionString, Logging.LogUtils.Logger(GetType(ShowUploadResource)))
 
     End Sub
 
@@ -343,12 +343,12 @@ Public Class ShowUploadResource
         If String.IsNullOrEmpty(cboPuestoDestino.Text) OrElse ControlExtensions.ValidateCombobox(cboPuestoDestino, RequiredValidator1, True) Then
 
             ' The reader service process must be running before any declaration is sent.
-            Dim intiService As Process = Process.GetProcessesByName(App.KRONOS_INTI_PROCESS_NAME).FirstOrDefault
+            Dim intiService As Process = Process.GetProcessesByName(AppGlobals.KitExeName).FirstOrDefault
             If intiService Is Nothing Then Throw New WelbeToException(My.Resources.CONNECT_DRAFT_READER)
 
             ' The connected office must exist and match this dialog's office, or nothing is
             ' uploaded.
-            Dim curBur = SettingsManager.GetConnectedBur
+            Dim curBur = KitOperations.ValidationManager.GetConnectedBur
             If Not String.IsNullOrEmpty(curBur) Then
                 If Not CDDTBUR.Equals(curBur) Then
                     Throw New WelbeToException(My.Resources.ERROR_GENERAR_RECURSO_DIFERENTE_ADUANA)

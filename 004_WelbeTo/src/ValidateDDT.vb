@@ -16,7 +16,7 @@ Public Class ValidateDDT
         lvwColumnSorter = New ListViewColumnSorter(lvDeclaration)
         CDDTAGR = pCDDTAGR
         CDDTBUR = pCDDTBUR
-        _db = New DraftReader.Database(GENERAL_STRING_CONNECTION, WelbeTo.Logging.LogUtils.Logger(GetType(ValidateDDT)))
+        _db = New DraftReader.Database(AppGlobals.ConectionString, WelbeTo.Logging.LogUtils.Logger(GetType(ValidateDDT)))
     End Sub
 
     Private Shared Function SqlText(ByVal value As String) As String
@@ -70,7 +70,7 @@ Public Class ValidateDDT
                 For Each lvDeclarationItem As Object In lvDeclaration.SelectedItems
                     ' Only rows whose state or items column shows the invalid or no-items marker
                     ' take the profile; keep this test in step with btnPerfiles_Click.
-                    If DeclaracionEstadoInvalido.Equals(lvDeclarationItem.SubItems(4).Text) OrElse DeclaracionEstadoInvalido.Equals(lvDeclarationItem.SubItems(5).Text) OrElse DeclaracionSinItems.Equals(lvDeclarationItem.SubItems(5).Text) Then
+                    If My.Resources.DeclaracionEstadoInvalido.Equals(lvDeclarationItem.SubItems(4).Text) OrElse My.Resources.DeclaracionEstadoInvalido.Equals(lvDeclarationItem.SubItems(5).Text) OrElse My.Resources.DeclaracionSinItems.Equals(lvDeclarationItem.SubItems(5).Text) Then
                         lvDeclarationItem.SubItems(6).Text = selectedPerfil
                     End If
                 Next
@@ -95,7 +95,7 @@ Public Class ValidateDDT
     Private Sub btnValidar_Click(sender As System.Object, e As System.EventArgs) Handles btnValidar.Click
         Try
             If lvDeclaration.Items.Count > 0 Then
-                Dim tipoUsuario As String = GetSecretData(SecretDataType.General, Seleccionar_tipo_usuario, Nothing)
+                Dim tipoUsuario As String = RegistryConfig.GetValue(RegistryConfig.RegistrySection.General, Seleccionar_tipo_usuario, Nothing)
                 ' Both dictionaries are rebuilt on every click, so nothing from an earlier
                 ' cancelled run is carried over.
                 Me.DDTSelected.Clear()
@@ -134,7 +134,7 @@ Public Class ValidateDDT
                 End If
             End If
         Catch ex As Exception
-            delGasoline(False, Nothing)
+            AppGlobals.SaveSettings(False, Nothing)
             ScreenUtils.ShowCriticalError(ex)
         End Try
     End Sub
@@ -148,7 +148,7 @@ Public Class ValidateDDT
                 ' clears any profile it had.
                 For Each item As ListViewItem In lvDeclaration.Items
                     'WELBETOVP-1488: Creation of profiles for declarations with wrong AR states too
-                    If DeclaracionEstadoInvalido.Equals(item.SubItems(4).Text) OrElse DeclaracionEstadoInvalido.Equals(item.SubItems(5).Text) OrElse DeclaracionSinItems.Equals(item.SubItems(5).Text) Then
+                    If My.Resources.DeclaracionEstadoInvalido.Equals(item.SubItems(4).Text) OrElse My.Resources.DeclaracionEstadoInvalido.Equals(item.SubItems(5).Text) OrElse My.Resources.DeclaracionSinItems.Equals(item.SubItems(5).Text) Then
                         'We need to check if the DDT is in dataPerfil list
                         item.SubItems(6).Text = dataPerfil.Find(Function(d) d.IDDT = item.SubItems(1).Text)?.RoboPeril
                     End If

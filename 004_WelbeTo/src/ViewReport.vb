@@ -26,7 +26,7 @@ Public Class ViewReport
             Me.Activate()
             Dim qry = String.Format(My.Resources.GrillaDDT, Me.pCDDTAGR, Me.pCDDTBUR)
             Dim lstUserDDTs = (New Database() With {
-                .ConectionString = ConnectionString.ConStr
+                .ConectionString = AppGlobals.ConectionString
             }).QueryDB(Of UserDDTs)(qry)
 
             CheckIfValid(lstUserDDTs)
@@ -64,7 +64,7 @@ Public Class ViewReport
             lvItem.SubItems.Add(CStr(itm.NITEM))
             lvItem.UseItemStyleForSubItems = False
 
-            If (DeclaracionEstadoValido.Equals(itm.CDDTSTUSGG) AndAlso DeclaracionEstadoValido.Equals(itm.CDDTSTUBUL) AndAlso itm.NITEMINVAL = 0) Then
+            If (My.Resources.DeclaracionEstadoValido.Equals(itm.CDDTSTUSGG) AndAlso My.Resources.DeclaracionEstadoValido.Equals(itm.CDDTSTUBUL) AndAlso itm.NITEMINVAL = 0) Then
                 lvDeclarationVal.Items.Add(lvItem)
             Else
 
@@ -76,7 +76,7 @@ Public Class ViewReport
                 lvItem.SubItems.Add(CStr(itm.NITEMVAL))
                 lvItem.SubItems.Add(CStr(itm.NITEMINVAL))
                 Dim lstArt = (New Database() With {
-                    .ConectionString = ConnectionString.ConStr
+                    .ConectionString = AppGlobals.ConectionString
                 }).QueryDB(Of ART)(String.Format(My.Resources.ArticleByDDT, itm.IDDT))
                 lvItem.SubItems.Add(String.Join(" ## ", lstArt.[Select](Function(ByVal [do]) [do].NARTEXT)))
                 lvDeclarationInVal.Items.Add(lvItem)
@@ -93,10 +93,10 @@ Public Class ViewReport
     ''' </summary>
     Private Sub SetStateDescription(ByRef itm As ListViewItem.ListViewSubItem)
         Select Case itm.Text
-            Case DeclaracionEstadoInvalido
+            Case My.Resources.DeclaracionEstadoInvalido
                 itm.ForeColor = Color.Red
                 itm.Text = My.Resources.FilledGR
-            Case DeclaracionEstadoValido
+            Case My.Resources.DeclaracionEstadoValido
                 itm.ForeColor = Color.Green
                 itm.Text = My.Resources.AsignedGR
             Case Else
@@ -113,7 +113,7 @@ Public Class ViewReport
     ''' </summary>
     Public Shared Sub CheckIfValid(ByVal lst As List(Of DraftReader.UserDDTs))
         Dim lPRM_DT = (New Database() With {
-            .ConectionString = ConnectionString.ConStr
+            .ConectionString = AppGlobals.ConectionString
         }).QueryDB(Of PRM)(My.Resources.PRMDateById)(0)
         Dim tmpDate = CDate(lPRM_DT.CPRMVAL)
 
@@ -121,12 +121,12 @@ Public Class ViewReport
             If (tmpDate = itm.DDDTOFICIA) Then
                 itm.CDDTSTUSGG = CStr(GetSt(itm.CDDTSTUSGG))
                 itm.CDDTSTUBUL = CStr(GetSt(itm.CDDTSTUBUL))
-                itm.ITEMS = CStr(If(itm.NITEM <> 0, If(itm.NITEMINVAL > 0, DeclaracionEstadoInvalido, GetSt(itm.ITEMS)), DeclaracionSinItems))
+                itm.ITEMS = CStr(If(itm.NITEM <> 0, If(itm.NITEMINVAL > 0, My.Resources.DeclaracionEstadoInvalido, GetSt(itm.ITEMS)), My.Resources.DeclaracionSinItems))
             Else
-                itm.CDDTSTUSGG = DeclaracionEstadoInvalido
-                itm.CDDTSTUBUL = DeclaracionEstadoInvalido
-                itm.ITEMS = If(itm.NITEM <> 0, DeclaracionEstadoInvalido, DeclaracionSinItems)
-                If itm.NITEMVAL > 0 AndAlso DeclaracionEstadoInvalido.Equals(itm.CDDTSTUSGG) Then
+                itm.CDDTSTUSGG = My.Resources.DeclaracionEstadoInvalido
+                itm.CDDTSTUBUL = My.Resources.DeclaracionEstadoInvalido
+                itm.ITEMS = If(itm.NITEM <> 0, My.Resources.DeclaracionEstadoInvalido, My.Resources.DeclaracionSinItems)
+                If itm.NITEMVAL > 0 AndAlso My.Resources.DeclaracionEstadoInvalido.Equals(itm.CDDTSTUSGG) Then
                     itm.NITEMVAL = 0
                     itm.NITEMINVAL = itm.NITEM
                 End If
@@ -136,9 +136,9 @@ Public Class ViewReport
 
     Private Shared Function GetSt(ByVal p1 As String) As Object
         If My.Resources.State_Correct.Equals(p1) Then
-            Return DeclaracionEstadoValido
+            Return My.Resources.DeclaracionEstadoValido
         Else
-            Return DeclaracionEstadoInvalido
+            Return My.Resources.DeclaracionEstadoInvalido
         End If
     End Function
 #End Region
@@ -162,7 +162,7 @@ Public Class ViewReport
             End If
             Cursor = Cursors.WaitCursor
             Dim db = New Database() With {
-                .ConectionString = ConnectionString.ConStr
+                .ConectionString = AppGlobals.ConectionString
             }
 
             For Each item In xlistview

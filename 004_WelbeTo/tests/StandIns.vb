@@ -20,7 +20,7 @@ Friend Module StandIns
     Friend ReadOnly Connection As String = If(Environment.GetEnvironmentVariable("SIM_CONNECTION"),
         "Data Source=127.0.0.1,1433;Initial Catalog=KitSQL;User ID=sa;Password=KitSQL.1;")
 
-    Private ReadOnly backend As New Lazy(Of String)(AddressOf StartBackend)
+    Private ReadOnly backend As New Lazy(Of String)(Function() StartBackend())
     Private port As Integer
 
     ''' <summary>
@@ -34,12 +34,8 @@ Friend Module StandIns
         AppGlobals.ConectionString = Connection
     End Sub
 
-    Private Function StartBackend() As String
-        Dim root = New DirectoryInfo(AppDomain.CurrentDomain.BaseDirectory)
-        Do Until root Is Nothing OrElse Directory.Exists(Path.Combine(root.FullName, "stubs", "Backend"))
-            root = root.Parent
-        Loop
-        Dim repo = If(root?.FullName, Directory.GetCurrentDirectory())
+    Private Function StartBackend(<Runtime.CompilerServices.CallerFilePath> Optional here As String = "") As String
+        Dim repo = Path.GetFullPath(Path.Combine(Path.GetDirectoryName(here), "..", ".."))
         Dim out = Environment.GetEnvironmentVariable("WB_OUT")
         Dim dll = If(String.IsNullOrEmpty(out), Path.Combine(repo, "stubs", "Backend", "bin"), Path.Combine(out, "Backend", "bin")) & "/Debug/net10.0/Backend.dll"
         Process.Start(New ProcessStartInfo("dotnet", $"build ""{repo}/stubs/Backend/Backend.csproj"" -v q -nologo") With {.UseShellExecute = False}).WaitForExit()
@@ -49,8 +45,9 @@ Friend Module StandIns
         port = CType(probe.LocalEndpoint, IPEndPoint).Port
         probe.Stop()
         Dim data = Path.Combine(Path.GetTempPath(), $"wb-backend-{port}.json")
-        Dim server = Process.Start(New ProcessStartInfo("dotnet", $"""{dll}"" --port {port} --data ""{data}""") With {.UseShellExecute = False, .RedirectStandardOutput = True})
-        AddHandler AppDomain.CurrentDomain.ProcessExit, Sub() server.Kill()
+        Dim server = Process.Start(New ProcessStartInfo("dotnet", $"""{dll}"" --port {port} --data ""{data}""") With {.UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True})
+        AddHandler AppDomain.CurrentDomain.DomainUnload, Sub() server.Kill()
+        AddHandler AppDomain.CurrentDomain.ProcessExit, Sub() If Not server.HasExited Then server.Kill()
         server.StandardOutput.ReadLine()
         Return data
     End Function

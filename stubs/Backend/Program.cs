@@ -61,6 +61,8 @@ static partial class Program
         BULRoutes();
         IMPORoutes();
         ReflexRoutes();
+        ResourcesRoutes();
+        SufijosRoutes();
     }
 
     static void Keep(string route, Func<JsonNode, Store, JsonNode> answer = null) =>

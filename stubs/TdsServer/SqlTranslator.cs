@@ -16,12 +16,15 @@ namespace TdsServer
         static readonly Regex Dbo = new Regex(@"(?:\[dbo\]|\bdbo)\.", Opt);
         static readonly Regex DoubleDot = new Regex(@"([\w\]])\.\.", Opt);
         static readonly Regex TranCount = new Regex(@"@@TRANCOUNT\b", Opt);
+        // SQL Server names the SIM tables' NUMERIC columns "numeric"; MariaDB knows NUMERIC only as DECIMAL.
+        static readonly Regex ColumnsDataType = new Regex(@"\bDATA_TYPE\b(?=.*\bFROM\s+INFORMATION_SCHEMA\.COLUMNS\b)", Opt);
 
         public static string Translate(string sql, int tranCount)
         {
             sql = StuffForXml.Replace(sql, "(SELECT GROUP_CONCAT($2 ORDER BY $4 SEPARATOR '$1') FROM $3)");
             sql = GetDate.Replace(sql, "NOW()");
             sql = Convert103.Replace(sql, "STR_TO_DATE($1, '%d/%m/%Y')");
+            sql = ColumnsDataType.Replace(sql, "REPLACE(DATA_TYPE, 'decimal', 'numeric') AS DATA_TYPE");
             sql = Dbo.Replace(sql, "");
             sql = DoubleDot.Replace(sql, "$1.");
             return TranCount.Replace(sql, tranCount.ToString());

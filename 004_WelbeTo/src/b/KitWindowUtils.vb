@@ -11,11 +11,16 @@ Namespace Global.b
 ''' </summary>
 Module KitWindowUtils
 
-    Public KitWindowManager As ValidationManager
+    Public ReadOnly Property KitWindowManager As Global.KitWindowManager.ValidationManager
+        Get
+            Return KitOperations.ValidationManager
+        End Get
+    End Property
     Dim ShowProgress As ShowProgressValidation
     Dim thSolvelix As Threading.Thread
     Dim Thr_SelectProfile As Threading.Thread
     Dim SelProfile As SelectProfile
+    Private ReadOnly Logger As DraftReader.ILogger = Global.WelbeTo.Logging.LogUtils.Logger(GetType(KitWindowUtils))
 
     Public Enum Precondition
         SelectedDDT
@@ -88,11 +93,11 @@ Module KitWindowUtils
     ''' declaration, and the result is False.
     ''' </summary>
     Public Function NormalFlow(ddtt As String, Optional force As Boolean = False) As Boolean
-        Dim ddtDatabase = New Database With {.ConectionString = ConnectionString}
+        Dim ddtDatabase = New Database With {.ConectionString = AppGlobals.ConectionString}
         ' Single quotes are doubled because ddtt is formatted straight into the SQL text.
         Dim relevant = ddtDatabase.QueryDB(Of UserDDTs)(String.Format(My.SmartStrings.SelectDDTbyID, ddtt?.Replace("'", "''")))
         ViewReport.CheckIfValid(relevant)
-        If (relevant.Count > 0 AndAlso DeclaracionEstadoValido.Equals(relevant(0).ITEMS)) OrElse force Then
+        If (relevant.Count > 0 AndAlso My.Resources.DeclaracionEstadoValido.Equals(relevant(0).ITEMS)) OrElse force Then
             KitWindowManager.FinishTreatment()
             PreconditionsAreOK(Precondition.NonSelectedDDT)
             Return True
@@ -134,7 +139,7 @@ Module KitWindowUtils
     Sub SelectProfileAutomaticInThread(show As Boolean)
         Try
             ' The profile dialog is shown or hidden only while no Solvelix process is running.
-            Dim process = Diagnostics.Process.GetProcessesByName(SolvelixAppName)
+            Dim process = Diagnostics.Process.GetProcessesByName(My.Resources.SolvelixAppName)
             If process.Length = 0 Then
                 If (show) Then
                     ShowSelectProfile()
@@ -150,7 +155,7 @@ Module KitWindowUtils
         Dim TPE_SelectProfile = Threading.ThreadState.Stopped
         ' Runs only when ThrProcess is absent or stopped. The Thr_SelectProfile check keeps a
         ' single dialog open at a time.
-        If TPE_SelectProfile.Equals(ThrProcess?.ThreadState) OrElse ThrProcess Is Nothing Then
+        If TPE_SelectProfile.Equals(AppGlobals.threadWorkerValidationDDT?.ThreadState) OrElse AppGlobals.threadWorkerValidationDDT Is Nothing Then
             If Thr_SelectProfile Is Nothing Then
                 Thr_SelectProfile = New Threading.Thread(Sub()
                                                              Try
@@ -160,12 +165,12 @@ Module KitWindowUtils
                                                                  If Not String.IsNullOrEmpty(profile) Then
                                                                      Dim p = KitWindowManager.GetProfile(profile)
                                                                      Dim selectedDDT = KitWindowManager.GetSelectedDDT()
-                                                                     ShowWaitForm(True, animated)
+                                                                     AppGlobals.SaveSettings(True, FilesApp.animated)
                                                                      ' Validates the selected declaration's articles with
                                                                      ' the chosen profile's name and responses.
                                                                      KitWindowManager.OnlyValidateArticles(
                                                                          New DraftExtras With {.DraftID = selectedDDT, .ProfileName = p.ProfileName, .TemplateInteractions = p.Responses})
-                                                                     ShowWaitForm(False, Nothing)
+                                                                     AppGlobals.SaveSettings(False, Nothing)
                                                                  End If
                                                                  ' Cleared on both paths, so a later call can start a
                                                                  ' new dialog.
@@ -173,7 +178,7 @@ Module KitWindowUtils
                                                              Catch ex As Exception
                                                                  ' Errors end here silently, after the wait form is
                                                                  ' hidden.
-                                                                 ShowWaitForm(False, Nothing)
+                                                                 AppGlobals.SaveSettings(False, Nothing)
                                                                  Thr_SelectProfile = Nothing
                                                              End Try
                                                          End Sub)

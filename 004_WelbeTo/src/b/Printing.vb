@@ -115,10 +115,10 @@ Module Printing
                 IO.File.Delete(file)
             Next
 
-            If PrintDraft(IO.Path.GetTempPath, declaration.Iddt, declaration.DesdePages, declaration.HastaPages, declaration.CoverPages, [Partial]) Then
+            If KitWindowManager.PrintDraft(IO.Path.GetTempPath, declaration.Iddt, declaration.DesdePages, declaration.HastaPages, declaration.CoverPages, [Partial]) Then
                 ' PrintDraft leaves its output in Responses.PDF. An empty array means that partial
                 ' is neither saved nor printed.
-                Dim pdf As Byte() = Responses.PDF
+                Dim pdf As Byte() = KitWindowManager.Responses.PDF
                 ' Example: with PDFName "X" and partial 3, the file is X3.pdf.
                 Dim pdfFilename As String = IO.Path.Combine(pathFolderDeclaration, String.Format("{0}{1}.pdf", PDFName, [Partial]))
 

@@ -2025,5 +2025,89 @@ Namespace My.Resources
                 Return ResourceManager.GetString("strTransferenciaExitosa", resourceCulture)
             End Get
         End Property
+        Friend ReadOnly Property GrillaDDT() As String
+            Get
+                Return ResourceManager.GetString("GrillaDDT", resourceCulture)
+            End Get
+        End Property
+        
+        Friend ReadOnly Property PRMDateById() As String
+            Get
+                Return ResourceManager.GetString("PRMDateById", resourceCulture)
+            End Get
+        End Property
+        
+        Friend ReadOnly Property State_Correct() As String
+            Get
+                Return ResourceManager.GetString("State_Correct", resourceCulture)
+            End Get
+        End Property
+        
+        Friend ReadOnly Property ArticleByDDT() As String
+            Get
+                Return ResourceManager.GetString("ArticleByDDT", resourceCulture)
+            End Get
+        End Property
+        
+        Friend ReadOnly Property FilledGR() As String
+            Get
+                Return ResourceManager.GetString("FilledGR", resourceCulture)
+            End Get
+        End Property
+        
+        Friend ReadOnly Property AsignedGR() As String
+            Get
+                Return ResourceManager.GetString("AsignedGR", resourceCulture)
+            End Get
+        End Property
+        
+        Friend ReadOnly Property LoadedDMD() As String
+            Get
+                Return ResourceManager.GetString("LoadedDMD", resourceCulture)
+            End Get
+        End Property
+        
+        Friend ReadOnly Property NoneItemSelected() As String
+            Get
+                Return ResourceManager.GetString("NoneItemSelected", resourceCulture)
+            End Get
+        End Property
+        
+        Friend ReadOnly Property DeleteMsg() As String
+            Get
+                Return ResourceManager.GetString("DeleteMsg", resourceCulture)
+            End Get
+        End Property
+        
+        Friend ReadOnly Property SP_DeleteDR() As String
+            Get
+                Return ResourceManager.GetString("SP_DeleteDR", resourceCulture)
+            End Get
+        End Property
+        
+        Friend ReadOnly Property pIDDT() As String
+            Get
+                Return ResourceManager.GetString("pIDDT", resourceCulture)
+            End Get
+        End Property
+        
+        Friend ReadOnly Property SuccessMsg() As String
+            Get
+                Return ResourceManager.GetString("SuccessMsg", resourceCulture)
+            End Get
+        End Property
+        
+        Friend ReadOnly Property ReportGrids_Invalid() As String
+            Get
+                Return ResourceManager.GetString("ReportGrids_Invalid", resourceCulture)
+            End Get
+        End Property
+        
+        Friend ReadOnly Property ReportGrids_Valid() As String
+            Get
+                Return ResourceManager.GetString("ReportGrids_Valid", resourceCulture)
+            End Get
+        End Property
+        
     End Module
 End Namespace

@@ -1,0 +1,42 @@
+''' <summary>
+''' Captions, control names and messages of the backup restore screen (RecoverBackup).
+''' </summary>
+Public Class InteliLang
+    Public Const EmptyString As String = ""
+    Public Const FontName As String = "Microsoft Sans Serif"
+    Public Const FormFauxEditIcon As String = "$this.Icon"
+    Public Const RecoverBackup As String = "RecoverBackup"
+    Public Const Recuperar_desde_Backup As String = "Recuperar desde backup"
+    Public Const lvDec As String = "lvDec"
+    Public Const lvDecAProc As String = "lvDecAProc"
+    Public Const txtIdentificador As String = "txtIdentificador"
+    Public Const txtIdent As String = "txtIdent"
+    Public Const txtDesp As String = "txtDesp"
+    Public Const cboAduana As String = "cboAduana"
+    Public Const btnInsertar As String = "btnInsertar"
+    Public Const btnRestore As String = "btnRestore"
+    Public Const lblIdentificadors As String = "lblIdentificador"
+    Public Const lblIdent As String = "lblIdent"
+    Public Const lblAdu As String = "lblAdu"
+    Public Const lblDesp As String = "lblDesp"
+    Public Const Dec As String = "Documento"
+    Public Const cFICHERO As String = "Fichero"
+    Public Const Aduana As String = "Aduana"
+    Public Const AduanaS As String = "Aduana:"
+    Public Const DespS As String = "Despachante"
+    Public Const lblDespS As String = "Despachante:"
+    Public Const Pais As String = "País"
+    Public Const Urna As String = "Número"
+    Public Const Tipo As String = "Tipo"
+    Public Const FApb As String = "Identificador"
+    Public Const Ddoc As String = "Documento:"
+    Public Const cIDENTIFICADOR As String = "Identificador:"
+    Public Const _Restaurar As String = "Agregar"
+    Public Const Restaurar As String = "Restaurar"
+    ''' <summary>A broker's CUIT: eleven digits.</summary>
+    Public Const RexDesp As String = "^\d{11}$"
+    Public Const DespNotValid As String = "El CUIT del despachante no es válido."
+    Public Const MsgErrorDupSinFich As String = "No hay documentos para restaurar."
+    Public Const MsgWarningDuplicaNotRec As String = "Los documentos elegidos se restaurarán con números nuevos. ¿Desea continuar?"
+    Public Const MsgDupOkDoc As String = "Documentos restaurados:" & vbNewLine
+End Class
