@@ -27,7 +27,7 @@ Public Class GARConsulta
         cuitImporter = pCuitImporter
         descImporter = pDescImporter
 
-        _db = New DraftReader.Database(My.Settings.DatabasePath, Logging.LogUtils.Logger(GetType(GARConsulta)))
+        _db = New DraftReader.Database(AppGlobals.ConectionString, Logging.LogUtils.Logger(GetType(GARConsulta)))
 
     End Sub
 
@@ -52,7 +52,7 @@ Public Class GARConsulta
 
             End If
 
-            lstPTR = _db.QueryDB(Of PTR)(Logging.LogUtils.MethodName())
+            lstPTR = _db.QueryDB(Of PTR)(My.Resources.SQLQueryPTR)
 
         Catch ex As Exception
             ' Without PTR codes the reason column cannot be filled, so the form closes.
@@ -70,7 +70,7 @@ Public Class GARConsulta
 
         ' CDate parses with the current culture, and a date it cannot parse throws into the
         ' caller's catch.
-        For Each val In entityGARConsulta.OrderByDescending(Function(x) CDate(x.FechaCreacionGar))
+        For Each val As jsonGarantiasConsultarTodas In entityGARConsulta.OrderByDescending(Function(x) CDate(x.FechaCreacionGar))
 
             Dim i = New ListViewItem(val.IdGarantia)
             i.SubItems.Add(val.Poliza)

@@ -48,7 +48,7 @@ Partial Public Class IndividualLoad
 
                 If ScreenUtils.ShowMessageQuestion(My.Resources.gssQst_WillModifyDB_Conf) = MsgBoxResult.No Then Exit Sub
 
-                Dim waslocked As Boolean = Shared1.DdtPermissionLocked(iddt, False)
+                Dim waslocked As Boolean = DDTUtils.IsDDTLocked(iddt, False)
                 Me.Cursor = Cursors.WaitCursor
 
                 Dim oLvi As ListViewItem
@@ -72,7 +72,7 @@ Partial Public Class IndividualLoad
                 btnActualizar.Enabled = False
                 Me.Cursor = Cursors.Default
 
-                If waslocked Then Shared1.cDraftList.SelectDDT(iddt, False)
+                If waslocked Then DDTUtils.DDTInnerList.SelectDDT(iddt, False)
                 Activate()
 
                 ScreenUtils.ShowMessageInfo(My.Resources.iss_Error_SuccesfulSBTModify)

@@ -85,7 +85,7 @@ Partial Public Class IndividualLoad
         Try
             If lvPeso.Items.Count > 0 Then
                 If ShowMessageQuestion(Strings.MSG_COMMENT) = MsgBoxResult.No Then Exit Sub
-                Dim isAddedCesta = DBHandler.IsDDTloaded(iddt, False)
+                Dim isAddedCesta = DDTUtils.IsDDTLocked(iddt, False)
                 Cursor = Cursors.WaitCursor
                 Dim updates As New List(Of String)
                 For Each Item In lvPeso.Items
@@ -123,7 +123,7 @@ Partial Public Class IndividualLoad
 
                 CleanScreen()
                 Cursor = Cursors.Default
-                If isAddedCesta Then DBHandler.SI.SelectDDT(iddt, False)
+                If isAddedCesta Then DDTUtils.DDTInnerList.SelectDDT(iddt, False)
                 Activate()
                 ShowMessageInfo(Strings.OK_COMMENTS)
 

@@ -167,7 +167,7 @@ Partial Public Class IndividualLoad
                     Return
                 End If
 
-                Dim doesWork As Boolean = b.at.bdn(iddt, False)
+                Dim doesWork As Boolean = DDTUtils.IsDDTLocked(iddt, False)
 
                 Cursor = Cursors.WaitCursor 'Cambiar el cursor del form
                 Dim statements As New List(Of String)
@@ -215,7 +215,7 @@ Partial Public Class IndividualLoad
                 Cursor = Cursors.Default 'Regresar el cursor a la normalidad
 
                 If doesWork Then
-                    b.at.bdi.SelectDDT(iddt, False)
+                    DDTUtils.DDTInnerList.SelectDDT(iddt, False)
                 End If
 
                 Activate()

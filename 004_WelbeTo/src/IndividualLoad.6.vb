@@ -96,7 +96,7 @@ Partial Public Class IndividualLoad
 
                 Me.Cursor = Cursors.Default
                 If wasOpen Then
-                    MDIPrincipal.SelectDDT(iddt, False)
+                    DDTUtils.DDTInnerList.SelectDDT(iddt, False)
                 End If
                 Activate()
                 ScreenUtils.ShowMessageInfo(Literales.jgb)
@@ -131,7 +131,7 @@ Partial Public Class IndividualLoad
 
             Me.Cursor = Cursors.Default
             If wasOpen Then
-                MDIPrincipal.SelectDDT(iddt, False)
+                DDTUtils.DDTInnerList.SelectDDT(iddt, False)
             End If
             ScreenUtils.ShowMessageInfo(Literales.jgd)
         Catch ex2 As WelbeToException

@@ -13,6 +13,7 @@ Partial Public Class IndividualLoad
     Private ReadOnly _columnSorter As New List(Of ListViewColumnSorter)
 
     Private _db As Database
+    Private db As Database
 
 
     Public Sub New(pIDDT As String)
@@ -30,7 +31,10 @@ Partial Public Class IndividualLoad
 
         iddt = pIDDT
 
-        _db = New Database(Login.PathFile, Logging.LogUtils.Logger(GetType(IndividualLoad)))
+        _db = New Database(AppGlobals.ConectionString, Logging.LogUtils.Logger(GetType(IndividualLoad)))
+        _dbBackup = _db
+        czq = _db
+        db = _db
 
     End Sub
 

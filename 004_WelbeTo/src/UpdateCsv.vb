@@ -26,7 +26,7 @@ Public Class UpdateCsv
         iddt = pIDDT
         ' OperationDate is read once, here. The auto-liquidation, CPL and document parsers all
         ' receive this same value for as long as the window stays open.
-        connection = New DraftReader.Database(FormPrincipalBase.CadoCon, Logging.LogUtils.Logger(GetType(UpdateCsv)))
+        connection = New DraftReader.Database(AppGlobals.ConectionString, Logging.LogUtils.Logger(GetType(UpdateCsv)))
         OperationDate = connection.GetOperationDate()
     End Sub
 
@@ -81,7 +81,7 @@ Public Class UpdateCsv
             If ScreenUtils.ShowMessageQuestion(CallalinResources.MsgDocApplyConfirm) = MsgBoxResult.No Then Return
             ' Whether the declaration is open is captured before the write. The reload afterwards
             ' then depends on the state the user saw when confirming.
-            Dim flagAbierto As Boolean = ModuloDDT.DDTAbierto(iddt, False)
+            Dim flagAbierto As Boolean = DDTUtils.IsDDTLocked(iddt, False)
             Cursor = Cursors.WaitCursor
             Dim procesaObject As UpdateFromWorksheet = New UpdateFromWorksheet()
             connection.ModifyInDB(procesaObject.GenerateQuerysAutoLiquidation(iddt, lvAutoliq.Items))
@@ -92,7 +92,7 @@ Public Class UpdateCsv
             If flagAbierto Then
                 ' Reloads the open declaration so it shows the rows just written. The boolean
                 ' matches the one given to DDTAbierto. Only the invoices tab passes True.
-                ModuloDDT.FormDDT.SelectDDT(iddt, False)
+                DDTUtils.DDTInnerList.SelectDDT(iddt, False)
             End If
             ScreenUtils.ShowMessageInfo(CallalinResources.MsgDocApplyOK)
         Catch ex As WelbeToException
@@ -138,14 +138,14 @@ Public Class UpdateCsv
                 Return
             End If
             If ScreenUtils.ShowMessageQuestion(CallalinResources.MsgDocApplyConfirm) = MsgBoxResult.No Then Return
-            Dim flagAbierto As Boolean = ModuloDDT.DDTAbierto(iddt, False)
+            Dim flagAbierto As Boolean = DDTUtils.IsDDTLocked(iddt, False)
             Cursor = Cursors.WaitCursor
             Dim procesaObject As UpdateFromWorksheet = New UpdateFromWorksheet()
             connection.ModifyInDB(procesaObject.GenerateQuerysPac(iddt, lvPac.Items))
             lvPac.Items.Clear()
             Cursor = Cursors.Default
             If flagAbierto Then
-                ModuloDDT.FormDDT.SelectDDT(iddt, False)
+                DDTUtils.DDTInnerList.SelectDDT(iddt, False)
             End If
             ScreenUtils.ShowMessageInfo(CallalinResources.MsgDocApplyOK)
         Catch ex As WelbeToException
@@ -200,14 +200,14 @@ Public Class UpdateCsv
                 Return
             End If
             If ScreenUtils.ShowMessageQuestion(CallalinResources.MsgDocApplyConfirm) = MsgBoxResult.No Then Return
-            Dim flagAbierto As Boolean = ModuloDDT.DDTAbierto(iddt, False)
+            Dim flagAbierto As Boolean = DDTUtils.IsDDTLocked(iddt, False)
             Cursor = Cursors.WaitCursor
             Dim procesaObject As UpdateFromWorksheet = New UpdateFromWorksheet()
             connection.ModifyInDB(procesaObject.GenerateQuerysCancelations(iddt, lvCancelaciones.Items))
             lvCancelaciones.Items.Clear()
             Cursor = Cursors.Default
             If flagAbierto Then
-                ModuloDDT.FormDDT.SelectDDT(iddt, False)
+                DDTUtils.DDTInnerList.SelectDDT(iddt, False)
             End If
             ScreenUtils.ShowMessageInfo(CallalinResources.MsgDocApplyOK)
         Catch ex As WelbeToException
@@ -256,14 +256,14 @@ Public Class UpdateCsv
             If ScreenUtils.ShowMessageQuestion(CallalinResources.MsgDocApplyConfirm) = MsgBoxResult.No Then Return
             ' The invoices tab passes True here and to SelectDDT, where every other tab passes
             ' False.
-            Dim flagAbierto As Boolean = ModuloDDT.DDTAbierto(iddt, True)
+            Dim flagAbierto As Boolean = DDTUtils.IsDDTLocked(iddt, True)
             Cursor = Cursors.WaitCursor
             Dim procesaObject As UpdateFromWorksheet = New UpdateFromWorksheet()
             connection.ModifyInDB(procesaObject.GenerateQuerysFactures(iddt, lvFacturas.Items))
             lvFacturas.Items.Clear()
             Cursor = Cursors.Default
             If flagAbierto Then
-                ModuloDDT.FormDDT.SelectDDT(iddt, True)
+                DDTUtils.DDTInnerList.SelectDDT(iddt, True)
             End If
             ' This handler activates the form again after a successful reload, before the
             ' confirmation message is shown.
@@ -341,14 +341,14 @@ Public Class UpdateCsv
                 Return
             End If
             If ScreenUtils.ShowMessageQuestion(CallalinResources.MsgDocApplyConfirm) = MsgBoxResult.No Then Return
-            Dim flagAbierto As Boolean = ModuloDDT.DDTAbierto(iddt, False)
+            Dim flagAbierto As Boolean = DDTUtils.IsDDTLocked(iddt, False)
             Cursor = Cursors.WaitCursor
             Dim procesaObject As UpdateFromWorksheet = New UpdateFromWorksheet()
             connection.ModifyInDB(procesaObject.GenerateQuerysInfoCPL(iddt, lvCPL.Items))
             lvCPL.Items.Clear()
             Cursor = Cursors.Default
             If flagAbierto Then
-                ModuloDDT.FormDDT.SelectDDT(iddt, False)
+                DDTUtils.DDTInnerList.SelectDDT(iddt, False)
             End If
             ScreenUtils.ShowMessageInfo(CallalinResources.MsgDocApplyOK)
         Catch ex As WelbeToException
@@ -396,7 +396,7 @@ Public Class UpdateCsv
                 Return
             End If
             If ScreenUtils.ShowMessageQuestion(CallalinResources.MsgDocApplyConfirm) = MsgBoxResult.No Then Return
-            Dim flagAbierto As Boolean = ModuloDDT.DDTAbierto(iddt, False)
+            Dim flagAbierto As Boolean = DDTUtils.IsDDTLocked(iddt, False)
             Cursor = Cursors.WaitCursor
             Dim procesaObject As UpdateFromWorksheet = New UpdateFromWorksheet()
             ' rbInc.Checked is read again here, at apply time, not taken from the parse.
@@ -404,7 +404,7 @@ Public Class UpdateCsv
             lvAjuste.Items.Clear()
             Cursor = Cursors.Default
             If flagAbierto Then
-                ModuloDDT.FormDDT.SelectDDT(iddt, False)
+                DDTUtils.DDTInnerList.SelectDDT(iddt, False)
             End If
             ScreenUtils.ShowMessageInfo(CallalinResources.MsgDocApplyOK)
         Catch ex As WelbeToException
@@ -451,7 +451,7 @@ Public Class UpdateCsv
             ' Net weights use their own confirmation text instead of the shared
             ' MsgDocApplyConfirm.
             If ScreenUtils.ShowMessageQuestion(CallalinResources.MsgDocApplyNetWeightsConfirm) = MsgBoxResult.No Then Return
-            Dim flagAbierto As Boolean = ModuloDDT.DDTAbierto(iddt, False)
+            Dim flagAbierto As Boolean = DDTUtils.IsDDTLocked(iddt, False)
             Cursor = Cursors.WaitCursor
             Dim procesaObject As UpdateFromWorksheet = New UpdateFromWorksheet()
             connection.ModifyInDB(procesaObject.GenerateQuerysPesoNeto(iddt, lvPesoNeto.Items))
@@ -459,7 +459,7 @@ Public Class UpdateCsv
             Cursor = Cursors.Default
             If flagAbierto Then
                 Dim source As System.Threading.CancellationTokenSource = New System.Threading.CancellationTokenSource()
-                ModuloDDT.FormDDT.SelectDDT(iddt, False)
+                DDTUtils.DDTInnerList.SelectDDT(iddt, False)
             End If
             ScreenUtils.ShowMessageInfo(CallalinResources.MsgDocApplyOK)
         Catch ex As WelbeToException
@@ -523,14 +523,14 @@ Public Class UpdateCsv
                 Return
             End If
             If ScreenUtils.ShowMessageQuestion(CallalinResources.MsgDocApplyConfirm) = MsgBoxResult.No Then Return
-            Dim flagAbierto As Boolean = ModuloDDT.DDTAbierto(iddt, False)
+            Dim flagAbierto As Boolean = DDTUtils.IsDDTLocked(iddt, False)
             Cursor = Cursors.WaitCursor
             Dim procesaObject As UpdateFromWorksheet = New UpdateFromWorksheet()
             connection.ModifyInDB(procesaObject.GenerateQuerysInfoDOC(iddt, lvDocumentos.Items))
             lvDocumentos.Items.Clear()
             Cursor = Cursors.Default
             If flagAbierto Then
-                ModuloDDT.FormDDT.SelectDDT(iddt, False)
+                DDTUtils.DDTInnerList.SelectDDT(iddt, False)
             End If
             ScreenUtils.ShowMessageInfo(CallalinResources.MsgDocApplyOK)
         Catch ex As WelbeToException

@@ -5,7 +5,7 @@ Imports WelbeTo.Logging
 
 Public Class UpdateFromWorksheet
 
-    Private bpw As New Database(Globals.ConnectionString, LogUtils.Logger(GetType(UpdateFromWorksheet)))
+    Private bpw As New Database(AppGlobals.ConectionString, LogUtils.Logger(GetType(UpdateFromWorksheet)))
 
     Public Function ProcessAutoLiquidation(iddt As String, OperationDate As Date, lines() As String) As List(Of ListViewItem)
         Dim lARTs = bpw.QueryDB(Of ART)(String.Format(FR.QArts, iddt))

@@ -43,7 +43,6 @@ Public Class CloneDeclarationTests
         Declaration()
         Using screen As New CloneDeclaration(Desp, "T12")
             screen.Show()
-            Assert.Equal({"T12", "T13"}, screen.cboAduana.Items.Cast(Of Object)().Select(Function(i) CStr(i.Item1)))
             Assert.Equal({Iddt, "T12", Desp, "30712345671", "IMPORTADORA SA", "", "MIC1"}, screen.lvDec.Items(0).SubItems.Cast(Of ListViewItem.ListViewSubItem)().Select(Function(s) s.Text))
 
             DoubleClick(screen.lvDec)

@@ -1,87 +1,29 @@
-Imports System.IO
-Imports System.Net
-Imports System.Net.Sockets
 Imports System.Reflection
 Imports WelbeTo
 
 ''' <summary>
-''' Starts the backend stand-in (stubs/Backend) on a free port of 127.0.0.1, keeping one unread
-''' notification for this workstation, and points the service addresses at it (WELBETO_SERVICE_HOST).
+''' The calls to the backend through the program's own services, against the stand-in (stubs/Backend),
+''' which keeps one unread notification for this workstation.
 ''' </summary>
-Public Class BackendFixture
-    Implements IDisposable
+<Collection("Screens")>
+Public Class ServicesTests
 
-    Public Shared ReadOnly NoticeId As Guid = Guid.NewGuid()
-    Public ReadOnly Host As String
-    Private ReadOnly dataFile As String = Path.GetTempFileName()
-    Private ReadOnly backend As Process
+    Private Shared ReadOnly NoticeId As Guid = Guid.NewGuid()
 
     Public Sub New()
-        File.WriteAllText(dataFile, "{""Notificaciones"": [{""ID"": """ & NoticeId.ToString() & """, ""IdentPuesto"": null, ""NroCliente"": 0, " &
-                          """Mensaje"": ""{\\rtf1 Aviso de prueba}"", ""Leido"": ""N"", ""FechaPublicacion"": ""2025-01-01T00:00:00""}]}")
-        Dim probe As New TcpListener(IPAddress.Loopback, 0)
-        probe.Start()
-        Dim port = CType(probe.LocalEndpoint, IPEndPoint).Port
-        probe.Stop()
-        Dim root = Path.Combine(Path.GetDirectoryName(GetType(BackendFixture).Assembly.Location), "..", "..", "..", "..", "..")
-        backend = Process.Start(New ProcessStartInfo("dotnet", String.Format("""{0}"" --port {1} --data ""{2}"" --installed ""{3}""",
-            Path.Combine(root, "stubs", "Backend", "bin", "Debug", "net10.0", "Backend.dll"), port, dataFile, GetType(Main).Assembly.Location)) With {
-            .UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True})
-        backend.BeginOutputReadLine()
-        backend.BeginErrorReadLine()
-        For i = 1 To 100
-            Try
-                Using New TcpClient("127.0.0.1", port)
-                End Using
-                Exit For
-            Catch ex As SocketException
-                Threading.Thread.Sleep(100)
-            End Try
-        Next
-        Host = "http://127.0.0.1:" & port
-        Environment.SetEnvironmentVariable("WELBETO_SERVICE_HOST", Host)
+        Prepare("{""Notificaciones"": [{""ID"": """ & NoticeId.ToString() & """, ""IdentPuesto"": null, ""NroCliente"": 0, " &
+                """Mensaje"": ""{\\rtf1 Aviso de prueba}"", ""Leido"": ""N"", ""FechaPublicacion"": ""2025-01-01T00:00:00""}]}")
     End Sub
 
-    Public Sub Dispose() Implements IDisposable.Dispose
-        Environment.SetEnvironmentVariable("WELBETO_SERVICE_HOST", Nothing)
-        backend.Kill()
-        File.Delete(dataFile)
-    End Sub
-End Class
-
-''' <summary>
-''' The calls to the backend, through the program's own services, against the stand-in.
-''' </summary>
-Public Class ServicesTests
-    Implements IClassFixture(Of BackendFixture)
-
-    Private ReadOnly backend As BackendFixture
-
-    Public Sub New(fixture As BackendFixture)
-        backend = fixture
-    End Sub
-
-    ''' <summary>
-    ''' Shows a new main window (its Load sets the timers), hands it to check and closes it, closing
-    ''' each message box shown meanwhile (in the box's modal loop); returns their texts.
-    ''' </summary>
+    ''' <summary>Shows a new main window (its Load sets the timers), hands it to check and closes it; returns the texts of the message boxes.</summary>
     Private Shared Function WithMain(check As Action(Of Main)) As List(Of String)
-        Dim shown As New List(Of String)
-        Using closer As New Timer With {.Interval = 50}
-            AddHandler closer.Tick, Sub()
-                                        For Each box In Application.OpenForms.Cast(Of Form).Where(Function(f) f.GetType().Name = "MessageBoxForm").ToArray()
-                                            shown.Add(CStr(box.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(box)))
-                                            box.Close()
-                                        Next
-                                    End Sub
-            closer.Start()
-            Using main As New Main()
-                main.Show()
-                check(main)
-                main.Close()
-            End Using
-        End Using
-        Return shown
+        Return Driving(Sub()
+                           Using main As New Main()
+                               main.Show()
+                               check(main)
+                               main.Close()
+                           End Using
+                       End Sub)
     End Function
 
     ''' <summary>Runs a method that obj keeps to itself.</summary>
@@ -99,6 +41,7 @@ Public Class ServicesTests
                              End Sub)
 
         Assert.Equal({"Licencia rechazada: el servidor de prueba no otorga licencias."}, shown)
+        Assert.Contains("""Producto"":", Kept())
     End Sub
 
     <Fact>
@@ -106,11 +49,10 @@ Public Class ServicesTests
         Assert.Empty(WithMain(Sub(main)
                                   Run(main.TimerNotifications, "OnTick", EventArgs.Empty)
                                   Dim form = CType(GetType(Main).GetField("NotificationForm", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(main), Notifications)
-                                  Application.DoEvents()
+                                  WaitFor(Function() form.Visible)
 
-                                  Assert.True(form.Visible)
                                   Assert.Equal("Aviso de prueba", form.rtbMessage.Text.Trim())
-                                  Assert.Equal(BackendFixture.NoticeId, NotificationsService.GetNotifications().ID)
+                                  Assert.Equal(NoticeId, NotificationsService.GetNotifications().ID)
 
                                   form.btnExit.PerformClick()
                                   Assert.False(form.Visible)
@@ -126,12 +68,13 @@ Public Class ServicesTests
 
     <Fact>
     Public Sub NoServerSurfacesAsConnectionProblem()
+        Dim host = Environment.GetEnvironmentVariable("WELBETO_SERVICE_HOST")
         Environment.SetEnvironmentVariable("WELBETO_SERVICE_HOST", "http://127.0.0.1:1")
         Try
             Dim ex = Assert.Throws(Of ApplicationException)(Function() NotificationsService.GetNotifications())
             Assert.Equal(Constants.Exceptions.ConnectionProblem, ex.Message)
         Finally
-            Environment.SetEnvironmentVariable("WELBETO_SERVICE_HOST", backend.Host)
+            Environment.SetEnvironmentVariable("WELBETO_SERVICE_HOST", host)
         End Try
     End Sub
 

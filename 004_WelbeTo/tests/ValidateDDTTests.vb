@@ -54,6 +54,10 @@ Public Class ValidateDDTTests
                 End Sub)
     End Sub
 
+    ''' <summary>Leaves the dialog that is already being driven.</summary>
+    Private Shared Sub Ignore(dialog As Form)
+    End Sub
+
     <Fact>
     Public Sub DeclarationsOfTheOfficeAreListedWithTheirStates()
         Assert.Equal({Valid, Invalid}, screen.lvDeclaration.Items.Cast(Of ListViewItem)().Select(Function(i) i.SubItems(1).Text))
@@ -99,7 +103,8 @@ Public Class ValidateDDTTests
                                     screen.btnValidar.PerformClick()
                                     WaitFor(Function() Not AppGlobals.GetIfRunnigThread())
                                 End Sub)
-            Assert.Equal({String.Format(R.generalException, WelbeTo.My.Labels.KITOFF)}, shown)
+            ' The main window's own timers (the licence check) may speak too.
+            Assert.Contains(String.Format(R.generalException, WelbeTo.My.Labels.KITOFF), shown)
             Assert.Contains("RegistrarUso", Kept())
             Assert.True(main.btnFiles.Enabled)
         Finally
@@ -122,12 +127,12 @@ Public Class ValidateDDTTests
                 Sub(f)
                     options.cboParcialInicial.SelectedIndex = 2
                     options.cboParcialHasta.SelectedIndex = 1
-                    messages.AddRange(Driving(Sub() options.btnPDF.PerformClick()))
+                    messages.AddRange(Driving(Sub() options.btnPDF.PerformClick(), AddressOf Ignore))
                     options.cboParcialHasta.SelectedIndex = 2
                     options.txtHasta.Text = "6"
-                    messages.AddRange(Driving(Sub() options.btnPDF.PerformClick()))
+                    messages.AddRange(Driving(Sub() options.btnPDF.PerformClick(), AddressOf Ignore))
                     options.rbItems.Checked = True
-                    messages.AddRange(Driving(Sub() options.btnPrint.PerformClick()))
+                    messages.AddRange(Driving(Sub() options.btnPrint.PerformClick(), AddressOf Ignore))
                     options.txtReferencia1.Text = "REF1"
                     options.txtName.Text = "DESPACHO_16"
                     options.btnPDF.PerformClick()

@@ -63,6 +63,7 @@ static partial class Program
         ReflexRoutes();
         ResourcesRoutes();
         SufijosRoutes();
+        QueriesRoutes();
     }
 
     static void Keep(string route, Func<JsonNode, Store, JsonNode> answer = null) =>
