@@ -9,6 +9,8 @@ Public Module Constantes
     Public Const COMPLETO As String = "COMPLETO"
     Public Const pDosPuntos As String = ":"
     Public Const FormatoFechaHoraMostrar As String = "dd/MM/yyyy HH:mm"
+    ''' <summary>Separator of the identifications sent in one request (RatifyAuthorship).</summary>
+    Public Const COMMA_STRING As String = ","
 
     ''' <summary>
     ''' Folder, ending in its separator, where the files the server generates are downloaded and

@@ -13,7 +13,11 @@ Partial Public Class Main
     ''' <summary>
     ''' Variable global que almacena la BD de WelbeTo
     ''' </summary>
-    Private cdb As DraftReader.Database
+    Private ReadOnly Property cdb As DraftReader.Database
+        Get
+            Return oDatabase
+        End Get
+    End Property
 
 #End Region
 
@@ -203,7 +207,7 @@ Partial Public Class Main
         End Try
     End Sub
 
-    Private Sub btnRatificaAutorizacion_Click(sender As Object, e As EventArgs)
+    Private Sub btnRatificaAutorizacion_Click(sender As Object, e As EventArgs) Handles btnRatifyAuthoship.Click
         Try
 
             If _GlobalsOptions.TypeCassettes = Nothing Then Throw New WelbeToException(WelbeTo.Resources.Language.InfoMsgMakeConfigBeforeUse)
@@ -278,7 +282,7 @@ Partial Public Class Main
         End Try
     End Sub
 
-    Private Sub btnConsultaMaria_Click(sender As Object, e As EventArgs)
+    Private Sub btnConsultaMaria_Click(sender As Object, e As EventArgs) Handles btnSubCuenta.Click
         Try
 
             If _GlobalsOptions.TypeCassettes = Nothing Then Throw New WelbeToException(WelbeTo.Resources.Language.InfoMsgMakeConfigBeforeUse)
@@ -322,7 +326,7 @@ Partial Public Class Main
         End Try
     End Sub
 
-    Private Sub btnLNAs_Click(sender As Object, e As EventArgs)
+    Private Sub btnLNAs_Click(sender As Object, e As EventArgs) Handles btnCruce.Click
         Try
 
             If CBool(WelbeTo.UI.Helpers.RequestInput(WelbeTo.UI.Helpers.InputType.CodArancelario)) Then
@@ -363,7 +367,7 @@ Partial Public Class Main
         End Try
     End Sub
 
-    Private Sub btn12I_Click(sender As Object, e As EventArgs)
+    Private Sub btn12I_Click(sender As Object, e As EventArgs) Handles btnConsultaSimi.Click
         Try
 
             If CBool(WelbeTo.UI.Helpers.RequestInput(WelbeTo.UI.Helpers.InputType.CodArancelario)) Then
@@ -404,7 +408,7 @@ Partial Public Class Main
         End Try
     End Sub
 
-    Private Sub btnAnalisisDestinoImport_Click(sender As Object, e As EventArgs)
+    Private Sub btnAnalisisDestinoImport_Click(sender As Object, e As EventArgs) Handles btnPresentarLNA.Click
         Try
 
             If CBool(WelbeTo.UI.Helpers.RequestInput(WelbeTo.UI.Helpers.InputType.CodArancelario)) Then
@@ -447,7 +451,7 @@ Partial Public Class Main
     End Sub
 
 
-    Private Sub btnConsultaSIG_Click(sender As Object, e As EventArgs)
+    Private Sub btnConsultaSIG_Click(sender As Object, e As EventArgs) Handles btnSIGEmbalaje.Click
         Try
 
             If CBool(WelbeTo.UI.Helpers.RequestInput(WelbeTo.UI.Helpers.InputType.CodArancelario)) Then
@@ -586,7 +590,7 @@ Partial Public Class Main
     ''' <summary>
     ''' While hidden to the tray, the taskbar entry and the tray icon are never shown together.
     ''' </summary>
-    Private Sub MinimizeToTray(sender As Object, e As EventArgs)
+    Private Sub MinimizeToTray(sender As Object, e As EventArgs) Handles btnMinimizeToTray.Click
 
         Me.Visible = False
         Me.ShowInTaskbar = False
@@ -597,7 +601,7 @@ Partial Public Class Main
     ''' <summary>
     ''' This restores the window and removes the tray icon, which is the reverse of MinimizeToTray.
     ''' </summary>
-    Private Sub NotifyIcon1_MouseClick(sender As Object, e As MouseEventArgs)
+    Private Sub NotifyIcon1_MouseClick(sender As Object, e As MouseEventArgs) Handles NotifyIcon1.MouseClick
 
         Me.Visible = True
         Me.NotifyIcon1.Visible = False
@@ -611,7 +615,7 @@ Partial Public Class Main
 
 #Region "MÉTODOS"
 
-    Private Sub btnArancel_Click(sender As Object, e As EventArgs)
+    Private Sub btnArancel_Click(sender As Object, e As EventArgs) Handles btnProfile.Click
         Try
             HideMenu(sender)
 

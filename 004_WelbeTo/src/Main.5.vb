@@ -9,7 +9,7 @@ Partial Public Class Main
     ''' <summary>
     ''' Leaves the open screen: closes it and returns the menu and title to the home state.
     ''' </summary>
-    Private Sub ExitForm(sender As Object, e As EventArgs)
+    Private Sub ExitForm(sender As Object, e As EventArgs) Handles imgLogo.Click
         If activeChildForm IsNot Nothing Then
             activeChildForm.Close()
             activeChildForm = Nothing
@@ -21,7 +21,7 @@ Partial Public Class Main
     ''' <summary>
     ''' Keeps the logo centred on the desktop panel and the active button's bar beside it.
     ''' </summary>
-    Private Sub RepositionControls()
+    Private Sub RepositionControls() Handles Me.Resize
         imgLogoPrincipal.Location = New Point(Math.Max(0, (PanelDesktop.ClientSize.Width - imgLogoPrincipal.Width) \ 2),
                                               Math.Max(0, (PanelDesktop.ClientSize.Height - imgLogoPrincipal.Height) \ 2))
 
@@ -44,6 +44,7 @@ Partial Public Class Main
     Private Sub HideMenu(sender As Object)
         ActivateButton(sender)
         EnableButtons(False)
+        _GlobalsOptions.SetFlagState(True, sender)
     End Sub
 
     ''' <summary>

@@ -491,10 +491,10 @@ Partial Public Class Main
         btnReportes.Enabled = enable
         btnOpciones.Enabled = enable
         btnDeposito.Enabled = enable
-        ' These buttons also require minimiceToTray. The Standalone-gated ones below also require
+        ' These buttons also require the licence's Reflex option. The Standalone-gated ones below also require
         ' GlobalSettings.WelbeToStandalone, so passing True alone does not enable them.
-        btnReflex.Enabled = enable And minimiceToTray
-        btnTransfer.Enabled = enable And minimiceToTray
+        btnReflex.Enabled = enable And IsReflex
+        btnTransfer.Enabled = enable And IsReflex
         btnMensajes.Enabled = enable
         btnGarantias.Enabled = enable
         btnBackup.Enabled = enable

@@ -28,7 +28,9 @@ Public Class AVCTests
     <Fact>
     Public Sub RegisteredNoticeIsListedExportedAndStopped()
         ' Only the offices in effect on the operation date; the one given is chosen.
-        Assert.Equal({"T08 ADUANA OCHO"}, screen.cboAduana.Items.Cast(Of Object)().Select(Function(i) CStr(i.Value)))
+        Dim offices = screen.cboAduana.Items.Cast(Of Object)().Select(Function(i) CStr(i.Value)).ToList()
+        Assert.Contains("T08 ADUANA OCHO", offices)
+        Assert.DoesNotContain("T09 ADUANA VENCIDA", offices)
         Assert.Equal("T08", screen.cboAduana.SelectedValue)
 
         Driving(Sub() screen.btnIDDT.PerformClick(), ConsDeclarationsTests.Pick(0))

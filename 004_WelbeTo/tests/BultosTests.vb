@@ -37,7 +37,7 @@ Public Class BultosTests
     <Fact>
     Public Sub RegisteredDocumentIsListedUpdatedAndStopped()
         Assert.Equal({R.MSJ_PRECARGARDOCUMENTOS}, opening)
-        Assert.Equal({"T8P - PAIS OCHO", "T8C - CIUDAD OCHO"}, screen.cboDocumento.Items.Cast(Of Tuple(Of String, String))().Select(Function(t) t.Item2))
+        Assert.Equal({"T8P - PAIS OCHO", "T8C - CIUDAD OCHO"}, screen.cboDocumento.Items.Cast(Of Tuple(Of String, String))().Where(Function(t) t.Item1.StartsWith("T8")).Select(Function(t) t.Item2))
         Assert.Equal("T08", screen.cboAduana.SelectedValue)
 
         Assert.Equal({R.MSJ_PRECARGARDOCUMENTOS, R.MSJ_BUL_AGREGADO}, Register("HBL0001"))

@@ -36,7 +36,7 @@ Public Class ConsDeclarationsTests
 
             ' Newest first; the other office's declaration is not listed.
             Assert.Equal({"24T08IC04000001A", "24T08IC04000002B"}, picker.lvDec.Items.Cast(Of ListViewItem)().Select(Function(i) i.Text))
-            Assert.Equal("1500,50", picker.lvDec.Items(0).SubItems(5).Text)
+            Assert.Equal("1.500,50", picker.lvDec.Items(0).SubItems(5).Text)
             Assert.Equal({"Elegida 24T08IC04000002B"}, texts)
             Assert.Equal("24T08IC04000002B", picker.Declaration.Single().Declaracion)
         End Using

@@ -12,7 +12,7 @@ Public Class GARConsultaTests
 
     Public Sub New()
         Prepare("{""Garantias"":[{""CUITDespachante"":""20111111112"",""Aduana"":""T08"",""CUITImportador"":""30700000001"",""IdGarantia"":""24T08GA01"",""DescImport"":""IMPORTADORA OCHO SA"",""FechaCreacionGar"":""01/03/2024"",""Poliza"":""P-1"",""ImporteGar"":""1500"",""TotalDisp"":""700"",""Motivo"":""T15"",""Estado"":""VIGENTE""}," &
-                """{""CUITDespachante"":""20111111112"",""Aduana"":""T08"",""CUITImportador"":""30700000001"",""IdGarantia"":""24T08GA02"",""FechaCreacionGar"":""02/04/2024"",""Motivo"":""XX"",""Estado"":""CANCELADA""}]}")
+                "{""CUITDespachante"":""20111111112"",""Aduana"":""T08"",""CUITImportador"":""30700000001"",""IdGarantia"":""24T08GA02"",""FechaCreacionGar"":""02/04/2024"",""Poliza"":""P-2"",""ImporteGar"":""1"",""TotalDisp"":""1"",""Motivo"":""XX"",""Estado"":""CANCELADA""}]}")
         Sim("DELETE FROM PTR WHERE CPTRNAT = 'T15'", "INSERT INTO PTR (CTPT, APTR, CPTRNAT, LPTRNAT) VALUES ('MOTGAR', 1, 'T15', 'GARANTIA DE TRANSITO')")
         screen = New GARConsulta(ConsDeclarationsTests.Desp, "T08", "", "")
         Driving(Sub() screen.Show())
@@ -33,7 +33,7 @@ Public Class GARConsultaTests
         Assert.Equal("IMPORTADORA OCHO SA", screen.txtImpoDesc.Text)
         Dim rows = screen.lvGAR.Items.Cast(Of ListViewItem)().Select(Function(i) String.Join("|", i.SubItems.Cast(Of ListViewItem.ListViewSubItem)().Select(Function(s) s.Text))).ToList()
         Assert.Equal(2, rows.Count)
-        Assert.StartsWith("24T08GA02||02/04/2024|", rows(0))
+        Assert.StartsWith("24T08GA02|P-2|02/04/2024|", rows(0))
         Assert.EndsWith("||CANCELADA", rows(0))
         Assert.StartsWith("24T08GA01|P-1|01/03/2024|", rows(1))
         Assert.EndsWith("|GARANTIA DE TRANSITO|VIGENTE", rows(1))

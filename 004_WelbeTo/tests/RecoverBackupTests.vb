@@ -23,9 +23,11 @@ Public Class RecoverBackupTests
         End Using
         File.Delete(document)
         Dim cwd = Directory.GetCurrentDirectory()
+        ' The program's main window, shown as at start, holds the GZip control.
+        Driving(Sub() WelbeTo.My.MyProject.Forms.Main.Show())
 
         Using screen As New RecoverBackup("backup.zip", folder)
-            screen.Show()
+            Assert.Empty(Driving(Sub() screen.Show()))
             Assert.Equal({"DEC1.xml", "T12", CloneDeclarationTests.Desp, "", "000000", "IC04", "MIC1"}, screen.lvDec.Items(0).SubItems.Cast(Of ListViewItem.ListViewSubItem)().Select(Function(s) s.Text))
             Assert.False(File.Exists(document))
 
@@ -47,6 +49,7 @@ Public Class RecoverBackupTests
             Assert.Equal(New Dictionary(Of String, String) From {{"DEC1.xml", "24T13IC04000041@"}}, WelbeTo_xmlTools.nlxml(folder, chosen))
         End Using
         Directory.SetCurrentDirectory(cwd)
+        WelbeTo.My.MyProject.Forms.Main.Close()
         Directory.Delete(folder, True)
 
         Assert.Equal("DDT1 ART2 SBT1 CPL1", CloneDeclarationTests.Rows("24T13IC04000041@"))

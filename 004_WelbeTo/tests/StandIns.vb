@@ -77,7 +77,8 @@ Friend Module StandIns
                                                texts.Add(CStr(box.GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)))
                                                f.DialogResult = answer
                                            Else
-                                               onDialog(f)
+                                               ' Out of the tick, so the boxes it opens are answered too.
+                                               f.BeginInvoke(onDialog, f)
                                            End If
                                        Next
                                    End Sub

@@ -54,10 +54,6 @@ Public Class ValidateDDTTests
                 End Sub)
     End Sub
 
-    ''' <summary>Leaves the dialog that is already being driven.</summary>
-    Private Shared Sub Ignore(dialog As Form)
-    End Sub
-
     <Fact>
     Public Sub DeclarationsOfTheOfficeAreListedWithTheirStates()
         Assert.Equal({Valid, Invalid}, screen.lvDeclaration.Items.Cast(Of ListViewItem)().Select(Function(i) i.SubItems(1).Text))
@@ -98,13 +94,13 @@ Public Class ValidateDDTTests
     Public Sub ValidationWithTheKitAbsentShowsItsMessageAndLeavesTheMenuUsable()
         ChooseProfile()
         Dim main = WelbeTo.My.MyProject.Forms.Main
+        main.TimerLicencia.Stop()
         Try
             Dim shown = Driving(Sub()
                                     screen.btnValidar.PerformClick()
                                     WaitFor(Function() Not AppGlobals.GetIfRunnigThread())
                                 End Sub)
-            ' The main window's own timers (the licence check) may speak too.
-            Assert.Contains(String.Format(R.generalException, WelbeTo.My.Labels.KITOFF), shown)
+            Assert.Equal({String.Format(R.generalException, WelbeTo.My.Labels.KITOFF)}, shown)
             Assert.Contains("RegistrarUso", Kept())
             Assert.True(main.btnFiles.Enabled)
         Finally
@@ -122,21 +118,20 @@ Public Class ValidateDDTTests
     <Fact>
     Public Sub PrintOptionsReturnWhatTheUserSetAndRefuseWrongRanges()
         Dim options As New PrintOptions()
-        Dim messages As New List(Of String)
-        Driving(Sub() options.ShowDialog(Invalid, "PROVISORIO", 1, 5, 2, "20111111112"),
-                Sub(f)
-                    options.cboParcialInicial.SelectedIndex = 2
-                    options.cboParcialHasta.SelectedIndex = 1
-                    messages.AddRange(Driving(Sub() options.btnPDF.PerformClick(), AddressOf Ignore))
-                    options.cboParcialHasta.SelectedIndex = 2
-                    options.txtHasta.Text = "6"
-                    messages.AddRange(Driving(Sub() options.btnPDF.PerformClick(), AddressOf Ignore))
-                    options.rbItems.Checked = True
-                    messages.AddRange(Driving(Sub() options.btnPrint.PerformClick(), AddressOf Ignore))
-                    options.txtReferencia1.Text = "REF1"
-                    options.txtName.Text = "DESPACHO_16"
-                    options.btnPDF.PerformClick()
-                End Sub)
+        Dim messages = Driving(Sub() options.ShowDialog(Invalid, "PROVISORIO", 1, 5, 2, "20111111112"),
+                               Sub(f)
+                                   options.cboParcialInicial.SelectedIndex = 2
+                                   options.cboParcialHasta.SelectedIndex = 1
+                                   options.btnPDF.PerformClick()
+                                   options.cboParcialHasta.SelectedIndex = 2
+                                   options.txtHasta.Text = "6"
+                                   options.btnPDF.PerformClick()
+                                   options.rbItems.Checked = True
+                                   options.btnPrint.PerformClick()
+                                   options.txtReferencia1.Text = "REF1"
+                                   options.txtName.Text = "DESPACHO_16"
+                                   options.btnPDF.PerformClick()
+                               End Sub)
         Assert.Equal({String.Format(LANG_WELBETO_ERROR_PARTIAL_INITIALXFINAL_EMPTY, 3, 2), String.Format(LANG_WELBETO_ERROR_PAGE_TO_INVALID_RANGE, 6, 5),
                       LANG_WELBETO_ERROR_NO_PRINTER_SELECTED}, messages)
         Assert.Equal(DialogResult.OK, options.DialogResult)

@@ -64,6 +64,7 @@ static partial class Program
         ResourcesRoutes();
         SufijosRoutes();
         QueriesRoutes();
+        RatificacionAutoriaRoutes();
     }
 
     static void Keep(string route, Func<JsonNode, Store, JsonNode> answer = null) =>

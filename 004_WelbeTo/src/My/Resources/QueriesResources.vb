@@ -7,6 +7,7 @@ Namespace My.Resources
     <HideModuleName>
     Friend Module QueriesResources
         Public Const MensajeDisplayGarConsultarSinInfo As String = "No se encontraron garantías para el importador."
+        Public Const MensajeSubCuentasSinInfo As String = "No se encontraron depósitos ni afectaciones."
     End Module
 
 End Namespace
