@@ -407,7 +407,7 @@ Public Class AVC
 
     Private Sub btnExport_Click(sender As Object, e As EventArgs) Handles btnExport.Click
 
-        ExportToCsv(lvAVC, Export_CSV, Nothing)
+        ControlExtensions.ExportToCsv(lvAVC, Export_CSV, Nothing)
 
     End Sub
 

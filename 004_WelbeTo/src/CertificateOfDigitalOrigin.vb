@@ -640,7 +640,7 @@ Public Class CertificateOfDigitalOrigin
             LoadComboFromAnotherCombo(cboImporter, GetImportadores())
             ' This is read after the combo is loaded; btnSelectFiles_Click uses it to preselect
             ' and lock the importer.
-            certImportador = ConfigManager.GetValue(ConfigManager.ConfigScope.Local, cfImporterID, Nothing)
+            certImportador = RegistryConfig.GetValue(RegistryConfig.RegistrySection.General, cfImporterID, Nothing)
         Catch ex As Exception
             ScreenUtils.ShowMessageError(ex.Message)
             ' The form does not open when the importers or the setting cannot be loaded.

@@ -13,6 +13,12 @@ End Class
 Public Class ComboItem(Of TKey, TLabel)
     Public Property Key As TKey
     Public Property Label As TLabel
+    ''' <summary>The Key, as a list bound with Constants.VALUE gives it (Exportable).</summary>
+    Public ReadOnly Property Value As TKey
+        Get
+            Return Key
+        End Get
+    End Property
 
     Public Sub New(pKey As TKey, pLabel As TLabel)
         Key = pKey

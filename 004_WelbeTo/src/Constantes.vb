@@ -11,6 +11,8 @@ Public Module Constantes
     Public Const FormatoFechaHoraMostrar As String = "dd/MM/yyyy HH:mm"
     ''' <summary>Separator of the identifications sent in one request (RatifyAuthorship).</summary>
     Public Const COMMA_STRING As String = ","
+    ''' <summary>Setting of the importer whose certificates of digital origin this workstation registers.</summary>
+    Public Const cfImporterID As String = "ImporterID"
 
     ''' <summary>
     ''' Folder, ending in its separator, where the files the server generates are downloaded and

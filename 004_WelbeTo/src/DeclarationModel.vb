@@ -27,12 +27,12 @@ Public Class DeclarationMonts
     Public Property FOBTotal As String
     Public Property FleteTotal As String
     Public Property SeguroTotal As String
-    Public Property MontoFOB As String
-    Public Property MontoFlete As String
-    Public Property MontoSeguro As String
+    Public Property MontoFOB As Decimal?
+    Public Property MontoFlete As Decimal?
+    Public Property MontoSeguro As Decimal?
     Public Property FacilidadPago As String
-    Public Property AjusteDeducir As String
-    Public Property AjusteIncluir As String
+    Public Property AjusteDeducir As Decimal?
+    Public Property AjusteIncluir As Decimal?
     Public Property CondVenta As String
 End Class
 
@@ -53,22 +53,22 @@ End Class
 
 Public Class DeclarationDetailIB
     Public Property CodJurisdiccion As String
-    Public Property CoeficDistribucion As String
+    Public Property CoeficDistribucion As Decimal?
 End Class
 
 Public Class DeclarationBUL
     Public Property Vía As String
     Public Property NombreTransporte As String
     Public Property Bandera As String
-    Public Property VencEmbarque As String
-    Public Property FechaArribo As String
+    Public Property VencEmbarque As Date?
+    Public Property FechaArribo As Date?
     Public Property AgenteTransporte As String
 End Class
 
 Public Class DeclarationDetailBUL
     Public Property Código As String
     Public Property Tipo As String
-    Public Property Disponible As String
-    Public Property ADespachar As String
-    Public Property Peso As String
+    Public Property Disponible As Integer?
+    Public Property ADespachar As Integer?
+    Public Property Peso As Decimal?
 End Class

@@ -34,7 +34,7 @@ Public Class Exportable
         _iddt = pIDDT
 
         ' One Database per form, built from Constants.PathDB, logging under Exportable.
-        db = New Database(Constants.PathDB, LogUtils.Logger(GetType(Exportable)))
+        db = New Database(AppGlobals.ConectionString, LogUtils.Logger(GetType(Exportable)))
 
     End Sub
 

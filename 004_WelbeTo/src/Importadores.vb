@@ -197,7 +197,7 @@ Public Class Importadores
 
     Private Sub btnExport_Click(sender As Object, e As EventArgs) Handles btnExport.Click
         ' This passes the list view as it is currently filtered.
-        ExportToCsv(lvIMPO, "Exporta_importadores_listado.csv", Nothing)
+        ControlExtensions.ExportToCsv(lvIMPO, "Exporta_importadores_listado.csv", Nothing)
     End Sub
 
 #End Region

@@ -21,6 +21,15 @@ Public Module KitOperations
     End Property
 
     ''' <summary>
+    ''' The Kit as Exportable names it: where the selected declaration is read.
+    ''' </summary>
+    Public ReadOnly Property Retirement As KitWindowManager.ValidationManager
+        Get
+            Return ValidationManager
+        End Get
+    End Property
+
+    ''' <summary>
     ''' True when the action can run: the Kit is open and a user is logged in. Otherwise the user is
     ''' told why and the result is False.
     ''' </summary>

@@ -34,6 +34,21 @@ Public Class LibSIM
         Public Const TubosFFMP As String = "PathPerfiles"
     End Class
 
+    ''' <summary>How the reports are written as CSV (ExportToCsv): separators, quoting and messages.</summary>
+    Public Class Csv
+        Public Const OfficeSeparator As String = ";"
+        Public Const Comma As String = ","
+        Public Const DoubleQuoto As String = """"
+        Public Const DoubleDoubleQuoto As String = """"""
+        ''' <summary>A value starting with a zero is quoted, so a spreadsheet keeps the zero.</summary>
+        Public Const Zero As String = "0"
+        Public Const CollectionNoData As String = "No hay datos para exportar."
+        Public Const ErrorExportCSV As String = "No se pudo generar el CSV: "
+        Public Const ErrorSaveCSV As String = "No se pudo guardar el CSV: "
+        ''' <summary>{0} the report, {1} the date.</summary>
+        Public Const GenerateTitle As String = "{0};{1}"
+    End Class
+
 End Class
 
 ''' <summary>

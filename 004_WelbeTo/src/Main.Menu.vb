@@ -86,6 +86,15 @@ Partial Public Class Main
         OpenForOffice(sender, Function(ddt) New Passage(ddt.CDDTAGR, ddt.CDDTBUR))
     End Sub
 
+    Private Sub btnMensajes_Click(sender As Object, e As EventArgs) Handles btnMensajes.Click
+        OpenForOffice(sender, Function(ddt) New MSGConsulta(ddt.CDDTAGR))
+    End Sub
+
+    ''' <summary>The importer is chosen on the screen.</summary>
+    Private Sub btnGarantias_Click(sender As Object, e As EventArgs) Handles btnGarantias.Click
+        OpenForOffice(sender, Function(ddt) New GARConsulta(ddt.CDDTAGR, ddt.CDDTBUR, Nothing, Nothing))
+    End Sub
+
     Private Sub btnMasivo_Click(sender As Object, e As EventArgs) Handles btnMasivo.Click
         OpenForDeclaration(sender, Function(iddt) New FastCharge(iddt))
     End Sub

@@ -11,7 +11,7 @@ Public Class RatifyAuthorshipTests
     Const Cuit As String = "20123456786"
     Const Iddt As String = "24001IC04000001A"
 
-    Private Shared Sub Login(f As Form)
+    Friend Shared Sub Login(f As Form)
         Dim afip = CType(f, AFIPLogin)
         afip.txtCUIT.Text = Cuit
         afip.txtCLV.Text = "clave"
@@ -21,7 +21,9 @@ Public Class RatifyAuthorshipTests
 
     ''' <summary>AFIP's answer for the declaration, and the list read again.</summary>
     Private Shared Sub Answered(screen As RatifyAuthorship, state As String)
-        Prepare(Kept().Replace("""Declaraciones""", $"""RatificacionResultados"": [{{""Iddtext"": ""{Iddt}"", ""Estado"": ""{state}"", ""Resultado"": ""Positivo: revisar"", ""FechaEstado"": ""2024-03-02T10:00:00""}}], ""Declaraciones"""))
+        Dim data = Kept()
+        Prepare(If(data.Contains("RatificacionResultados"), Text.RegularExpressions.Regex.Replace(data, """Estado"": ""\w+""", $"""Estado"": ""{state}"""),
+                   data.Replace("""Declaraciones""", $"""RatificacionResultados"": [{{""Iddtext"": ""{Iddt}"", ""Estado"": ""{state}"", ""Resultado"": ""Positivo: revisar"", ""FechaEstado"": ""2024-03-02T10:00:00""}}], ""Declaraciones""")))
         screen.btnRefresh.PerformClick()
         WaitFor(Function() screen.lvAutoria.Items.Count > 0 AndAlso screen.lvAutoria.Items(0).SubItems(5).Text = state)
         screen.lvAutoria.Items(0).Checked = True

@@ -25,6 +25,7 @@ Public Class RecoverBackupTests
         Dim cwd = Directory.GetCurrentDirectory()
         ' The program's main window, shown as at start, holds the GZip control.
         Driving(Sub() WelbeTo.My.MyProject.Forms.Main.Show())
+        WelbeTo.My.MyProject.Forms.Main.TimerLicencia.Stop()
 
         Using screen As New RecoverBackup("backup.zip", folder)
             Assert.Empty(Driving(Sub() screen.Show()))
@@ -49,7 +50,7 @@ Public Class RecoverBackupTests
             Assert.Equal(New Dictionary(Of String, String) From {{"DEC1.xml", "24T13IC04000041@"}}, WelbeTo_xmlTools.nlxml(folder, chosen))
         End Using
         Directory.SetCurrentDirectory(cwd)
-        WelbeTo.My.MyProject.Forms.Main.Close()
+        WelbeTo.My.MyProject.Forms.Main = Nothing
         Directory.Delete(folder, True)
 
         Assert.Equal("DDT1 ART2 SBT1 CPL1", CloneDeclarationTests.Rows("24T13IC04000041@"))

@@ -77,8 +77,13 @@ Friend Module StandIns
                                                texts.Add(CStr(box.GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)))
                                                f.DialogResult = answer
                                            Else
-                                               ' Out of the tick, so the boxes it opens are answered too.
-                                               f.BeginInvoke(onDialog, f)
+                                               ' Out of this tick, so the boxes it opens are answered too.
+                                               Dim later As New Timer With {.Interval = 1}
+                                               AddHandler later.Tick, Sub()
+                                                                          later.Dispose()
+                                                                          onDialog(f)
+                                                                      End Sub
+                                               later.Start()
                                            End If
                                        Next
                                    End Sub

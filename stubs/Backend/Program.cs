@@ -65,6 +65,8 @@ static partial class Program
         SufijosRoutes();
         QueriesRoutes();
         RatificacionAutoriaRoutes();
+        SenasaRoutes();
+        CODRoutes();
     }
 
     static void Keep(string route, Func<JsonNode, Store, JsonNode> answer = null) =>

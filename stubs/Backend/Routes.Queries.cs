@@ -5,7 +5,7 @@
 // "Mensajes" (CUITDespachante, Fecha, Exportadores), "SubCuentasDepositos" and
 // "SubCuentasAfectaciones" (the fields of each list plus CUITDespachante, Cliente, CUITImportador,
 // Subcuenta), "CruceExportacion" (CUITDespachante, Iddtext and the crossing's lists) and
-// "Cotizaciones" (Divisa, Fecha, Cotizacion).
+// "Cotizaciones" (CodigoDivisa, FechaReferencia, CotizacionImpo).
 using System;
 using System.Linq;
 using System.Text.Json.Nodes;
@@ -40,6 +40,6 @@ static partial class Program
             .LastOrDefault(c => Same(c["CUITDespachante"], q["CUITDespachante"]) && Same(c["Iddtext"], q["Iddtext"]))?.DeepClone() ?? new JsonObject());
 
         Query(Core + "Cotizacion/ConsultarDivisa", (q, s) => s.Kept("Cotizaciones")
-            .LastOrDefault(c => Same(c["Divisa"], q["Divisa"]) && Day(c["Fecha"]) == Day(q["Fecha"]))?.DeepClone() ?? new JsonObject());
+            .LastOrDefault(c => Same(c["CodigoDivisa"], q["CodigoDivisa"]) && Day(c["FechaReferencia"]) == Day(q["FechaReferencia"]))?.DeepClone() ?? new JsonObject());
     }
 }

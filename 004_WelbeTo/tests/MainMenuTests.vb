@@ -1,0 +1,105 @@
+Imports System.Reflection
+Imports DraftReader
+Imports WelbeTo
+
+''' <summary>
+''' Main's menu behind the licence check: the state a granted licence leaves (the SIM connection and
+''' database, the menu enabled, the Reflex option) is set as the licence answer would set it; each
+''' button asks for its input and opens its screen with the arguments its handler passes.
+''' </summary>
+<Collection("Screens")>
+Public Class MainMenuTests
+    Implements IDisposable
+
+    Private Const Desp As String = "20171717176"
+    Private Const Iddt As String = "24T17IC04000017A"
+    Private ReadOnly main As New Main()
+
+    Public Sub New()
+        Prepare("{}")
+        Sim("DELETE FROM DDT WHERE CDDTBUR = 'T17'", $"INSERT INTO DDT (IDDT, CDDTAGR, CDDTBUR) VALUES ('{Iddt}', '{Desp}', 'T17')")
+        main.Show()
+        Dim flags = BindingFlags.NonPublic Or BindingFlags.Instance
+        GetType(Main).GetField("oDatabase", flags).SetValue(main, New Database(Connection, Nothing))
+        GetType(Main).GetField("IsReflex", flags).SetValue(main, True)
+        GetType(Main).GetMethod("ShowOptionsApp", flags).Invoke(main, {True})
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        main.Close()
+        main.Dispose()
+    End Sub
+
+    ''' <summary>Clicks the button (its submenu open) and types input into the dialog it asks with.</summary>
+    Private Function Click(button As String, input As String) As List(Of String)
+        Dim b = AllControls(main).OfType(Of Button)().Single(Function(c) c.Name = button)
+        b.Parent.Visible = True
+        Assert.True(b.Enabled, button)
+        Return Driving(Sub() b.PerformClick(),
+                       Sub(dialog)
+                           Dim box = TryCast(dialog, InputBoxForm)
+                           If box Is Nothing Then dialog.Close() : Return
+                           If input Is Nothing Then box.btnExit.PerformClick() : Return
+                           box.txtInput.Text = input
+                           box.btnAceptar.PerformClick()
+                       End Sub)
+    End Function
+
+    <Theory>
+    <InlineData("btnAVC", "AVC", "T17", Desp, "T17")>
+    <InlineData("btnBUL", "Bultos", "T17", Desp, "T17")>
+    <InlineData("btnImpo", "Importadores", "T17", Desp, Nothing)>
+    <InlineData("btnClone", "CloneDeclaration", "T17", Desp, "T17")>
+    <InlineData("btnReflex", "ReflexForm", "T17", Desp, "T17")>
+    <InlineData("btnTransfer", "ReflexTransferirForm", "T17", Desp, "T17")>
+    <InlineData("btnValidate", "ValidateDDT", "T17", Desp, "T17")>
+    <InlineData("btnInfo", "ViewReport", "T17", Desp, "T17")>
+    <InlineData("btnDeposito", "Passage", "T17", Desp, "T17")>
+    <InlineData("btnMensajes", "MSGConsulta", "T17", Desp, Nothing)>
+    <InlineData("btnGarantias", "GARConsulta", "T17", Desp, "T17")>
+    <InlineData("btnMasivo", "FastCharge", Iddt, Iddt, Nothing)>
+    Public Sub ButtonOpensItsScreenWithItsArguments(button As String, screen As String, input As String, first As String, second As String)
+        Click(button, input)
+
+        Dim opened = CType(main.PanelDesktop.Tag, Form)
+        Assert.Equal(screen, opened.GetType().Name)
+        Dim values = opened.GetType().GetFields(BindingFlags.NonPublic Or BindingFlags.Instance Or BindingFlags.DeclaredOnly).Select(Function(f) TryCast(f.GetValue(opened), String)).ToList()
+        Assert.Contains(first, values)
+        If second IsNot Nothing Then Assert.Contains(second, values)
+        ' The menu waits for the screen; the stop button gives it back.
+        Assert.False(main.btnAVC.Enabled)
+        Assert.True(main.btnDetener.Visible)
+
+        ' The logo leaves the screen for the home state.
+        GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(main.imgLogo, {EventArgs.Empty})
+        Assert.True(opened.IsDisposed)
+        Assert.Equal(Etiquetas.Etiqueta126, main.lblFormTitle.Text)
+    End Sub
+
+    <Fact>
+    Public Sub NoInputOrNoDeclarationOpensNothing()
+        Click("btnAVC", Nothing)
+        Click("btnBUL", "X99")
+        Click("btnMasivo", Nothing)
+        Assert.Null(main.PanelDesktop.Tag)
+        Assert.True(main.btnAVC.Enabled)
+    End Sub
+
+    <Fact>
+    Public Sub ExitAsksFirstMaximizeTogglesResizeRepositions()
+        Dim texts = Driving(Sub() main.btnExit.PerformClick(), answer:=DialogResult.No)
+        Assert.Equal({WelbeTo.Resources.Language.QuestExit}, texts)
+        Assert.True(main.Visible)
+
+        main.btnMaximize.PerformClick()
+        Assert.Equal(FormWindowState.Maximized, main.WindowState)
+        main.btnMaximize.PerformClick()
+        Assert.Equal(FormWindowState.Normal, main.WindowState)
+
+        main.Size = New Drawing.Size(1100, 700)
+        Dim desk = main.PanelDesktop.ClientSize, logo = main.imgLogoPrincipal
+        Assert.Equal((desk.Width - logo.Width) \ 2, logo.Left)
+        Assert.Equal((desk.Height - logo.Height) \ 2, logo.Top)
+    End Sub
+
+End Class
