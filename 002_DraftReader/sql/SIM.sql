@@ -614,3 +614,15 @@ CREATE TABLE PESAJE (IDDT VARCHAR(50) NOT NULL, NPESNOTA INT NULL, CPESZONA VARC
 
 -- The price lists an item may name (ART.LISTA), as WelbeTo's FastCharge offers them.
 CREATE TABLE LST (CODLISTA VARCHAR(50) NULL, INDNALGAT VARCHAR(50) NULL, DESCLISTA VARCHAR(255) NULL);
+
+-- The Kit's deletion of a declaration with its items, sub-items and packages, as WelbeTo's ViewReport
+-- calls it for the declarations it shows as invalid.
+DELIMITER //
+CREATE OR REPLACE PROCEDURE sp_DeleteDR(IN IDDT VARCHAR(50))
+BEGIN
+    DELETE FROM SBT WHERE SBT.IDDT = IDDT;
+    DELETE FROM ART WHERE ART.IDDT = IDDT;
+    DELETE FROM BUL WHERE BUL.IDDT = IDDT;
+    DELETE FROM DDT WHERE DDT.IDDT = IDDT;
+END //
+DELIMITER ;

@@ -23,7 +23,7 @@ Partial Public Class ExportCrossing
         Me.cuit = pCuit
         aduana = pAduana
 
-        db = New Database(SIMSettings.sim_database_path, LogUtils.Logger(GetType(FastCharge)))
+        db = New Database(AppGlobals.ConectionString, LogUtils.Logger(GetType(FastCharge)))
 
     End Sub
 
@@ -38,7 +38,7 @@ Partial Public Class ExportCrossing
         Try
 
             OperationDate = db.GetOperationDate()
-            lstPTR = db.QueryDB(Of PTR)(Queries.GetPTR)
+            lstPTR = db.QueryDB(Of PTR)(My.Resources.SQLQueryPTR)
 
             Dim _AduanasService = New AduanasService()
             _AduanasService.setcombo(cboAduana, _AduanasService.FormatADU(_AduanasService.GetAduanas()), aduana)
@@ -55,7 +55,7 @@ Partial Public Class ExportCrossing
         ' filtered by the selected office's value.
         If cboAduana.ValidateCombobox(RequiredValidator1, True) Then
             Dim f As New ConsDeclarations
-            f.ShowDialog(CStr(cboAduana.SelectedValue), Me.cuit, SIMSettings.text_ixmetra_login_legajo_despachante, False)
+            f.ShowDialog(CStr(cboAduana.SelectedValue), Me.cuit, Cadena2, False)
             ' Only the first returned declaration is used. If none comes back, the ID field and
             ' tabs keep their previous contents and no query runs.
             If f.Declaration.Count > 0 Then
@@ -72,7 +72,7 @@ Partial Public Class ExportCrossing
     ''' sections empty would leave the previous declaration's values on screen. Any control added to
     ''' a tab must also be cleared here.
     ''' </summary>
-    Private Sub btnConsultar_Click()
+    Private Sub ClearFields()
         ' The status label is hidden rather than cleared, so an old status never appears beside a
         ' new declaration.
         lblEstado.Visible = False
@@ -137,16 +137,16 @@ Partial Public Class ExportCrossing
         ' Switches back to the first tab, so the user always lands on the general data of the
         ' newly loaded declaration.
         TabControl1.SelectedIndex = 0
-        LoadContent(resp)
-        Load(resp.DVD)
-        Load(resp.BUL)
-        Load(resp.ART)
-        Load(resp.CDE)
-        Load(resp.MNC)
-        Load(resp.TDE)
-        Load(resp.JCU)
-        Load(resp.JLI)
-        Load(resp.JCO)
+        ShowExportDataDDT(resp)
+        ShowDocuments(resp.DVD)
+        ShowBUL(resp.BUL)
+        ShowItemLitigious(resp.ART)
+        ShowContainer(resp.CDE)
+        ShowReiMotivos(resp.MNC)
+        ShowTitleTransport(resp.TDE)
+        ShowJCU(resp.JCU)
+        ShowJLI(resp.JLI)
+        ShowJCO(resp.JCO)
     End Sub
 
 
