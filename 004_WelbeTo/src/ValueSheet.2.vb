@@ -44,6 +44,7 @@ Partial Public Class ValueSheet
         ' Each form opens its own Database, and its log entries are tagged with the ValueSheet
         ' type.
         dbc = New Database(AppSettings.ConnectionString, LogUtils.Logger(GetType(ValueSheet)))
+        db = dbc
 
     End Sub
 
@@ -87,10 +88,14 @@ Partial Public Class ValueSheet
 
 #Region " FDV Funtions "
 
+    Private Sub rbContratoVtaSi_PresentarLvConceptos() Handles rbContratoVtaSi.CheckedChanged
+        PresentarLvConceptos()
+    End Sub
+
     ''' <summary>
     ''' Called with no list, for example from the event, the view is only cleared.
     ''' </summary>
-    Private Sub PresentarLvConceptos(Optional pMyConcept As List(Of TableFDVConceptos) = Nothing) Handles rbContratoVtaSi.CheckedChanged
+    Private Sub PresentarLvConceptos(Optional pMyConcept As List(Of TableFDVConceptos) = Nothing)
 
         lvConcepto.Items.Clear()
 

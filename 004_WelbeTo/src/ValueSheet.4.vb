@@ -12,19 +12,6 @@ Partial Public Class ValueSheet
     Private Fechaoficializacion As DateTime
     Private db As Database
 
-    Private Property cuit As String
-    Private Property Vendedor As String
-    Private Property CondicionVTA As String
-
-    Private Property lstFacturas As List(Of TableFDVFacturas)
-    Private Property lstConceptos As List(Of TableFDVConceptos)
-
-    ''' <summary>
-    ''' Holds every sheet of the current declaration. CurrentFDV indexes it from zero.
-    ''' </summary>
-    Private Property lstFDVResponse As List(Of jsonFDVConsultar)
-    Private Property CurrentFDV As Integer
-
     ''' <summary>
     ''' Returns the screen to its state before any declaration was loaded. The panel and labels are
     ''' hidden until a lookup succeeds.
