@@ -92,6 +92,17 @@ Public Class TableFDV
 
 End Class
 Public Class TableFDVConceptos
+    Public Sub New()
+    End Sub
+
+    ''' <summary>A copy of a sheet's concept row, for totals over all the sheets.</summary>
+    Public Sub New(hoja As FDVGuardar, c As TableFDVConceptos)
+        Iddtext = If(c.Iddtext, hoja.Iddtext)
+        Concepto = c.Concepto
+        Moneda = c.Moneda
+        Importe = c.Importe
+    End Sub
+
     ''' <summary>
     ''' Each row carries its own Iddtext; nothing here forces it to match the parent declaration's.
     ''' </summary>

@@ -26,7 +26,7 @@ Public Class ShowInputFastFDV
 #Region "Funciones constructuras"
     Public Sub New()
         InitializeComponent()
-        Database = New Database(Constantes.MainDatabaseName(), LogUtils.Logger(GetType(ShowInputFastFDV)))
+        Database = New Database(AppGlobals.ConectionString, LogUtils.Logger(GetType(ShowInputFastFDV)))
     End Sub
 #End Region
 

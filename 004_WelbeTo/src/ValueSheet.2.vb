@@ -43,7 +43,7 @@ Partial Public Class ValueSheet
 
         ' Each form opens its own Database, and its log entries are tagged with the ValueSheet
         ' type.
-        dbc = New Database(AppSettings.ConnectionString, LogUtils.Logger(GetType(ValueSheet)))
+        dbc = New Database(AppGlobals.ConectionString, LogUtils.Logger(GetType(ValueSheet)))
         db = dbc
 
     End Sub

@@ -50,8 +50,8 @@ Partial Public Class ValueSheet
 
             lstFDVResponse.ForEach(Sub(e) Errores.AddRange((From s In e.Conceptos Select New TableFDVConceptos(e, s)).ToList))
 
-            TotalConceptosDesagrir = Errores.FindAll(Function(e) ConceptosDesagrir.Contains(e.CodConcepto)).Sum(Function(e) e.Importe.FormaToNum(2))
-            TotalConceptosAjustesIncluir = Errores.FindAll(Function(e) ConceptosAjustesIncluir.Contains(e.CodConcepto)).Sum(Function(e) e.Importe.FormaToNum(2))
+            TotalConceptosDesagrir = Errores.FindAll(Function(e) ConceptosDesagrir.Contains(e.Concepto)).Sum(Function(e) e.Importe.FormaToNum(2))
+            TotalConceptosAjustesIncluir = Errores.FindAll(Function(e) ConceptosAjustesIncluir.Contains(e.Concepto)).Sum(Function(e) e.Importe.FormaToNum(2))
             TotalDesagrupar13 = Errores.FindAll(AddressOf Find13aIntelisis).Sum(Function(e) e.Importe.FormaToNum(2))
             TotalDesagrupar13e = Errores.FindAll(AddressOf Find13eIntelisis).Sum(Function(e) e.Importe.FormaToNum(2))
             TotalDesagrupar19b = Errores.FindAll(AddressOf Find19bIntelisis).Sum(Function(e) e.Importe.FormaToNum(2))

@@ -553,15 +553,15 @@ Partial Public Class ValueSheet
 
             If InputBoxFacturasOFFast.DialogResult = DialogResult.OK Then
                 ' Every invoice that was on a sheet before the dialog goes back into the pool. An
-                ' invoice is identified by TipoDoc, SucDoc and NumeDoc together, so nothing is
+                ' invoice is identified by its number, so nothing is
                 ' added twice.
                 For Each item In (From itemlist In lstFDVResponse
                                  Select itemlist.facturas)
                     If Not item Is Nothing Then
                         For Each itemF In item
-                            If Not lstFacturas.Exists(Function(p) p.TipoDoc = itemF.TipoDoc AndAlso
-                                                          p.SucDoc = itemF.SucDoc AndAlso
-                                                          p.NumeDoc = itemF.NumeDoc) Then
+                            If Not lstFacturas.Exists(Function(p) p.Factura = itemF.Factura AndAlso
+                                                          p.Factura = itemF.Factura AndAlso
+                                                          p.Factura = itemF.Factura) Then
                                 lstFacturas.Add(itemF)
                             End If
                         Next
@@ -573,13 +573,13 @@ Partial Public Class ValueSheet
                                  Select itemlistres.facturas)
                     If Not item Is Nothing Then
                         For Each itemF In item
-                            If lstFacturas.Exists(Function(p) p.TipoDoc = itemF.TipoDoc AndAlso
-                                          p.SucDoc = itemF.SucDoc AndAlso
-                                          p.NumeDoc = itemF.NumeDoc) Then
+                            If lstFacturas.Exists(Function(p) p.Factura = itemF.Factura AndAlso
+                                          p.Factura = itemF.Factura AndAlso
+                                          p.Factura = itemF.Factura) Then
                                 'Removemos una factura en la lista auxiliar porque esa factura ya fue seleccionada
-                                lstFacturas.RemoveAll(Function(p) p.TipoDoc = itemF.TipoDoc AndAlso
-                                                          p.SucDoc = itemF.SucDoc AndAlso
-                                                          p.NumeDoc = itemF.NumeDoc)
+                                lstFacturas.RemoveAll(Function(p) p.Factura = itemF.Factura AndAlso
+                                                          p.Factura = itemF.Factura AndAlso
+                                                          p.Factura = itemF.Factura)
                             End If
                         Next
                     End If

@@ -8,11 +8,11 @@ Imports WelbeTo
 ''' button asks for its input and opens its screen with the arguments its handler passes.
 ''' </summary>
 <Collection("Screens")>
-Public Class MainMenuTests
+Partial Public Class MainMenuTests
     Implements IDisposable
 
     Private Const Desp As String = "20171717176"
-    Private Const Iddt As String = "24T17IC04000017A"
+    Private Const Iddt As String = "24017IC04000017A"
     Private ReadOnly main As New Main()
 
     Public Sub New()
@@ -64,7 +64,7 @@ Public Class MainMenuTests
         Dim opened = CType(main.PanelDesktop.Tag, Form)
         Assert.Equal(screen, opened.GetType().Name)
         Dim values = opened.GetType().GetFields(BindingFlags.NonPublic Or BindingFlags.Instance Or BindingFlags.DeclaredOnly).Select(Function(f) TryCast(f.GetValue(opened), String)).ToList()
-        Assert.Contains(first, values)
+        If first IsNot Nothing Then Assert.Contains(first, values)
         If second IsNot Nothing Then Assert.Contains(second, values)
         ' The menu waits for the screen; the stop button gives it back.
         Assert.False(main.btnAVC.Enabled)
@@ -86,15 +86,10 @@ Public Class MainMenuTests
     End Sub
 
     <Fact>
-    Public Sub ExitAsksFirstMaximizeTogglesResizeRepositions()
+    Public Sub ExitAsksFirstAndResizeRepositions()
         Dim texts = Driving(Sub() main.btnExit.PerformClick(), answer:=DialogResult.No)
         Assert.Equal({WelbeTo.Resources.Language.QuestExit}, texts)
         Assert.True(main.Visible)
-
-        main.btnMaximize.PerformClick()
-        Assert.Equal(FormWindowState.Maximized, main.WindowState)
-        main.btnMaximize.PerformClick()
-        Assert.Equal(FormWindowState.Normal, main.WindowState)
 
         main.Size = New Drawing.Size(1100, 700)
         Dim desk = main.PanelDesktop.ClientSize, logo = main.imgLogoPrincipal

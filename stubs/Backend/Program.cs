@@ -67,6 +67,7 @@ static partial class Program
         RatificacionAutoriaRoutes();
         SenasaRoutes();
         CODRoutes();
+        ValueSheetRoutes();
     }
 
     static void Keep(string route, Func<JsonNode, Store, JsonNode> answer = null) =>
