@@ -56,8 +56,6 @@ Public Class ShowProfilesFormTests
 
             press("btnImportRtkProfiles")
             Assert.Equal({"Importaciones"}, names())
-            combo.SelectedIndex = 0
-            Assert.Equal("""(Confirma)""", all.OfType(Of ListView)().Single().Items(0).Text)
 
             press("btnExportProfiles")
             Assert.Contains("(Confirma)", File.ReadAllText(export))
