@@ -34,7 +34,7 @@ Public Class ReflexTests
                                          .Contenido = Convert.ToBase64String(zip.ToArray())}}}))
         ' The build output is $WB_OUT/<project>/bin/… or, without WB_OUT, <project>/bin/… in the tree.
         Dim here = Path.GetDirectoryName(GetType(ReflexTests).Assembly.Location)
-        Dim dll = {"../../../../Backend", "../../../../../../stubs/Backend"}.Select(Function(b) Path.Combine(here, b, "bin/Debug/net10.0/Backend.dll")).First(AddressOf IO.File.Exists)
+        Dim dll = {"../../../../Backend", "../../../../../stubs/Backend"}.Select(Function(b) Path.Combine(here, b, "bin/Debug/net10.0/Backend.dll")).First(AddressOf IO.File.Exists)
         server = Process.Start(New ProcessStartInfo("dotnet", $"""{dll}"" --port 5113 --data ""{dataFile}""") With {.UseShellExecute = False, .RedirectStandardOutput = True})
         For i = 1 To 100
             Try
