@@ -43,4 +43,11 @@ Partial Public Class Constants
     Public Const Key As String = "Key"
     Public Const Value As String = "Value"
 
+    ''' <summary>
+    ''' A number as the screens show it (comma decimals, as FormaToNum writes it) and as the SQL takes
+    ''' it (IndividualLoad): Replace(DecimalSeparatorInvariant, DecimalSeparatorCurrent).
+    ''' </summary>
+    Public Const DecimalSeparatorInvariant As String = ","
+    Public Const DecimalSeparatorCurrent As String = "."
+
 End Class

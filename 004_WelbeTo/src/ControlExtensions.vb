@@ -45,11 +45,13 @@ Public Module ControlExtensions
     End Function
 
     ''' <summary>
-    ''' Rounds a numeric text to the number of decimals; other text stays as it is.
+    ''' Rounds a numeric text to the number of decimals, with no trailing zeros (a whole number stays
+    ''' whole, as the dot-only patterns of the screens' numeric boxes take it); other text stays as it is.
     ''' </summary>
+    <Extension()>
     Public Sub ConvertToNumIfRequired(txt As TextBox, validator As TextboxValidator, decimals As Integer)
         Dim value As Decimal
-        If Decimal.TryParse(txt.Text, value) Then txt.Text = Math.Round(value, decimals).ToString("F" & decimals)
+        If Decimal.TryParse(txt.Text, value) Then txt.Text = Math.Round(value, decimals).ToString("0." & New String("#"c, decimals))
         validator.ValidateControl(txt)
     End Sub
 

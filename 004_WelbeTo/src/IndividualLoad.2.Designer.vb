@@ -37,7 +37,7 @@ Partial Class IndividualLoad
         Me.Label2 = New System.Windows.Forms.Label()
         Me.Label1 = New System.Windows.Forms.Label()
         Me.lvPeso = New System.Windows.Forms.ListView()
-        Me.Item = CType(New System.Windows.Forms.ColumnHeader(),System.Windows.Forms.ColumnHeader)
+        Me.ItemHeader = CType(New System.Windows.Forms.ColumnHeader(),System.Windows.Forms.ColumnHeader)
         Me.ColumnHeader3 = CType(New System.Windows.Forms.ColumnHeader(),System.Windows.Forms.ColumnHeader)
         Me.lblPeso = New System.Windows.Forms.Label()
         Me.txtPeso = New System.Windows.Forms.TextBox()
@@ -519,7 +519,7 @@ Partial Class IndividualLoad
         'lvPeso
         '
         Me.lvPeso.Anchor = System.Windows.Forms.AnchorStyles.None
-        Me.lvPeso.Columns.AddRange(New System.Windows.Forms.ColumnHeader() {Me.Item, Me.ColumnHeader3})
+        Me.lvPeso.Columns.AddRange(New System.Windows.Forms.ColumnHeader() {Me.ItemHeader, Me.ColumnHeader3})
         Me.RequiredValidator1.SetCustomValidationEnabled(Me.lvPeso, true)
         Me.RequiredValidator1.SetDisplayName(Me.lvPeso, "")
         Me.lvPeso.HideSelection = false
@@ -533,8 +533,8 @@ Partial Class IndividualLoad
         '
         'Item
         '
-        Me.Item.Text = "Item"
-        Me.Item.Width = 74
+        Me.ItemHeader.Text = "Item"
+        Me.ItemHeader.Width = 74
         '
         'ColumnHeader3
         '

@@ -60,10 +60,10 @@ Partial Public Class IndividualLoad
 
                 _dbBackup.ModifyInDB(FormatSBTEnvelope(oLvi.Text, selectedArtsList))
                 If (cboSBT.Enabled = True) Then
-                    _currentSBTsList = _dbBackup.QueryDB(Of SBT)(String.Format(My.Resources.iss_sqlSBTsParaModificar, iddt, cboNroItem.SelectedValue))
-                    cboSBT_SelectionChangeCommited(Nothing, EventArgs.Empty)
+                    _sbts = _dbBackup.QueryDB(Of SBT)(String.Format(My.Resources.iss_sqlSBTsParaModificar, iddt, cboNroItem.SelectedValue))
+                    cboSBT_SelectedIndexChanged(Nothing, EventArgs.Empty)
                 Else
-                    cboNroItem_SelectionChangeCommitted(Nothing, EventArgs.Empty)
+                    cboNroItem_SelectedIndexChanged(Nothing, EventArgs.Empty)
                 End If
 
                 lblSuf.Visible = False

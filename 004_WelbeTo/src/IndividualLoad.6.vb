@@ -26,7 +26,7 @@ Partial Public Class IndividualLoad
                 ElseIf ScreenUtils.ShowMessageQuestion(Literales.jfv) = MsgBoxResult.No Then
                     Exit Sub
                 End If
-                Dim wasOpen As Boolean = imprimirArticulosTableDraftReader(iddt, False)
+                Dim wasOpen As Boolean = DDTUtils.IsDDTLocked(iddt, False)
                 Me.Cursor = Cursors.WaitCursor
                 Dim art As ART
                 Dim ldsbt As List(Of SBT) = czq.QueryDB(Of SBT)(String.Format(Literales.jfw, iddt, cboDeleteSubitemsItems.SelectedValue))
@@ -91,8 +91,8 @@ Partial Public Class IndividualLoad
 
                 'llenar lv
                 Dim localArts = czq.QueryDB(Of ART)(String.Format(Literales.jed, iddt))
-                czv(localArts)
-                czv()
+                CleanScreen(localArts)
+                _FillDeleteSubitems()
 
                 Me.Cursor = Cursors.Default
                 If wasOpen Then
@@ -121,7 +121,7 @@ Partial Public Class IndividualLoad
             ElseIf ScreenUtils.ShowMessageQuestion(Literales.jgc) = MsgBoxResult.No Then
                 Exit Sub
             End If
-            Dim wasOpen As Boolean = imprimirArticulosTableDraftReader(iddt, False)
+            Dim wasOpen As Boolean = DDTUtils.IsDDTLocked(iddt, False)
             Me.Cursor = Cursors.WaitCursor
 
             czs((From z As ListViewItem In to_delete_items
@@ -153,7 +153,7 @@ Partial Public Class IndividualLoad
             Dim itm = New ListViewItem(item.NARTEXT)
             itm.SubItems.Add(item.IESPNCE)
             itm.SubItems.Add(item.CARTPAYORI)
-            itm.SubItems.Add(czs(sbts.Find(Function(x) x.ICNTSBT = item.ICNTART)?.CSBTSVL))
+            itm.SubItems.Add(czs(sbts.Find(Function(x) x.NART = item.NART)?.CSBTSVL))
             itm.SubItems.Add(item.NART)
             lvDeleteItems.Items.Add(itm)
         Next
@@ -195,7 +195,7 @@ Partial Public Class IndividualLoad
 
             Dim arts = czq.QueryDB(Of ART)(String.Format(Literales.jgk, iddt))
 
-            czr(cboDeleteSubitemsItems, czr(arts), 0)
+            SetListItems(cboDeleteSubitemsItems, GetListItems(arts), 0)
         End If
     End Sub
 

@@ -44,7 +44,7 @@ Partial Class IndividualLoad
     Friend WithEvents lblPesoNeto As System.Windows.Forms.Label
     Friend WithEvents Label2 As System.Windows.Forms.Label
     Friend WithEvents Label1 As System.Windows.Forms.Label
-    Friend WithEvents Item As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ItemHeader As System.Windows.Forms.ColumnHeader
     Friend WithEvents ColumnHeader3 As System.Windows.Forms.ColumnHeader
     Friend WithEvents lblDiferencia As System.Windows.Forms.Label
     Friend WithEvents Label3 As System.Windows.Forms.Label

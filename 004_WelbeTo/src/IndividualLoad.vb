@@ -13,7 +13,6 @@ Partial Public Class IndividualLoad
     Private ReadOnly _columnSorter As New List(Of ListViewColumnSorter)
 
     Private _db As Database
-    Private db As Database
 
 
     Public Sub New(pIDDT As String)
@@ -38,7 +37,7 @@ Partial Public Class IndividualLoad
 
     End Sub
 
-    Private Sub IndividualLoad_Load(sender As Object, e As EventArgs) Handles Me.Load, TVItems.NodeMouseClick
+    Private Sub IndividualLoad_Load(sender As Object, e As EventArgs) Handles Me.Load
 
         Try
 
@@ -49,10 +48,10 @@ Partial Public Class IndividualLoad
             AddHandler cboNroItem.SelectedIndexChanged, AddressOf cboNroItem_SelectedIndexChanged
 
             'In Delete Item
-            AddHandler rbDeleteItems.CheckedChanged, AddressOf rbDeleteItems_CheckedChanged
+            AddHandler rbDeleteItems.CheckedChanged, AddressOf dar
 
             'In Delete Subitems
-            AddHandler cboDeleteSubitemsItems.SelectedIndexChanged, AddressOf cboDeleteSubitemsItems_SelectedIndexChanged
+            AddHandler cboDeleteSubitemsItems.SelectedIndexChanged, AddressOf _ChangeDeleteSubitem
 
         Catch ex As Exception
             ScreenUtils.ShowMessageError(ex.Message)
@@ -70,13 +69,13 @@ Partial Public Class IndividualLoad
 
         SetTree(dataArticulos)
 
-        SetFOB(dataArticulos)
+        LoadFobItems(dataArticulos)
 
-        SetPeso(dataArticulos)
+        LoadArtsIntoListview(dataArticulos)
 
         SetDeleteItems(dataArticulos)
 
-        SetDetail()
+        _FillInfo()
 
     End Sub
 
@@ -112,7 +111,7 @@ Partial Public Class IndividualLoad
 
         ' determinar el critero de display value.
 
-        lItems.AddRange(articulos.Select(Function(y) New MyComboBoxItem(Of String, String)(y.NART, String.Format(My.Resources.CGN_Str_MyComboBoxItemNART, y.NARTEXT, y.IESPNCE))))
+        lItems.AddRange(articulos.Select(Function(y) New ComboItem(Of String, String)(y.NART, String.Format(My.Resources.CGN_Str_MyComboBoxItemNART, y.NARTEXT, y.IESPNCE))))
 
         Return lItems
 
@@ -124,7 +123,7 @@ Partial Public Class IndividualLoad
 
         ' determinar el critero de display value.
 
-        lItems.AddRange(sbts.Select(Function(y) New MyComboBoxItem(Of String, String)(y.ISBT, y.ISBT)))
+        lItems.AddRange(sbts.Select(Function(y) New ComboItem(Of String, String)(y.ISBT, y.ISBT)))
 
         Return lItems
 
@@ -268,6 +267,7 @@ Partial Public Class IndividualLoad
         If lvSufijos.SelectedItems.Count > 0 Then
 
             _selectedSufijo = lvSufijos.SelectedItems(0).Text
+            _currentSufix = _selectedSufijo
 
             Select Case True
 

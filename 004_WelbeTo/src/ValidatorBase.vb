@@ -104,7 +104,9 @@ Public MustInherit Class ValidatorBase
             End If
         End If
 
-        If ErrorProvider IsNot Nothing Then ErrorProvider.SetError(ctrl, message)
+        ' Mono's ErrorProvider puts its icon window in the control's parent, which a TabControl refuses:
+        ' a tab page gets no icon.
+        If ErrorProvider IsNot Nothing AndAlso Not TypeOf ctrl.Parent Is TabControl Then ErrorProvider.SetError(ctrl, message)
     End Sub
 
     ''' <summary>

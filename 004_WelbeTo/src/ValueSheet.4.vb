@@ -439,22 +439,18 @@ Partial Public Class ValueSheet
                     Dim lsvi As New ListViewItem()
                     With lsvi
                         .Text = iddt.ReplaceDeclarationInSubItems()
+                        ' The list's columns: sheet, registered, state (read by the buttons), AFIP's errors, state date, condition.
                         .SubItems.Add(NroHoja)
-                        .SubItems.Add(HV.Idioma)
-                        .SubItems.Add(HV.Bultos)
-                        .SubItems.Add(HV.Peso)
-                        .SubItems.Add(HV.Unidad)
-                        .SubItems.Add(HV.LugarCarga)
-                        .SubItems.Add(HV.ImpoNombre1)
-                        .SubItems.Add(HV.ImpoNivel1)
-                        .SubItems.Add(HV.Vendedor2)
-                        .SubItems.Add(HV.VendNivel2)
+                        .SubItems.Add(HV.FechaRegistroFDV.DateToString(Context.labels.wImportarDocumentoDate))
+                        .SubItems.Add(HV.Estado)
+                        .SubItems.Add(HV.ErroresAFIP)
+                        .SubItems.Add(HV.FechaEstado.DateToString(Context.labels.wImportarDocumentoDate))
                         ' The first character of the condition picks the display label, and any
                         ' other value is shown as it is. An empty or Nothing condition throws.
                         .SubItems.Add(If(HV.CondVenta5.Substring(0, 1).Equals(Context.labels.CFF), Context.labels.Property_CFF, If(HV.CondVenta5.Substring(0, 1).Equals(Context.labels.CVF), Context.labels.Property_CVF, HV.CondVenta5)))
                         .ImageKey = IconKey
-                        ' PK3 is kept in Tag so a row can be traced back to its stored sheet.
-                        .Tag = HV.PK3
+                        ' The declaration's sheets are kept in Tag for their AFIP errors (ShowFDVErrors).
+                        .Tag = lstHV.FindAll(Function(h) h.Iddtext = HV.Iddtext)
                     End With
 
                     Me.lvConsultaHV.Items.Add(lsvi)

@@ -8,7 +8,7 @@ Partial Public Class ValueSheet
 #Region "EventsLVHDV"
 
     ''' <summary>
-    ''' Deletes the checked sheets. If any checked sheet has text in column 1, the whole request is
+    ''' Deletes the checked sheets. If any checked sheet has a state (column 3), the whole request is
     ''' refused.
     ''' </summary>
     Private Sub BtnBorrarTodoLote_Click(sender As Object, e As EventArgs) Handles btnStop.Click
@@ -16,7 +16,7 @@ Partial Public Class ValueSheet
             Dim HojasMarcadas = lvHDV.Items.Cast(Of ListViewItem).ToList.FindAll(Function(p) p.Checked)
 
             Dim hojasConEstado = HojasMarcadas.FindAll(Function(ByVal item As ListViewItem)
-                                                           Return item.SubItems(1).Text <> ""
+                                                           Return item.SubItems(3).Text <> ""
                                                        End Function)
 
             If hojasConEstado.Count > 0 Then

@@ -50,11 +50,8 @@ Partial Public Class ValueSheet
     End Sub
 
     Private Sub btnExport_Click(sender As Object, e As EventArgs) Handles btnExport.Click
-        ' Writes the sheets' list as tab-separated text.
-        Using dlg As New SaveFileDialog With {.Filter = "CSV|*.csv"}
-            If dlg.ShowDialog() <> DialogResult.OK Then Return
-            IO.File.WriteAllLines(dlg.FileName, lvHDV.Items.Cast(Of ListViewItem).Select(Function(i) String.Join(vbTab, i.SubItems.Cast(Of ListViewItem.ListViewSubItem).Select(Function(s) s.Text))))
-        End Using
+        ' The sheets' list, as the program's other lists are exported.
+        lvHDV.ExportToCsv("HojasDeValor.csv", Nothing)
     End Sub
 
     Private Sub BtnConsultar_Click(sender As Object, e As EventArgs)

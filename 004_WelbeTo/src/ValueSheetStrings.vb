@@ -8,7 +8,8 @@ Friend Class Context
 
     Friend Class labels
         Public Const PendienteOficializacion As String = "Pendiente de oficialización"
-        Public Const FormatoFechaVacia As String = " "
+        ' The pickers' "no date" format, as RetrieveValueSheetData reads it.
+        Public Const FormatoFechaVacia As String = ch.fds
         Public Const wImportarDocumentoDate As String = "dd/MM/yyyy"
         Public Const ValueSheet_ConsTitleInfo As String = "Declaración {0}, oficializada el {1}, consultada el {2}"
         Public Const ValueSheet_Hoja As String = "Hoja {0}"
@@ -25,8 +26,9 @@ Friend Class Context
         Public Const Desistido_sin_liquidarminusculas As String = "desistido sin liquidar"
         Public Const Desistido_con_pagominusculas As String = "desistido con pago"
         Public Const Oficializado_cancelado As String = "oficializado cancelado"
-        Public Const DofTerminoSi As String = "S"
-        Public Const DofTerminoNo As String = "N"
+        ' Yes and No as RetrieveValueSheetData sends them.
+        Public Const DofTerminoSi As String = ci.hac
+        Public Const DofTerminoNo As String = ci.gaa
         Public Const CVA As String = "CVA"
         Public Const CFF As String = "F"
         Public Const CVF As String = "V"
@@ -68,8 +70,9 @@ Friend Module ResourcesConst
     Public Const COD_COND_VTA_19b As String = "19b"
     Public Const COD_COND_VTA_19b_13a_13eSIqFlete As String = "19b13a"
     Public Const COD_COND_VTA_19d As String = "19d"
-    Public Const COD_HDV_FDT As String = "FDT"
-    Public Const COD_HDV_FVA As String = "FVA"
+    ' The list's states whose AFIP errors a double click shows: those ShowFDVErrors lists.
+    Public Const COD_HDV_FDT As String = My.Resources.FDV_Enviado
+    Public Const COD_HDV_FVA As String = My.Resources.FDV_Confirmado
 End Module
 
 Friend Module MessageCodes

@@ -11,12 +11,5 @@ Public Class jsonFDVConsultarTodas
     ' The list's columns (ValueSheet's GridHV).
     Public Property Declaracion As String
     Public Property NumeroHoja As String
-    Public Property Idioma As String
-    Public Property Bultos As String
-    Public Property Peso As String
-    Public Property Unidad As String
-    Public Property LugarCarga As String
-    Public Property ImpoNombre1 As String
-    Public Property PK3 As String
     Public Property Concepto_NroHoja1 As TableFDVConceptos
 End Class

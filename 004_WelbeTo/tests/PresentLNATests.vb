@@ -59,7 +59,7 @@ Public Class PresentLNATests
         Next
     End Sub
 
-    <Fact(Skip:="Intermittent under Mono: the download's file dialog after its question is not always answered; under investigation.")>
+    <Fact>
     Public Sub RegisteredWithFileListedSentAfterLoginResultShownDownloadedAndDeleted()
         Open($"{{{Declarations}}}")
         AddRow(annex, "PRIMERA")
@@ -115,7 +115,7 @@ Public Class PresentLNATests
     ''' <summary>A registered, B rejected by AFIP without a result file, C already sent: a checked
     ''' rejected request blocks sending, only registered ones are sent, and only after a login; a
     ''' request without result downloads nothing.</summary>
-    <Fact(Skip:="Intermittent under Mono: the download's file dialog after its question is not always answered; under investigation.")>
+    <Fact>
     Public Sub SendingAndDownloadRefusedByStateLoginAndMissingResult()
         Dim request = Function(id As String) $"{{""Iddtext"": ""{id}"", ""CUITDespachante"": ""{Cuit}"", ""NroCliente"": ""7""}}"
         Open($"{{""/WelbeToCoreEncrypt/LNA/Registrar"": [{request("A")}, {request("B")}, {request("C")}], ""/WelbeToCoreEncrypt/LNA/Enviar"": [{{""Iddtext"": ""C""}}], " &

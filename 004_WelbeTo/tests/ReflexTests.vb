@@ -1,11 +1,9 @@
-Imports System.Globalization
 Imports System.IO
-Imports System.Net.Sockets
 Imports System.Reflection
 Imports WelbeTo
 
 ''' <summary>
-''' The Reflex screens against the backend stand-in (stubs/Backend) on port 5113 with its own data file,
+''' The Reflex screens against the backend stand-in (StandIns: a port and data file of this process),
 ''' and the SIM database holding the test destination of ProcessFileTests (regime TR13, office 913).
 ''' A watch timer closes the message boxes the screens open and records their text.
 ''' </summary>
@@ -14,43 +12,25 @@ Public Class ReflexTests
     Implements IDisposable
 
     Private Const Declaration As String = "24913TR13000007A"
-    Private ReadOnly dataFile As String = Path.GetTempFileName()
-    Private ReadOnly server As Process
     Private ReadOnly messages As New List(Of String)
 
     Public Sub New()
-        CultureInfo.CurrentCulture = New CultureInfo("es-AR")
-        AppGlobals.ConectionString = ProcessFileTests.Connection
         ProcessFileTests.FillCatalogues()
-        Environment.SetEnvironmentVariable("WELBETO_SERVICE_HOST", "http://127.0.0.1:5113")
+        ' The screen lists every regime in force, and the regimes other classes leave in the shared
+        ' database (KitWindowManager.Tests' KW01, UpdateCsvTests' UC14) lack the description each has in the Kit.
+        Sim("UPDATE STA SET LSTA = ISTA WHERE LSTA IS NULL")
         Dim zip As New MemoryStream()
         Using file As New Ionic.Zip.ZipFile()
             file.AddEntry("R" & Declaration & ".TXT", ProcessFileTests.Draft)
             file.Save(zip)
         End Using
-        IO.File.WriteAllText(dataFile, Newtonsoft.Json.JsonConvert.SerializeObject(New With {
+        Prepare(Newtonsoft.Json.JsonConvert.SerializeObject(New With {
             .ReflexDeclaraciones = {New With {.Iddt = Declaration, .Aduana = "913", .Transferida = "N", .Message = "La declaración no fue transferida."}},
             .ReflexArchivos = {New With {.DeclaracionOriginal = Declaration, .PathArchivo = "/generados", .NombreArchivo = "R" & Declaration & ".zip",
                                          .Contenido = Convert.ToBase64String(zip.ToArray())}}}))
-        ' The build output is $WB_OUT/<project>/bin/… or, without WB_OUT, <project>/bin/… in the tree.
-        Dim here = Path.GetDirectoryName(GetType(ReflexTests).Assembly.Location)
-        Dim dll = {"../../../../Backend", "../../../../../stubs/Backend"}.Select(Function(b) Path.Combine(here, b, "bin/Debug/net10.0/Backend.dll")).First(AddressOf IO.File.Exists)
-        server = Process.Start(New ProcessStartInfo("dotnet", $"""{dll}"" --port 5113 --data ""{dataFile}""") With {.UseShellExecute = False, .RedirectStandardOutput = True})
-        For i = 1 To 100
-            Try
-                Using New TcpClient("127.0.0.1", 5113)
-                End Using
-                Exit For
-            Catch ex As SocketException
-                Threading.Thread.Sleep(100)
-            End Try
-        Next
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        server.Kill()
-        server.WaitForExit()
-        IO.File.Delete(dataFile)
         AppGlobals.IsPremium = False
     End Sub
 
@@ -81,7 +61,7 @@ Public Class ReflexTests
     End Sub
 
     Private Function Kept(route As String) As Newtonsoft.Json.Linq.JToken
-        Return Newtonsoft.Json.Linq.JObject.Parse(IO.File.ReadAllText(dataFile))("/WelbeToCoreEncrypt/Reflex/" & route)
+        Return Newtonsoft.Json.Linq.JObject.Parse(StandIns.Kept())("/WelbeToCoreEncrypt/Reflex/" & route)
     End Function
 
     <Fact>
@@ -103,7 +83,7 @@ Public Class ReflexTests
         Assert.Equal({"La declaración se transfirió."}, messages)
     End Sub
 
-    <Fact(Skip:="Passes after the other classes but not alone: the generation request is not sent then; under investigation.")>
+    <Fact>
     Public Sub TransferredDeclarationIsGeneratedDownloadedAndRead()
         AppGlobals.IsPremium = True
         Dim extracted = Path.Combine(Constantes.getcPathSalidaTMP(), "R" & Declaration & ".TXT")

@@ -63,6 +63,17 @@ Friend Module StandIns
     End Sub
 
     ''' <summary>
+    ''' Has the next file dialog open in an empty folder. Mono's file dialogs open in the folder last
+    ''' used (kept in ~/.mono/mwf_config for every process of the user), mostly the temporary folder
+    ''' with its thousands of files: listing it takes seconds and painting the list can fail in the X
+    ''' server (BadAlloc), and a dialog answered meanwhile goes wrong.
+    ''' </summary>
+    Private Sub OpenDialogsEmpty()
+        Dim folder = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "wb-dialogs")).FullName
+        GetType(Form).Assembly.GetType("System.Windows.Forms.MWFConfig").GetMethod("SetValue").Invoke(Nothing, {"FileDialog", "LastFolder", folder})
+    End Sub
+
+    ''' <summary>
     ''' Runs the action while a watcher answers each message box (Yes unless told) and hands any other
     ''' dialog to onDialog; returns the texts of the message boxes.
     ''' </summary>
@@ -70,8 +81,10 @@ Friend Module StandIns
         Dim texts As New List(Of String)
         Dim box = GetType(MessageBox).GetNestedType("MessageBoxForm", BindingFlags.NonPublic)
         Dim seen As New HashSet(Of Form)
+        OpenDialogsEmpty()
         Using watch As New Timer With {.Interval = 100}
             AddHandler watch.Tick, Sub()
+                                       OpenDialogsEmpty()
                                        For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal AndAlso seen.Add(x)).ToList()
                                            If box.IsInstanceOfType(f) Then
                                                texts.Add(CStr(box.GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)))
@@ -82,6 +95,7 @@ Friend Module StandIns
                                                AddHandler later.Tick, Sub()
                                                                           later.Dispose()
                                                                           onDialog(f)
+                                                                          OpenDialogsEmpty()
                                                                       End Sub
                                                later.Start()
                                            End If

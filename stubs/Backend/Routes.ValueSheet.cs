@@ -1,6 +1,7 @@
 // Routes of the value-sheet service (WelbeTo's ValueSheetService, FormularioValor): a declaration's
 // sheets are the last list registered for it, or before any, those the data file holds under
 // "HojasValor" (jsonFDVConsultar fields); the broker's list is every declaration's last sheets.
+// Deleting drops the declaration's sheets; downloading answers the data file's "Archivo" of the sheet.
 // Sending and officializing are kept; the active sessions are those the data file holds under
 // "SesionesFDV" (strings), none unless put there.
 using System;
@@ -17,6 +18,11 @@ static partial class Program
         Keep(fdv + "EnviarAFIP");
         Keep(fdv + "OficializarAFIP");
         Keep(fdv + "Detener", (q, s) => RemoveNamed(s, fdv + "RegistrarFDV", q["Iddtext"], r => Text(r.AsArray().FirstOrDefault()?["Iddtext"])));
+
+        // A sheet's file as AFIP gave it (the data file's "Archivo", Base64); none is an error.
+        Keep(fdv + "Descargar", (q, s) => Sheets(s, fdv).LastOrDefault(h => Same(h["Iddtext"], q["Iddtext"]) && h["Archivo"] != null) is JsonNode h
+            ? new JsonObject { ["$file"] = Text(h["Archivo"]) }
+            : new JsonObject { ["$status"] = 404, ["Result"] = "ERR", ["messageCode"] = "NotFound", ["ErrorDescription"] = "La hoja de valor no tiene archivo." });
 
         Query(fdv + "ConsultarFDVDetalle", (q, s) => new JsonArray(Sheets(s, fdv).Where(h => Same(h["Iddtext"], q["Iddtext"])).Select(h => h.DeepClone()).ToArray()));
 
@@ -39,12 +45,15 @@ static partial class Program
         Query(fdv + "LoginOficializar", (q, s) => new JsonArray(s.Kept("SesionesFDV").Select(n => n.DeepClone()).ToArray()));
     }
 
-    /// <summary>Every declaration's sheets: the last list registered for it, else those in the data file.</summary>
+    /// <summary>Every declaration's sheets: the last list registered for it, else those in the data file
+    /// that no deletion (Detener) named.</summary>
     static JsonNode[] Sheets(Store s, string fdv)
     {
         var lists = s.Kept(fdv + "RegistrarFDV").OfType<JsonArray>().Reverse()
             .GroupBy(a => Text(a.FirstOrDefault()?["Iddtext"]) ?? "").Select(g => g.First()).ToList();
         var named = lists.Select(a => Text(a.FirstOrDefault()?["Iddtext"])).ToHashSet();
-        return lists.SelectMany(a => a).Concat(s.Kept("HojasValor").Where(h => !named.Contains(Text(h["Iddtext"])))).ToArray();
+        var deleted = s.Kept(fdv + "Detener").Select(d => Text(d["Iddtext"]) ?? "").ToList();
+        return lists.SelectMany(a => a).Concat(s.Kept("HojasValor").Where(h => !named.Contains(Text(h["Iddtext"]))
+            && !deleted.Any(d => d.Contains(Text(h["Iddtext"]) ?? "\0")))).ToArray();
     }
 }
