@@ -158,6 +158,8 @@ Partial Public MustInherit Class SIMFileReader
         ' Only the STA row in effect on the operation date is used: DSTAEFF on or before that date
         ' and DSTAFIN after it.
         Dim objSTA As STA = db.QueryDB(Of STA)(String.Format("Select * from STA where DSTAEFF<= '{0}' AND DSTAFIN > '{0}'", FechaOperacion.ToIso())).Find(Function(r) r.ISTA = ista)
+        ' Called on its own (UpdateCsv), before ChargeData has read the PTR codes.
+        If lstPTR.Count = 0 Then lstPTR = db.QueryDB(Of PTR)("select * from PTR")
         Dim CPTRNAT_ZFREG As String = lstPTR.FirstOrDefault(Function(r) r.CTPT = "ESN" And r.APTR = 3)?.CPTRNAT
         Dim CPTRNAT_AFUERIS As String = lstPTR.FirstOrDefault(Function(r) r.CTPT = "TABON" And r.APTR = 1)?.CPTRNAT
         Dim CPTRNAT_INGRES_TIPEMS As String = lstPTR.FirstOrDefault(Function(r) r.CTPT = "TIPEMS" And r.APTR = 3)?.CPTRNAT

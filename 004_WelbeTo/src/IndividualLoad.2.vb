@@ -14,7 +14,7 @@ Partial Public Class IndividualLoad
 #Region "Atributos privados"
 
     Private _currentSBTsList As List(Of SBT)
-    Private _currentSufix As String
+    Private _currentSufix As String = String.Empty
     Private _dbBackup As Database
 
 #End Region

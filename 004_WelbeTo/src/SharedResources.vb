@@ -166,7 +166,7 @@ Public Class SharedResources
                 Exit Sub
             End If
             Dim dialog As New InputBoxForm
-            dialog.ShowDialog("Recurso", "Nombre Recurso", "Tamaño Máximo 30 caracteres.", "", True, DataTypeConstants.String, Nothing)
+            dialog.ShowDialog("Recurso", "Nombre Recurso", "", "Tamaño Máximo 30 caracteres.", True, DataTypeConstants.String, Nothing)
             Dim value As String = dialog?.Result
             dialog = Nothing
             ' An empty value leaves the resource unchanged and sends nothing to the service.

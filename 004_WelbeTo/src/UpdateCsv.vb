@@ -313,16 +313,15 @@ Public Class UpdateCsv
             txtCPL.Clear()
             Cursor = Cursors.WaitCursor
             Dim procesaObject As UpdateFromWorksheet = New UpdateFromWorksheet()
-            ' returnValue is typed Object, so the Fecha access below is late bound. The returned
-            ' object must expose Fecha, or a runtime member error reaches the general catch.
+            ' returnValue is typed Object and read late bound: Item1 the stamps, Item2 the lines.
             Dim returnValue As Object = procesaObject.GenerateInfoEstampillas(iddt)
             Cursor = Cursors.Default
 
             ' If nothing is returned, the handler ends silently and txtCPL is left empty, because
             ' it was cleared at the start.
             If returnValue Is Nothing Then Return
-            txtCPL.Text = returnValue.ToString()
-            ScreenUtils.ShowMessageInfo(String.Format(CallalinResources.MsgStampedObtained, returnValue.Fecha))
+            txtCPL.Text = returnValue.Item2
+            ScreenUtils.ShowMessageInfo(String.Format(CallalinResources.MsgStampedObtained, returnValue.Item1))
         Catch ex As WelbeToException
             Cursor = Cursors.Default
             txtCPL.Clear()

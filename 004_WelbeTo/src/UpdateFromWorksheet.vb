@@ -42,7 +42,7 @@ Public Class UpdateFromWorksheet
                 Dim _impFOB As Decimal = StringToNum(items(2), 4)
                 Dim _pVtaUd As Decimal = StringToNum(items(3), 2)
 
-                Dim _impCUsMEXLLG As Decimal = ((_impFOB * _pVtaUd) / 100).FormatStringToNumber(2)
+                Dim _impCUsMEXLLG As Decimal = ((_impFOB * _pVtaUd) / 100).FormaToNum(2)
 
                 lv = New ListViewItem(items(0).PadLeft(4, "0"))
                 lv.SubItems.Add(items(1).PadLeft(3, "0"))

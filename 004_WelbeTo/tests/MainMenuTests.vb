@@ -58,6 +58,8 @@ Partial Public Class MainMenuTests
     <InlineData("btnMensajes", "MSGConsulta", "T17", Desp, Nothing)>
     <InlineData("btnGarantias", "GARConsulta", "T17", Desp, "T17")>
     <InlineData("btnMasivo", "FastCharge", Iddt, Iddt, Nothing)>
+    <InlineData("btnParticular", "IndividualLoad", Iddt, Iddt, Nothing)>
+    <InlineData("btnPlanilla", "UpdateCsv", Iddt, Iddt, Nothing)>
     Public Sub ButtonOpensItsScreenWithItsArguments(button As String, screen As String, input As String, first As String, second As String)
         Click(button, input)
 
@@ -71,7 +73,7 @@ Partial Public Class MainMenuTests
         Assert.True(main.btnDetener.Visible)
 
         ' The logo leaves the screen for the home state.
-        GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(main.imgLogo, {EventArgs.Empty})
+        Assert.Empty(Driving(Sub() GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(main.imgLogo, {EventArgs.Empty})))
         Assert.True(opened.IsDisposed)
         Assert.Equal(Etiquetas.Etiqueta126, main.lblFormTitle.Text)
     End Sub

@@ -62,7 +62,7 @@ Public Class ServicesTests
 
     <Fact>
     Public Sub RequestTheServerCannotReadSurfacesAsItsError()
-        Dim ex = Assert.Throws(Of WelbeToException)(Function() WebRequestEncryped.WSget(Of jsonNotificacionesConsultar)(NotificationsConsultar.RemoteAddress))
+        Dim ex = Assert.Throws(Of WelbeToException)(Function() WebRequestEncryped.WSget(Of jsonNotificacionesConsultar)(NotificationsConsultar.RemoteAddress & "?data=unreadable"))
         Assert.Equal("El servidor no pudo leer la solicitud.", ex.Message)
     End Sub
 

@@ -5,7 +5,7 @@ Imports U = WelbeTo.My.Resources.UploadResourceStrings
 ''' <summary>
 ''' Shared declarations (SharedResources and its upload screen ShowUploadResource, as Main's
 ''' btnSharedResources opens them for the broker and office) against the backend stand-in. The Kit
-''' does not run here, so sending and downloading stop at its check.
+''' does not run here: sending and downloading stop at its check, unless a test plays the Kit.
 ''' </summary>
 <Collection("Screens")>
 Public Class SharedResourcesTests
@@ -40,6 +40,60 @@ Public Class SharedResourcesTests
         Using screen As New SharedResources(CloneDeclarationTests.Desp, "T12")
             Assert.Equal({"No se encuentran recursos en ariin."}, Driving(Sub() screen.Show()))
         End Using
+    End Sub
+
+    ''' <summary>
+    ''' The test plays the Kit: its process is this one (AppGlobals.KitExeName) and its main window a
+    ''' form titled as the Kit's, connected to office T12.
+    ''' </summary>
+    <Fact>
+    Public Sub SharedDeclarationUploadedRenamedAndDownloadedUnderANewNumberWithTheKitConnected()
+        CloneDeclarationTests.Declaration()
+        Dim kitName = AppGlobals.KitExeName, manager = KitOperations.ValidationManager
+        Try
+            Using kit As New Form With {.Text = "SIM Versión 9 - T12 - " & CloneDeclarationTests.Desp}, screen As New SharedResources(CloneDeclarationTests.Desp, "T12")
+                ' Shown before the Kit is looked for (on threads of its own), as the program's Main is: Mono's X11
+                ' driver must be set up on this thread first.
+                kit.Show()
+                AppGlobals.KitExeName = Process.GetCurrentProcess().ProcessName
+                KitOperations.ValidationManager = New KitWindowManager.ValidationManager(New KitWindowManager.ExecutionParameters With {.KitExeName = AppGlobals.KitExeName,
+                    .AppConfig = New KitWindowManager.Config.AppConfig With {.ConnectionStringNet = Connection}}, Logging.LogUtils.LoggerKitWindowManager())
+                WaitFor(Function() KitOperations.ValidationManager.GetApplicationWindows().ContainsKey(kit.Handle))
+                Assert.Equal({"No se encuentran recursos en ariin."}, Driving(Sub() screen.Show()))
+                Dim shown = Driving(Sub() screen.btnSubirNuevo.PerformClick(), Sub(f)
+                                                                                   Dim upload = CType(f, ShowUploadResource)
+                                                                                   upload.lvDeclarations.Items(0).Checked = True
+                                                                                   upload.btnAceptar.PerformClick()
+                                                                                   upload.Close()
+                                                                               End Sub)
+                Dim id = $"{Environment.MachineName}-{Iddt}"
+                Assert.Equal({U.CONFIRM_RESOURCE_UPLOAD, U.RECURSOS_AGREGADOS_OK & $"{Iddt}: {id}{Environment.NewLine}"}, shown)
+                Dim item = screen.lvResources.Items.Cast(Of ListViewItem)().Single(Function(i) i.SubItems(1).Text = id)
+                item.Selected = True
+                Driving(Sub() screen.ActualizarInformaciónToolStripMenuItem.PerformClick(), Sub(f)
+                                                                                                  Dim box = CType(f, InputBoxForm)
+                                                                                                  box.txtInput.Text = "NOTA NUEVA"
+                                                                                                  box.btnAceptar.PerformClick()
+                                                                                                  box.Close()
+                                                                                              End Sub)
+                ' The new note is sent and listed (the dialog's third argument is its pattern, the fourth its message).
+                Assert.Equal("NOTA NUEVA", screen.lvResources.Items(0).SubItems(3).Text)
+
+                ' Downloaded only while the Kit is connected to the screen's office.
+                screen.lvResources.Items(0).Checked = True
+                kit.Text = "SIM Versión 9 - T13 - " & CloneDeclarationTests.Desp
+                Assert.Equal({DRBrokerStrings.BR974}, Driving(Sub() screen.btnDownload.PerformClick()))
+                kit.Text = "SIM Versión 9 - T12 - " & CloneDeclarationTests.Desp
+                shown = Driving(Sub() screen.btnDownload.PerformClick())
+                Assert.Equal($"Resultado de las descargas: {vbCr}{id} se descargo correctamente con el MRN Provision 24T12IC04000041@{Environment.NewLine}", shown.Last())
+            End Using
+        Finally
+            AppGlobals.KitExeName = kitName
+            KitOperations.ValidationManager = manager
+        End Try
+        Assert.Equal("DDT1 ART2 SBT1 CPL1", CloneDeclarationTests.Rows("24T12IC04000041@"))
+        Dim db As New Database(Connection, Nothing), header = db.QueryDB(Of DDT)("SELECT * FROM DDT WHERE IDDT = '24T12IC04000041@'").Single()
+        Assert.Equal({"T12", CloneDeclarationTests.Desp, "I", "000041", "42"}, {header.CDDTBUR, header.CDDTAGR, header.CDDTSTUSGG, header.NDDTSEQ, db.GetNextNroInt.ToString()})
     End Sub
 
 End Class

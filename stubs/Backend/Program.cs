@@ -68,6 +68,7 @@ static partial class Program
         SenasaRoutes();
         CODRoutes();
         ValueSheetRoutes();
+        PosicionesRoutes();
     }
 
     static void Keep(string route, Func<JsonNode, Store, JsonNode> answer = null) =>
@@ -138,7 +139,8 @@ static partial class Program
                 string data = request.HttpMethod == "POST"
                     ? JsonNode.Parse(new StreamReader(request.InputStream, Encoding.UTF8).ReadToEnd())["Data"].GetValue<string>()
                     : request.QueryString["data"];
-                sent = JsonNode.Parse(Decrypt(data));
+                // A query that sends nothing (the suffixes, Posiciones) is an empty query.
+                sent = data == null ? new JsonObject() : JsonNode.Parse(Decrypt(data));
             }
         }
         catch (Exception ex)

@@ -43,8 +43,12 @@ static partial class Program
         Query(res + "ConsultarTodos", (q, s) => new JsonArray(Listed(q, s).Select(r => (JsonNode)Resource(r, s)).ToArray()));
 
         // One resource with its DataSet; none (an empty answer) when it is not kept.
-        Query(res + "DescargarProvisorio", (q, s) => s.Kept(res + "RegistrarProvisorio").LastOrDefault(r => Same(r["RecursoIDExt"], q["RecursoIDExt"])) is JsonNode r
-            ? new JsonObject(Resource(r, s).Append(new("ObjetoSerializado", r["ObjetoSerializado"]?.DeepClone())))
-            : new JsonObject());
+        Query(res + "DescargarProvisorio", (q, s) =>
+        {
+            if (s.Kept(res + "RegistrarProvisorio").LastOrDefault(r => Same(r["RecursoIDExt"], q["RecursoIDExt"])) is not JsonNode r) return new JsonObject();
+            var found = Resource(r, s);
+            found["ObjetoSerializado"] = r["ObjetoSerializado"]?.DeepClone();
+            return found;
+        });
     }
 }
