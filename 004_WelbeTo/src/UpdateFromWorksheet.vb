@@ -203,7 +203,7 @@ Public Class UpdateFromWorksheet
                     items = item.Split(" ")
                 End If
 
-                If (items.Length < 5 OrElse items.Length > 9) Then Throw New WelbeToException(ERR.BTC.Cancelations_Line_Format, line, ERR.BTC.Cancelations_Line_Example)
+                If (items.Length < 6 OrElse items.Length > 9) Then Throw New WelbeToException(ERR.BTC.Cancelations_Line_Format, line, ERR.BTC.Cancelations_Line_Example)
                 If (Not lARTs.Exists(Function(i) i.NARTEXT = items(0).PadLeft(4, "0"))) Then Throw New WelbeToException(ERR.BTC.AutoLiquidations_Line_NoArt, line)
                 If (Not Regex.IsMatch(items(1), FR.CDET)) Then Throw New WelbeToException(ERR.BTC.Cancelations_Line_CDET, line)
                 If (String.IsNullOrEmpty(items(2).PadLeft(4, "0"))) Then Throw New WelbeToException(ERR.BTC.Cancelations_Line_PTRORI_Empty, line)

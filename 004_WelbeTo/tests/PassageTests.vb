@@ -3,7 +3,7 @@ Imports DraftReader
 Imports WelbeTo
 
 ''' <summary>
-''' The deposit passage (Passage) as Main's btnDeposito opens it for an importer and office: a
+''' The deposit passage (Passage) as Main's btnDeposito opens it for a broker and office (its declarations for any importer): a
 ''' declaration is copied under the other status chosen, with its rows, on the SIM database.
 ''' </summary>
 <Collection("Screens")>
@@ -15,10 +15,10 @@ Public Class PassageTests
         Sim("DELETE FROM DDT WHERE IDDT LIKE '24T14ZF%'", "DELETE FROM LINEAS_DDT WHERE IDDT LIKE '24T14%'", "DELETE FROM PESAJE WHERE IDDT LIKE '24T14%'",
             "DELETE FROM GEN WHERE ISTA LIKE 'ZF%'", "DELETE FROM STA WHERE ISTA LIKE 'ZF%'", "DELETE FROM PRM WHERE CPRMPARAM = 'FecUltCx'",
             "INSERT INTO PRM (CPRMPARAM, CPRMVAL) VALUES ('FecUltCx', '15/03/2024')",
-            "INSERT INTO DDT (IDDT, ISTA, CDDTBUR, NDDTIMMIOE, LDDTNOMFOD, CDDTPRD) VALUES ('24T14ZFAP000123X', 'ZFAP', 'T14', '30714141414', 'DEPOSITO CATORCE', 'P0')",
+            "INSERT INTO DDT (IDDT, ISTA, CDDTBUR, CDDTAGR, NDDTIMMIOE, LDDTNOMFOD, CDDTPRD) VALUES ('24T14ZFAP000123X', 'ZFAP', 'T14', '20141414143', '30714141414', 'DEPOSITO CATORCE', 'P0')",
             "INSERT INTO LINEAS_DDT VALUES ('24T14ZFAP000123X', 1, 'LINEA UNO')", "INSERT INTO PESAJE VALUES ('24T14ZFAP000123X', 7, 'Z1', NULL)",
             "INSERT INTO GEN (ISTA, CDDTPRD) VALUES ('ZFAT', 'P1')", "INSERT INTO STA (ISTA, CSTACANDSO) VALUES ('ZFAP', 'AR')")
-        Using screen As New Passage("30714141414", "T14")
+        Using screen As New Passage("20141414143", "T14")
             Driving(Sub() screen.Show())
             Dim row = screen.lvDeclaraciones.Items.Cast(Of ListViewItem)().Single()
             Assert.Equal({"24T14ZFAP000123X", "30714141414", "DEPOSITO CATORCE", "ZFAP"}, row.SubItems.Cast(Of ListViewItem.ListViewSubItem)().Select(Function(s) s.Text))

@@ -107,6 +107,8 @@ Public Class UpdateCsvTests
         Assert.NotEmpty(screen.txtAutoLiq.Text)
         Assert.Equal({String.Format(ERR.BTC.AutoLiquidations_Line_NoArt, 3), R.MsgDocNoLinesNetWeights},
                      Apply(screen.txtPesoNeto, $"1{vbTab}1{vbCrLf}{vbCrLf}9{vbTab}1", screen.btnProcesarPesoNeto, screen.btnAplicarPesoNeto))
+        Assert.Equal({String.Format(ERR.BTC.Cancelations_Line_Format, 1, ERR.BTC.Cancelations_Line_Example), R.MsgDocNoLinesCancelations},
+                     Apply(screen.txtCancelaciones, $"1{vbTab}123456{vbTab}3{vbTab}0000{vbTab}8471.30.12.000B", screen.btnProcesarCancelaciones, screen.btnAplicarCancelaciones))
         Assert.Empty(Rows("SELECT NART FROM LQA WHERE ILIQ = '" & Iddt & "'"))
         Assert.Empty(Marked())
     End Sub

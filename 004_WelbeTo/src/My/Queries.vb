@@ -5,10 +5,10 @@ Namespace My
     ''' </summary>
     Friend Module Queries
 
-        ''' <summary>{0} the importer's CUIT, {1} the customs office: its declarations.</summary>
-        Public Const DDT_AllForBUR_And_TRans_FROM_DDT As String = "SELECT * FROM [DDT] WHERE [NDDTIMMIOE]='{0}' AND [CDDTBUR]='{1}' ORDER BY [IDDT]"
-        ''' <summary>{0} CUIT, {1} office, {2} the declaration.</summary>
-        Public Const DDT_For_BUR_CUIT_IDDT As String = "SELECT * FROM [DDT] WHERE [NDDTIMMIOE]='{0}' AND [CDDTBUR]='{1}' AND [IDDT]='{2}'"
+        ''' <summary>{0} the broker's CUIT, {1} the customs office: its declarations.</summary>
+        Public Const DDT_AllForBUR_And_TRans_FROM_DDT As String = "SELECT * FROM [DDT] WHERE [CDDTAGR]='{0}' AND [CDDTBUR]='{1}' ORDER BY [IDDT]"
+        ''' <summary>{0} the broker's CUIT, {1} office, {2} the declaration.</summary>
+        Public Const DDT_For_BUR_CUIT_IDDT As String = "SELECT * FROM [DDT] WHERE [CDDTAGR]='{0}' AND [CDDTBUR]='{1}' AND [IDDT]='{2}'"
         ''' <summary>{0} the operation date, {1} the status: its product codes in force.</summary>
         Public Const GENS_ProducIds_CODDSTDDT As String = "SELECT * FROM [GEN] WHERE [ISTA]='{1}' AND ([DGENEFF] IS NULL OR [DGENEFF]<='{0}') AND ([DGENFIN] IS NULL OR [DGENFIN]>='{0}')"
         ''' <summary>{0} the new declaration, {1} its status, {2} its number, {3} its product, {4} the one copied.</summary>
