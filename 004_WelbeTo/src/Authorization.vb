@@ -4,7 +4,7 @@
 ''' </summary>
 Public Module Authorization
 
-    ''' <summary>Exporting a declaration's reports needs a user with a role.</summary>
+    ''' <summary>Exporting a declaration's reports needs the lowest role, which every user has.</summary>
     Public Const ROLAE As ERole = ERole.Operador
 
     Public Const EMPTY As String = ""

@@ -871,10 +871,10 @@ Public Class Exportable
             listResumen.Add(New ResumenDeclaracionModel() With {.Dato = My.Resources.Exp_R_Fob, .Caratula = CStr(StringToNum(resm.MDDTFOB.ToString(), 2)) _
                                     , .SumaItems = FormaToNum(resm.MARTFOB, 2), .Diferencia = FormaToNum(resm.MDDTFOB, 2) - FormaToNum(resm.MARTFOB, 2)})
             listResumen.Add(New ResumenDeclaracionModel() With {.Dato = My.Resources.Exp_R_Ajustes_Int, .Caratula = CStr(StringToNum(resm.MTPRAJUINC.ToString(), 2)) _
-                                    , .SumaItems = FormaToNum(resm.MTPRAJUINC, 2), .Diferencia = FormaToNum(resm.MTPRAJUINC, 2) - FormaToNum(resm.MTPRAJUINC, 2)})
+                                    , .SumaItems = FormaToNum(resm.MARTAJUINC, 2), .Diferencia = FormaToNum(resm.MTPRAJUINC, 2) - FormaToNum(resm.MARTAJUINC, 2)})
             ''/* ajustes a deducir */
             listResumen.Add(New ResumenDeclaracionModel() With {.Dato = My.Resources.Exp_R_Ajustes_Ded, .Caratula = CStr(StringToNum(resm.MTPRAJUDED.ToString(), 2)) _
-                                    , .SumaItems = FormaToNum(resm.MTPRAJUDED, 2), .Diferencia = FormaToNum(resm.MTPRAJUDED, 2) - FormaToNum(resm.MTPRAJUDED, 2)})
+                                    , .SumaItems = FormaToNum(resm.MARTAJUDED, 2), .Diferencia = FormaToNum(resm.MTPRAJUDED, 2) - FormaToNum(resm.MARTAJUDED, 2)})
             listResumen.Add(New ResumenDeclaracionModel() With {.Dato = My.Resources.Exp_R_Brutos, .Caratula = CStr(StringToNum(resm.QBULUMMBRT.ToString(), 2)) _
                                     , .SumaItems = Nothing, .Diferencia = Nothing})
             ' Net weight row: the difference is item net weight minus header gross weight. For

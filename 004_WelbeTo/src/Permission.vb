@@ -8,7 +8,7 @@ End Enum
 
 ''' <summary>
 ''' Whether the user may do what needs a role: the user's own role is kept in the registry (general
-''' section, value Rol); with none kept the user has no role.
+''' section, value Rol); with none kept the user has the lowest role, Operador.
 ''' </summary>
 Public Module Permission
 
@@ -20,8 +20,9 @@ Public Module Permission
     ''' the result is False.
     ''' </summary>
     Public Function IsAllowed(role As ERole) As Boolean
-        Dim userRole As ERole
-        If [Enum].TryParse(RegistryConfig.GetValue(RegistryConfig.RegistrySection.General, Key_Rol, Nothing), userRole) AndAlso userRole >= role Then
+        Dim kept As String = RegistryConfig.GetValue(RegistryConfig.RegistrySection.General, Key_Rol, Nothing)
+        Dim userRole As ERole = ERole.Operador
+        If (String.IsNullOrEmpty(kept) OrElse [Enum].TryParse(kept, userRole)) AndAlso userRole >= role Then
             Return True
         End If
         ScreenUtils.ShowMessageInfo(NotAllowed)

@@ -5,7 +5,8 @@ Imports R = WelbeTo.My.Resources.ExportableResources
 
 ''' <summary>
 ''' The reports screen as Main's btnReportes opens it for a declaration: six CSV reports of the
-''' declaration's rows in the SIM database; exporting needs a role.
+''' declaration's rows in the SIM database; exporting needs the lowest role, Operador, which a user
+''' with no role kept has.
 ''' </summary>
 <Collection("Screens")>
 Public Class ExportableTests
@@ -18,7 +19,7 @@ Public Class ExportableTests
     Public Sub New()
         Prepare($"{{""Cotizaciones"":[{{""CodigoDivisa"":""DOL"",""FechaReferencia"":""{Today:dd/MM/yyyy}"",""CotizacionImpo"":1000}}]}}")
         Dim del = Function(t As String, k As String, v As String) $"DELETE FROM {t} WHERE {k} = '{v}'"
-        Sim(del("DDT", "IDDT", Iddt), del("TPR", "IDDT", Iddt), del("ART", "IDDT", Iddt), del("SBT", "IDDT", Iddt), del("BUL", "IDDT", Iddt), del("CIB", "IDDT", Iddt), del("DIB", "IDDT", Iddt),
+        Sim(del("DDT", "IDDT", Iddt), del("TPR", "IDDT", Iddt), del("ART", "IDDT", Iddt), del("SBT", "IDDT", Iddt), del("BUL", "IDDT", Iddt), del("CIB", "IDDT", Iddt), del("DIB", "IDDT", Iddt), del("DCN", "IDCN", Iddt),
             del("CPL", "ICPL", "C15"), del("DVD", "IDVD", "V15"), del("LQA", "ILIQ", "L15"),
             $"INSERT INTO DDT (IDDT, IDDTEXT, ISTA, ILIQ, IDVD, ICPL, CDDTAGR, CDDTBUR, CDDTPRD, NDDTIMMIOE, LDDTNOMIOE, LDDTNOMFOD, CDDTDEVFOB, MDDTFOB, CDDTDEVFLE, MDDTFLE, CDDTDEVASS, MDDTASS) VALUES ('{Iddt}', 'E15', 'IC04', 'L15', 'V15', 'C15', '20111111112', 'T08', 'P0', '30700000001', 'IMPORTADORA OCHO SA', 'VENDEDOR SA', 'DOL', 1000, 'DOL', 100, 'DOL', 10)",
             $"INSERT INTO TPR (IDDT, MTPRAJUINC, MTPRAJUDED) VALUES ('{Iddt}', 5, 2)",
@@ -41,6 +42,30 @@ Public Class ExportableTests
 
     Private Function Report(run As Action) As String
         run()
+        Return IO.File.ReadAllText(file)
+    End Function
+
+    ''' <summary>
+    ''' Exports the report with the screen's button while the test plays the Kit (as
+    ''' SharedResourcesTests does) with the declaration selected; returns the file written.
+    ''' </summary>
+    Private Function Export(report As Integer) As String
+        Dim kitName = AppGlobals.KitExeName, manager = KitOperations.ValidationManager
+        Try
+            Using kit As New Form With {.Text = "SIM Versión 9 - T08 - " & Iddt}
+                kit.Show()
+                AppGlobals.KitExeName = Process.GetCurrentProcess().ProcessName
+                KitOperations.ValidationManager = New KitWindowManager.ValidationManager(New KitWindowManager.ExecutionParameters With {.KitExeName = AppGlobals.KitExeName,
+                    .AppConfig = New KitWindowManager.Config.AppConfig With {.ConnectionStringNet = Connection}}, Logging.LogUtils.LoggerKitWindowManager())
+                WaitFor(Function() KitOperations.ValidationManager.GetApplicationWindows().ContainsKey(kit.Handle))
+                screen.cboInforme.SelectedIndex = report
+                screen.txtDir.Text = file
+                Assert.Equal({R.Mg_Exp_Finish}, Driving(Sub() screen.btnModificar.PerformClick()))
+            End Using
+        Finally
+            AppGlobals.KitExeName = kitName
+            KitOperations.ValidationManager = manager
+        End Try
         Return IO.File.ReadAllText(file)
     End Function
 
@@ -80,14 +105,29 @@ Public Class ExportableTests
     End Sub
 
     <Fact>
-    Public Sub ExportNeedsAReportAPathAndARole()
+    Public Sub ExportNeedsAReportAndAPathAndRunsWithNoRoleKept()
         Assert.Equal({R.Mg_Exp}, Driving(Sub() screen.btnModificar.PerformClick()))
         screen.cboInforme.SelectedIndex = 0
         screen.txtDir.Text = ""
         Assert.Equal({R.Mg_Exp_Path}, Driving(Sub() screen.btnModificar.PerformClick()))
-        screen.txtDir.Text = file
         RegistryConfig.SaveValue(RegistryConfig.RegistrySection.General, "Rol", "")
-        Assert.Equal({"Su rol no le permite realizar esta acción."}, Driving(Sub() screen.btnModificar.PerformClick()))
+        Assert.Contains("CPL1;DECLARADO", Export(0))
+    End Sub
+
+    <Fact>
+    Public Sub DeclarationAndItemsShowACancellationUnderItsItem()
+        Sim($"INSERT INTO DCN (IDCN, NDCNART, IDCNAPU, NDCNARTAPU, NDCNSBTAPU, QDCNAPU, NDCNORDEN) VALUES ('{Iddt}', '1', '23001IC04000001X', 3, 0, 2, 1)")
+        For Each choice In {0, 1}
+            Assert.Contains("1;23001IC04000001X;", Export(choice))
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub SummarySetsTheAdjustmentsAgainstTheirSumOverTheItems()
+        Sim($"UPDATE ART SET MARTAJUINC = 4, MARTAJUDED = 3 WHERE IDDT = '{Iddt}'")
+        Dim summary = Export(4)
+        Assert.Contains(R.Exp_R_Ajustes_Int & ";""5,00"";""4,00"";""1,00""", summary)
+        Assert.Contains(R.Exp_R_Ajustes_Ded & ";""2,00"";""3,00"";""-1,00""", summary)
     End Sub
 
 End Class

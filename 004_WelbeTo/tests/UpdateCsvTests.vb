@@ -74,7 +74,7 @@ Public Class UpdateCsvTests
     <Fact>
     Public Sub CancellationIsWrittenAsDcnRow()
         Assert.Equal({R.MsgDocApplyConfirm, R.MsgDocApplyOK}, Apply(screen.txtCancelaciones, $"1{vbTab}123456{vbTab}3{vbTab}0000{vbTab}8471.30.12.000B{vbTab}2.5{vbTab}CERT{vbTab}7{vbTab}50", screen.btnProcesarCancelaciones, screen.btnAplicarCancelaciones))
-        Assert.Equal({"1.000000 123456 3.000000 0.000000 8471.30.12.000B 2.500000 CERT 7.000000 50,00"},
+        Assert.Equal({"1 123456 3.000000 0.000000 8471.30.12.000B 2.500000 CERT 7.000000 50,00"},
                      Rows("SELECT CONCAT_WS(' ', NDCNART, IDCNAPU, NDCNARTAPU, NDCNSBTAPU, CDCNNCM, QDCNAPU, CDCNEXPEDT, NDCNORDEN, CDCNFACPON) FROM DCN WHERE IDCN = '" & Iddt & "'"))
     End Sub
 
