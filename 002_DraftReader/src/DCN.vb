@@ -6,7 +6,7 @@
 Public Class DCN
 
     Public Property IDCN As String
-    Public Property NDCNART As String
+    Public Property NDCNART As Integer?
     Public Property IDCNAPU As String
     Public Property NDCNARTAPU As Decimal?
     Public Property NDCNSBTAPU As Decimal?

@@ -116,7 +116,7 @@ Public Class ExportableTests
 
     <Fact>
     Public Sub DeclarationAndItemsShowACancellationUnderItsItem()
-        Sim($"INSERT INTO DCN (IDCN, NDCNART, IDCNAPU, NDCNARTAPU, NDCNSBTAPU, QDCNAPU, NDCNORDEN) VALUES ('{Iddt}', '1', '23001IC04000001X', 3, 0, 2, 1)")
+        Sim($"INSERT INTO DCN (IDCN, NDCNART, IDCNAPU, NDCNARTAPU, NDCNSBTAPU, QDCNAPU, NDCNORDEN) VALUES ('{Iddt}', '0001', '23001IC04000001X', 3, 0, 2, 1)")
         For Each choice In {0, 1}
             Assert.Contains("1;23001IC04000001X;", Export(choice))
         Next
