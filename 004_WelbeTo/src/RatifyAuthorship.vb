@@ -47,7 +47,7 @@ Public Class RatifyAuthorship
                 Dim oService As RatifyAuthorshipService = New RatifyAuthorshipService()
                 Dim lstDeclarationsSaved As List(Of String) = New List(Of String)
 
-                For Each lvitem As ListViewItem In lvDeclarationToRegister.Items
+                For Each lvitem As ListViewItem In lvDeclarationToRegister.Items.Cast(Of ListViewItem).ToList()
                     oService.RegistrarDeclaracionesParaAutoria(lvitem.SubItems(0).Text) 'Identificacion
                     lvDeclarationToRegister.Items.Remove(lvitem)
                     lstDeclarationsSaved.Add(lvitem.SubItems(0).Text) 'Identificacion

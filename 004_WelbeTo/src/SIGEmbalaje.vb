@@ -51,7 +51,7 @@ Public Class SIGEmbalaje
                 Dim lSigEmbalajeService = New SIGEmbalajeService
                 ' Ids are collected as each row is saved, so only saved rows are sent.
                 Dim lItemsSavedIdDt As List(Of String) = New List(Of String)
-                For Each Item As ListViewItem In lvDeclarationToVincular.Items
+                For Each Item As ListViewItem In lvDeclarationToVincular.Items.Cast(Of ListViewItem).ToList()
                     lSigEmbalajeService.GuardaVinculacionDeDeclaracion(CType(Item.Tag, jsonSenasaConsulta))
                     lvDeclarationToVincular.Items.Remove(Item)
                     lItemsSavedIdDt.Add(Item.SubItems(0).Text)

@@ -65,4 +65,20 @@ Public Class RatifyAuthorshipTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub EveryRowRegistered()
+        Dim ids = {Iddt, "24001IC04000002B"}
+        Prepare($"{{""Declaraciones"": [{String.Join(", ", ids.Select(Function(i) $"{{""Declaracion"": ""{i}"", ""CUITDespachante"": ""{Cuit}"", ""Importador"": ""30712345671"", ""FechaOficializacion"": ""2024-03-01T00:00:00""}}"))}]}}")
+        Using screen As New RatifyAuthorship(Cuit, "001")
+            screen.Show()
+            For Each id In ids
+                screen.txtIDDT.Text = id
+                screen.ValidateChildren()
+            Next
+            ' The login closed unanswered: the declarations stay registered, unsent.
+            Driving(Sub() screen.btnSave.PerformClick(), Sub(f) f.Close())
+            Assert.All(ids, Sub(id) Assert.Contains($"""Iddtext"": ""{id}""", Kept()))
+        End Using
+    End Sub
+
 End Class

@@ -62,4 +62,22 @@ Public Class SIGEmbalajeTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub EveryRowLinked()
+        Dim ids = {Iddt, "24001IC04000002B"}
+        Prepare($"{{""SenasaDeclaraciones"": [{String.Join(", ", ids.Select(Function(i) $"{{""Iddtext"": ""{i}"", ""CUITDespachante"": ""{Cuit}"", ""CUITImportador"": ""30712345671"", ""FechaOficializacion"": ""2024-03-01T00:00:00""}}"))}]}}")
+        Using screen As New SIGEmbalaje(Cuit, "001")
+            screen.Show()
+            For Each id In ids
+                screen.txtDDJJSenasa.Text = "DDJJ77"
+                screen.txtIDDT.Text = id
+                screen.ValidateChildren()
+                screen.btnSIGInsertar.PerformClick()
+            Next
+            ' The login closed unanswered: the links stay saved, unsent.
+            Driving(Sub() screen.btnSave.PerformClick(), Sub(f) f.Close())
+            Assert.Equal(2, Regex.Matches(Kept(), """DDJJSENASA"": ""DDJJ77""").Count)
+        End Using
+    End Sub
+
 End Class
