@@ -5,7 +5,7 @@ Partial Class ValueSheet
     'Se puede modificar usando el Diseñador de Windows Forms.  
     'No lo modifique con el editor de código.
     <System.Diagnostics.DebuggerStepThrough()> _
-    Private Sub InitializeComponent() Handles rbContratoVtaSi.CheckedChanged
+    Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container()
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(ValueSheet))
         Me.PanelForm = New System.Windows.Forms.Panel()
