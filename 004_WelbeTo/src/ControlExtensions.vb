@@ -18,12 +18,14 @@ Public Module ControlExtensions
     End Function
 
     ''' <summary>
-    ''' Makes the combo box required or not, as asked, and checks it; True when valid.
+    ''' Checks the combo box as required or not, as asked, then leaves it as it was; True when valid.
     ''' </summary>
     <Extension()>
     Public Function ValidateCombobox(cbo As ComboBox, validator As RequiredValidator, required As Boolean) As Boolean
+        Dim wasRequired As Boolean = validator.GetRequired(cbo)
         validator.SetRequired(cbo, required)
-        Return validator.ValidateControl(cbo)
+        ValidateCombobox = validator.ValidateControl(cbo)
+        validator.SetRequired(cbo, wasRequired)
     End Function
 
     ''' <summary>

@@ -180,4 +180,28 @@ Public Class ValueSheetTests
         Assert.Equal(5D, dialog.result.Single().conceptos.Single(Function(c) c.Concepto = RStr.msgCon113).Importe)
     End Sub
 
+    <Fact>
+    Public Sub QuestionFourAnsweredYesLeavesTheSheetWorking()
+        Prepare(Data(Sheet(0, "ACME INC"), Sheet(1, "BETA LLC")))
+        Driving(Sub() screen.btnIDDT.PerformClick(), ConsDeclarationsTests.Pick(0))
+        Dim shown = screen.txtIDDT
+        AnswerAll()
+        screen.rbContratoVtaSi.Checked = True
+        Assert.Same(shown, screen.txtIDDT)
+        screen.btnNext.PerformClick()
+        Assert.Equal("BETA LLC", screen.txtVendedor.Text)
+    End Sub
+
+    <Fact>
+    Public Sub ConceptInsertedByHandBlocksNoOtherButton()
+        Prepare(Data(Sheet(0, "ACME INC"), Sheet(1, "BETA LLC")))
+        Driving(Sub() screen.btnIDDT.PerformClick(), ConsDeclarationsTests.Pick(0))
+        AnswerAll()
+        screen.cboAjusteIncDed.SelectedIndex = 0
+        screen.txtImporteAjuste.Text = "10"
+        screen.btnInsertarAjuste.PerformClick()
+        screen.btnNext.PerformClick()
+        Assert.Equal("BETA LLC", screen.txtVendedor.Text)
+    End Sub
+
 End Class
