@@ -70,11 +70,11 @@ Public Class ProcessFile
 
             Dim sDirectory As String
             If Not String.IsNullOrEmpty(_pDirectorio) Then
-                Dim arrDir As String() = _pDirectorio.Split("\"c)
-                ' Keeps the trailing backslash, because later code joins the directory and file
-                ' name with no separator. Example: "C:\In\F1" gives directory "C:\IN\" and item
+                Dim arrDir As String() = _pDirectorio.Split(IO.Path.DirectorySeparatorChar)
+                ' Keeps the trailing separator, because later code joins the directory and file
+                ' name with no separator. Example: "C:\In\f1" gives directory "C:\In\" and item
                 ' "F1".
-                sDirectory = _pDirectorio.Replace(arrDir(arrDir.Length - 1), "").ToUpper
+                sDirectory = _pDirectorio.Replace(arrDir(arrDir.Length - 1), "")
                 Dim listFile As New ListViewItem(UCase(arrDir(arrDir.Length - 1)))
 
                 listFile.SubItems.Add("")
@@ -86,7 +86,7 @@ Public Class ProcessFile
                 sDirectory = ObtenerDirectorio()
             End If
 
-            lblDescDirectorio.Text = UCase(sDirectory)
+            lblDescDirectorio.Text = sDirectory
 
         Catch ex As WelbeToException
             ShowMessageInfo(ex.Message)
@@ -378,12 +378,12 @@ Public Class ProcessFile
         OpenFileDialog1.Filter = LineasGeneraleBasico
         If OpenFileDialog1.ShowDialog = Windows.Forms.DialogResult.OK Then
             lvFiles.Items.Clear()
-            ' Full path minus the file name, uppercased, with the trailing backslash. Example:
-            ' "C:\In\a.x" gives "C:\IN\".
-            lblDescDirectorio.Text = UCase(Mid(OpenFileDialog1.FileName, 1, OpenFileDialog1.FileName.Length - OpenFileDialog1.SafeFileName.Length))
+            ' Full path minus the file name, with the trailing separator. Example:
+            ' "C:\In\a.x" gives "C:\In\".
+            lblDescDirectorio.Text = Mid(OpenFileDialog1.FileName, 1, OpenFileDialog1.FileName.Length - OpenFileDialog1.SafeFileName.Length)
             For Each sFile As String In OpenFileDialog1.FileNames
-                ' Both strings are uppercased so Replace matches the directory prefix.
-                Dim listFile As New ListViewItem(UCase(sFile).Replace(lblDescDirectorio.Text, ""))
+                ' The directory prefix is removed before the name is uppercased.
+                Dim listFile As New ListViewItem(UCase(sFile.Replace(lblDescDirectorio.Text, "")))
                 listFile.SubItems.Add("")
                 lvFiles.Items.Add(listFile)
             Next

@@ -90,7 +90,7 @@ Public Class ReflexService
 
     ''' <summary>
     ''' Uses DraftReader.WebRequest with form fields keyed by ReflexDescargarArchivo, rather than
-    ''' the JSON helpers. The file is written to pathDestiny\nameFile.
+    ''' the JSON helpers. The file is written to nameFile in the folder pathDestiny.
     ''' </summary>
     Public Function DownloadFile(pathFile As String, nameFile As String, pathDestiny As String) As Boolean
 
@@ -99,7 +99,7 @@ Public Class ReflexService
             {ReflexDescargarArchivo.key2, nameFile}
         }
 
-        Return DraftReader.WebRequest.WSpostDownloadFile(ReflexDescargarArchivo.RemoteAddress, model, String.Format("{0}\{1}", pathDestiny, nameFile), False)
+        Return DraftReader.WebRequest.WSpostDownloadFile(ReflexDescargarArchivo.RemoteAddress, model, IO.Path.Combine(pathDestiny, nameFile), False)
 
     End Function
 

@@ -101,27 +101,43 @@ IESPNCE=8471.30.12.000B
         Return reader
     End Function
 
+    ''' <summary>Main opens ProcessFile on the draft's full path in a folder with lower-case letters, with the
+    ''' destination office, as Reflex hands over its download. The test plays the Kit's main window.</summary>
     <Fact>
     Public Sub ValidDraftIsSavedAndShownAsOK()
-        Dim reader = Check(Write(Draft))
-        Assert.Empty(reader.ListOfErrors)
-        reader.SaveInDatabase()
+        Prepare("{}")
+        AppGlobals.IsPremium = True
+        Dim manager = KitOperations.ValidationManager, main = WelbeTo.My.MyProject.Forms.Main
+        Dim row As ListViewItem
+        Try
+            Using kit As New Form With {.Text = "SIM Versión"}
+                kit.Show()
+                KitOperations.ValidationManager = New KitWindowManager.ValidationManager(New KitWindowManager.ExecutionParameters With {
+                    .AppConfig = New KitWindowManager.Config.AppConfig With {.ConnectionStringNet = Connection}}, Logging.LogUtils.LoggerKitWindowManager())
+                Assert.Empty(Driving(Sub()
+                                         main.Show()
+                                         main.DeterminateReadFileOption(Write(Draft), "913")
+                                         WaitFor(Function() TypeOf main.PanelDesktop.Tag Is ViewProcessFile)
+                                     End Sub))
+                row = Assert.IsType(Of ViewProcessFile)(main.PanelDesktop.Tag).lvFiles.Items(0)
+            End Using
+        Finally
+            main.Dispose()
+            WelbeTo.My.MyProject.Forms.Main = Nothing
+            KitOperations.ValidationManager = manager
+            AppGlobals.IsPremium = False
+        End Try
+        Dim iddt = row.SubItems(1).Text
+        Assert.Equal({"DRAFT.TXT", iddt, "OK"}, row.SubItems.Cast(Of ListViewItem.ListViewSubItem).Select(Function(s) s.Text))
+        Assert.Equal(System.Drawing.Color.Green, row.ForeColor)
 
-        Assert.Matches("^24913TR13[0-9]{6}@$", reader.IDDT)
+        Assert.Matches("^24913TR13[0-9]{6}@$", iddt)
         Dim db As New Database(Connection, Nothing)
-        Dim ddt = db.QueryDB(Of DDT)($"SELECT * FROM DDT WHERE IDDT = '{reader.IDDT}'").Single()
+        Dim ddt = db.QueryDB(Of DDT)($"SELECT * FROM DDT WHERE IDDT = '{iddt}'").Single()
         Assert.Equal({"20123456786", "30712345671", "IMPORTADORA DE PRUEBA", "I"}, {ddt.CDDTAGR, ddt.NDDTIMMIOE, ddt.LDDTNOMIOE, ddt.CDDTSTUDEV})
-        Dim items = db.QueryDB(Of ART)($"SELECT * FROM ART WHERE IDDT = '{reader.IDDT}' ORDER BY NART")
+        Dim items = db.QueryDB(Of ART)($"SELECT * FROM ART WHERE IDDT = '{iddt}' ORDER BY NART")
         Assert.Equal({"0001", "0002"}, items.Select(Function(a) a.NART))
         Assert.Equal("8471.30.12.000B", items(0).IESPNCE)
-
-        Using view As New ViewProcessFile(New List(Of ReadFiles) From {New ReadFiles With {.FileName = "DRAFT.TXT",
-                .Status = ReadFiles.StatusEnum.OK, .ResultFile = New List(Of Result) From {New Result With {.IDDT = reader.IDDT}}}})
-            view.Show()
-            Dim row = view.lvFiles.Items(0)
-            Assert.Equal({"DRAFT.TXT", reader.IDDT, "OK"}, row.SubItems.Cast(Of ListViewItem.ListViewSubItem).Select(Function(s) s.Text))
-            Assert.Equal(System.Drawing.Color.Green, row.ForeColor)
-        End Using
     End Sub
 
     <Theory>
