@@ -27,10 +27,11 @@ Public Class Notifications
     Public Overloads Sub Show(notification As jsonNotificacionesConsultar)
         _notification = notification
         MyBase.Show(Owner)
+        Home_Shown(Me, EventArgs.Empty)
     End Sub
 
 
-    Private Sub Home_Shown(sender As Object, e As EventArgs) Handles MyBase.Shown
+    Private Sub Home_Shown(sender As Object, e As EventArgs)
         Try
             Visible = True
 

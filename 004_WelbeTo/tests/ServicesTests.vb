@@ -3,7 +3,7 @@ Imports WelbeTo
 
 ''' <summary>
 ''' The calls to the backend through the program's own services, against the stand-in (stubs/Backend),
-''' which keeps one unread notification for this workstation.
+''' which keeps two unread notifications for this workstation.
 ''' </summary>
 <Collection("Screens")>
 Public Class ServicesTests
@@ -12,7 +12,8 @@ Public Class ServicesTests
 
     Public Sub New()
         Prepare("{""Notificaciones"": [{""ID"": """ & NoticeId.ToString() & """, ""IdentPuesto"": null, ""NroCliente"": 0, " &
-                """Mensaje"": ""{\\rtf1 Aviso de prueba}"", ""Leido"": ""N"", ""FechaPublicacion"": ""2025-01-01T00:00:00""}]}")
+                """Mensaje"": ""{\\rtf1 Aviso de prueba}"", ""Leido"": ""N"", ""FechaPublicacion"": ""2025-01-01T00:00:00""}, {""ID"": """ & Guid.NewGuid().ToString() &
+                """, ""IdentPuesto"": null, ""NroCliente"": 0, ""Mensaje"": ""{\\rtf1 Segundo aviso}"", ""Leido"": ""N"", ""FechaPublicacion"": ""2025-01-02T00:00:00""}]}")
     End Sub
 
     ''' <summary>Shows a new main window (its Load sets the timers), hands it to check and closes it; returns the texts of the message boxes.</summary>
@@ -45,7 +46,7 @@ Public Class ServicesTests
     End Sub
 
     <Fact>
-    Public Sub TimerShowsKeptNotificationAndClosingMarksItRead()
+    Public Sub TimerShowsEachNotificationWithItsTextAndClosingMarksItRead()
         Assert.Empty(WithMain(Sub(main)
                                   Run(main.TimerNotifications, "OnTick", EventArgs.Empty)
                                   Dim form = CType(GetType(Main).GetField("NotificationForm", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(main), Notifications)
@@ -56,6 +57,12 @@ Public Class ServicesTests
 
                                   form.btnExit.PerformClick()
                                   Assert.False(form.Visible)
+
+                                  ' The next tick shows the next one, with its own text.
+                                  Run(main.TimerNotifications, "OnTick", EventArgs.Empty)
+                                  WaitFor(Function() form.Visible)
+                                  Assert.Equal("Segundo aviso", form.rtbMessage.Text.Trim())
+                                  form.btnExit.PerformClick()
                                   Assert.Null(NotificationsService.GetNotifications())
                               End Sub))
     End Sub
