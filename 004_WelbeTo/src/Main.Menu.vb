@@ -134,6 +134,10 @@ Partial Public Class Main
         WindowState = If(WindowState = FormWindowState.Normal, FormWindowState.Maximized, FormWindowState.Normal)
     End Sub
 
+    Private Sub btnMinimize_Click(sender As Object, e As EventArgs) Handles btnMinimize.Click
+        WindowState = FormWindowState.Minimized
+    End Sub
+
     ''' <summary>The activation button asks the licence server again now.</summary>
     Private Sub OpenActivation()
         VerificarVersion()

@@ -75,4 +75,16 @@ Public Class MainTests
         Regedit.RegBorraKey(Regedit.APL.WELBETO, "TestActivation")
     End Sub
 
+    ''' <summary>
+    ''' Xvfb has no window manager to minimize the window, and Mono's WindowState asks the X server (Normal):
+    ''' the state set is read where Mono's Form keeps it.
+    ''' </summary>
+    <Fact>
+    Public Sub MinimizeButtonMinimizes()
+        Assert.Empty(ShowMain(Sub(main)
+                                  main.btnMinimize.PerformClick()
+                                  Assert.Equal(FormWindowState.Minimized, GetType(Form).GetField("window_state", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(main))
+                              End Sub))
+    End Sub
+
 End Class
