@@ -97,6 +97,8 @@ Public Class AppGlobals
         If show Then
             OnMainThread(Sub()
                              InputPrintForm = New PrintOptions()
+                             ' BeginInvoke needs the form's window handle, which a new form has not made yet.
+                             Dim handle As IntPtr = InputPrintForm.Handle
                              InputPrintForm.BeginInvoke(New MethodInvoker(Sub() InputPrintForm.ShowDialog(iddt, operacion, hojaDesde, hojaHasta, hojasCaratula, cuitImpo)))
                          End Sub)
         ElseIf InputPrintForm IsNot Nothing Then

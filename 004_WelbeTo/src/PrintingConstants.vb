@@ -46,10 +46,11 @@ Public Module VarEntorno
     End Enum
 
     ''' <summary>
-    ''' The variable's value, or defaultValue when it is not set.
+    ''' The variable's value, or defaultValue when it is not set. Where the system keeps no user's
+    ''' variables (Linux), they are in the process's environment.
     ''' </summary>
     Public Function GetVarEntorno(ambito As AmbitoEntorno, variable As VariableEntorno, defaultValue As String) As String
-        Return If(Environment.GetEnvironmentVariable(variable.ToString(), CType(ambito, EnvironmentVariableTarget)), defaultValue)
+        Return If(If(Environment.GetEnvironmentVariable(variable.ToString(), CType(ambito, EnvironmentVariableTarget)), Environment.GetEnvironmentVariable(variable.ToString())), defaultValue)
     End Function
 
 End Module

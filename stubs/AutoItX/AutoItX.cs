@@ -1,7 +1,11 @@
 // Stand-in for AutoIt's AutoItX (AutoIt.AutoItX), which drives the Kit's windows and controls.
-// Only the members that KitWindowManager and WelbeTo call. The Kit does not run here, so no window
-// or control is found: handles are IntPtr.Zero, texts empty, counts 0 and every command fails (0).
+// Only the members that KitWindowManager and WelbeTo call. The Kit does not run here: no window is
+// found, and a control only in this process's own forms (a test playing a Kit window); otherwise
+// handles are IntPtr.Zero, texts empty, counts 0 and every command fails (0).
 using System;
+using System.Collections.Generic;
+using System.Linq;
+using System.Windows.Forms;
 
 namespace AutoIt
 {
@@ -12,7 +16,23 @@ namespace AutoIt
         public static IntPtr WinGetHandle(string title) => IntPtr.Zero;
         public static string WinGetTitle(string title) => string.Empty;
         public static string WinGetTitle(IntPtr hWnd) => string.Empty;
-        public static IntPtr ControlGetHandle(IntPtr hWnd, string control) => IntPtr.Zero;
+
+        /// <summary>
+        /// The control of a form of this process whose text and class fit the query ("[TEXT:&amp;Imprimir;CLASS:Button]");
+        /// a WinForms control's class is its type's name, and the control must have its window. Otherwise IntPtr.Zero.
+        /// </summary>
+        public static IntPtr ControlGetHandle(IntPtr hWnd, string control)
+        {
+            var window = hWnd == IntPtr.Zero ? null : Control.FromHandle(hWnd);
+            if (window == null) return IntPtr.Zero;
+            var query = control.Trim('[', ']').Split(';').Select(p => p.Split(new[] { ':' }, 2)).ToList();
+            var found = Inside(window).FirstOrDefault(c => c.IsHandleCreated &&
+                query.All(p => p.Length == 2 && (p[0] == "TEXT" ? c.Text == p[1] : p[0] == "CLASS" && c.GetType().Name == p[1])));
+            return found?.Handle ?? IntPtr.Zero;
+        }
+
+        private static IEnumerable<Control> Inside(Control parent) => parent.Controls.Cast<Control>().SelectMany(c => new[] { c }.Concat(Inside(c)));
+
         public static string ControlGetText(IntPtr hWnd, IntPtr hCtrl) => string.Empty;
         public static int ControlFocus(IntPtr hWnd, IntPtr hCtrl) => 0;
         public static int ControlSend(IntPtr hWnd, IntPtr hCtrl, string keys) => 0;

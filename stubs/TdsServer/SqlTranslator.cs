@@ -1,5 +1,7 @@
 // Stand-in for SQL Server: the few T-SQL forms the project's queries use that MariaDB (sql_mode=MSSQL)
 // does not take as they are, rewritten into MariaDB's own.
+using System.Collections.Generic;
+using System.Linq;
 using System.Text.RegularExpressions;
 
 namespace TdsServer
@@ -18,6 +20,16 @@ namespace TdsServer
         static readonly Regex TranCount = new Regex(@"@@TRANCOUNT\b", Opt);
         // SQL Server names the SIM tables' NUMERIC columns "numeric"; MariaDB knows NUMERIC only as DECIMAL.
         static readonly Regex ColumnsDataType = new Regex(@"\bDATA_TYPE\b(?=.*\bFROM\s+INFORMATION_SCHEMA\.COLUMNS\b)", Opt);
+
+        // SQL Server finds a table whatever the case of its name; MariaDB (lower_case_table_names=0) only under its own.
+        static readonly Regex TableName = new Regex(@"\b(FROM|JOIN|UPDATE|INTO|TABLE)(\s+)(\w+)\b", Opt);
+
+        /// <summary>The names after FROM, JOIN, UPDATE, INTO and TABLE.</summary>
+        public static IEnumerable<string> TableNames(string sql) => TableName.Matches(sql).Select(m => m.Groups[3].Value);
+
+        /// <summary>Each of those names in the case of the table it names in tables (keyed in any case).</summary>
+        public static string TableCase(string sql, IDictionary<string, string> tables) =>
+            TableName.Replace(sql, m => m.Groups[1].Value + m.Groups[2].Value + (tables.TryGetValue(m.Groups[3].Value, out var t) ? t : m.Groups[3].Value));
 
         public static string Translate(string sql, int tranCount)
         {

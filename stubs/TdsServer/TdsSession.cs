@@ -33,6 +33,7 @@ namespace TdsServer
         bool inTran;
         long tranId;
         string bulkTable;
+        Dictionary<string, string> tables;
 
         public TdsSession(TcpClient client, string mariadb)
         {
@@ -219,6 +220,7 @@ namespace TdsServer
             string translated = SqlTranslator.Translate(sql, inTran ? 1 : 0);
             try
             {
+                translated = SqlTranslator.TableCase(translated, Tables(translated));
                 using var cmd = new MySqlCommand(translated, db) { CommandTimeout = 0 };
                 cmd.Parameters.AddRange(parameters.ToArray());
                 using var rd = cmd.ExecuteReader();
@@ -250,6 +252,17 @@ namespace TdsServer
                 Error(e, InsertInto.Match(translated) is var m && m.Success ? SqlTranslator.ObjectName(m.Groups[1].Value) : "", w);
                 w.Done(done, DoneMore | DoneError, 0, 0);
             }
+        }
+
+        /// <summary>The database's tables by name in any case, read again when the SQL names one not known yet.</summary>
+        Dictionary<string, string> Tables(string sql)
+        {
+            if (tables != null && SqlTranslator.TableNames(sql).All(tables.ContainsKey)) return tables;
+            tables = new Dictionary<string, string>(StringComparer.OrdinalIgnoreCase);
+            using var cmd = new MySqlCommand("SELECT TABLE_NAME FROM information_schema.TABLES WHERE TABLE_SCHEMA = DATABASE()", db);
+            using var rd = cmd.ExecuteReader();
+            while (rd.Read()) tables[rd.GetString(0)] = rd.GetString(0);
+            return tables;
         }
 
         /// <summary>MariaDB's error, worded as SQL Server words it where the program reads the text.</summary>
