@@ -6,7 +6,7 @@ using AxHost = GZipKit.AxHost;
 namespace AxGZIPKITLib
 {
 	[DefaultEvent("Progress")]
-	[ClsidAttribute("{6bb57a46-a199-11d3-9833-000021c76ea2}"), DesignTimeVisible(true)]
+	[AxHost.ClsidAttribute("{6bb57a46-a199-11d3-9833-000021c76ea2}"), DesignTimeVisible(true)]
     public class AxGZipKit : AxHost
 	{
 		
