@@ -7,6 +7,7 @@ namespace GZIPKITLib
   /// <summary>
   /// CoClass lets callers write new GZipKit() and get a GZipKitClass instance.
   /// </summary>
+  [System.Runtime.InteropServices.ComImportAttribute()]
   [System.Runtime.InteropServices.CoClassAttribute(typeof(GZipKitClass))]
   [System.Runtime.InteropServices.TypeLibTypeAttribute(((System.Int16)(2)))]
   [System.Runtime.InteropServices.GuidAttribute("6BB57A43-A199-11D3-9833-000021C76EA2")]
