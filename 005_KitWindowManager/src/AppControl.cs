@@ -78,6 +78,8 @@ namespace KitWindowManager
         private Process AppProcess;
         private string KitExeName;
         private readonly Action cleanMainHandle;
+        private Thread kitManifestThread;
+        private volatile bool monitorStopped;
 
         /// <summary>
         /// Static, so the last constructed instance decides the action and title used by the shared
@@ -93,8 +95,16 @@ namespace KitWindowManager
 
             var Title = AutomationLib.WindowAutomation.GetWindowTitle(hwnd);
             // Untitled windows are never tracked, since every lookup in this class matches by
-            // title.
-            if (string.IsNullOrEmpty(Title)) return;
+            // title. A destroyed window has no title anymore, so it is removed by its handle.
+            if (string.IsNullOrEmpty(Title))
+            {
+                if (eventType == WinEventTypes.EVENT_OBJECT_DESTROY && appWindows != null && appWindows.TryGetValue(hwnd, out var gone))
+                {
+                    appWindows.Remove(hwnd);
+                    if (ActionToExecute != null && gone.Title == ValidationTotalTitle) ActionToExecute(false);
+                }
+                return;
+            }
 
             // The window is re-resolved by its title, so the key stored below is the first
             // top-level window with that title, not necessarily the hwnd the event reported; two
@@ -191,7 +201,8 @@ namespace KitWindowManager
                     AddAllOpenKitWindows(AppProcess.Id);
 
                     logger.LogDebug("Intentando hook para interceptar mensajes");
-                    AddMessagesHook(AppProcess.Id);
+                    try { AddMessagesHook(AppProcess.Id); }
+                    catch (ArgumentException) { /* Already logged; the pump still runs so Dispose can close the form. */ }
 
                     logger.LogDebug("Iniciando message pump");
                     Application.Run(loopForm);
@@ -217,11 +228,10 @@ namespace KitWindowManager
             try
             {
                 
-                var kitManifestThread = new Thread(() =>
+                kitManifestThread = new Thread(() =>
                 {
-                    // The loop never exits and the thread is a foreground thread, so it keeps the
-                    // host process alive.
-                    while (true)
+                    // The loop runs until the instance is disposed from outside this thread.
+                    while (!monitorStopped)
                     {
                         if (!string.IsNullOrEmpty(KitExeName))
                         {
@@ -882,14 +892,14 @@ namespace KitWindowManager
         }
 
         /// <summary>
-        /// AutoIt ControlClick returns 1 on success, so this reports true when the click failed.
+        /// AutoIt ControlClick returns 1 on success, so this reports true when the click succeeded.
         /// </summary>
         public bool TryTabClick(IntPtr parent, IntPtr tabCtlHnd, int x, int y)
         {
             int result = AutoItX.ControlClick(parent, tabCtlHnd, "left", 1, x, y);
             WaitForIdle(parent);
 
-            return result == 0;
+            return result == 1;
         }
 
         /// <summary>
@@ -901,6 +911,7 @@ namespace KitWindowManager
         {
             try
             {
+                if (Thread.CurrentThread != kitManifestThread) monitorStopped = true;
                 if (loopForm == null) return;
 
                 if (cleanMainHandle != null) { cleanMainHandle();  }
