@@ -50,7 +50,7 @@ namespace KitWindowManager.Extensions
                     }
                     if (listView.InvokeRequired)
                     {
-                        listView.BeginInvoke(new MethodInvoker(() =>
+                        listView.Invoke(new MethodInvoker(() =>
                         {
                             listView.BeginUpdate();
                             listView.Items.AddRange(conQue.ToArray());
@@ -116,7 +116,7 @@ namespace KitWindowManager.Extensions
                     }
                     if (listView.InvokeRequired)
                     {
-                        listView.BeginInvoke(new MethodInvoker(() =>
+                        listView.Invoke(new MethodInvoker(() =>
                         {
                             listView.BeginUpdate();
                             listView.Items.AddRange(conQue.ToArray());
