@@ -76,6 +76,9 @@ namespace KitWindowManager.Tests
 
             Assert.Equal("0001¦0006¦1¦", Ask("0001¦1¦0003¦¿Confirma el destino?¦Pregunta del arancel¦"));
             Assert.Equal("0001¦0001¦", Ask("0001¦3¦0003¦Opciones¦Uno¨Dos¦"));
+            // A frame whose empty caption the split drops has four fields.
+            Assert.Equal("0001¦0001¦", Ask("0001¦3¦0003¦¦Uno¨Dos¦"));
+            Assert.Equal("0001¦0006¦1¦", Ask("0001¦1¦0003¦¿Confirma el destino?¦¦"));
             Assert.Equal("0001¦-666¦", Ask("0001¦3¦0003¦Opciones¦Uno¨Tres¦"));
             Assert.Equal("0001¦¦0¦", Ask("0001¦1¦0003¦¿Otra pregunta?¦Pregunta del arancel¦"));
             Assert.Equal("0001¦1¦", Ask("0001¦0¦0003¦Mensaje¦Mensaje al declarante¦"));

@@ -124,6 +124,7 @@ namespace KitWindowManager.Services
             Stopwatch stopWatch = new Stopwatch();
             stopWatch.Restart();
             int timeOut = 60 * 1000;
+            socket.ReceiveTimeout = timeOut;
             while (totalCoutRead < len)
             {
                 received = socket.Receive(buf, totalCoutRead, len - totalCoutRead, SocketFlags.None);
@@ -132,8 +133,8 @@ namespace KitWindowManager.Services
                     break;
                 }
                 totalCoutRead += received;
-                // The limit is checked only after data arrives, so a peer that sends nothing
-                // blocks inside Receive with no timeout.
+                // Each Receive waits at most the time-out; the overall limit is also checked
+                // after data arrives.
                 if (stopWatch.ElapsedMilliseconds >= timeOut) { throw new IOException(string.Format("The time-out ({0} seconds) of waiting for a message has been exceeded", TimeOut)); }
             }
             if (totalCoutRead < len)
@@ -159,8 +160,8 @@ namespace KitWindowManager.Services
                 ProtocolReceived = parts[0].PadLeft(8, '0'),
                 AraAction = tipo,
                 ItemNumber = parts[2],
-                Question = tipo == ArancelActionType.Option ? parts[4] : parts[3],
-                Caption = (tipo == ArancelActionType.Option || tipo == ArancelActionType.Document) ? "" : parts[4]
+                Question = tipo == ArancelActionType.Option ? parts[parts.Length > 4 ? 4 : 3] : parts[3],
+                Caption = (tipo == ArancelActionType.Option || tipo == ArancelActionType.Document) ? "" : (parts.Length > 4 ? parts[4] : "")
             };
             return returnInfo;
         }
