@@ -778,11 +778,12 @@ namespace KitWindowManager
             // Reset on every pass, so only the user's last choice in the form decides whether the
             // answer applies to all items.
             bool? addInAllItems;
+            bool retrying = false;
             while (true)
             {
-                // On a retry the same stored answer is found again, so a stored value that the
-                // application rejects gets resubmitted each pass.
-                answer = FindArancelAnswer(item, COMText);
+                // Only the first pass uses a stored answer. On a retry the user is asked, so a
+                // stored value that the application rejects is not resubmitted.
+                answer = retrying ? null : FindArancelAnswer(item, COMText);
                 addInAllItems = false;
                 if (answer == null)
                 {
@@ -816,6 +817,7 @@ namespace KitWindowManager
                 if (res != IntPtr.Zero)
                 {
                     while (apps.ExistingWindow(res) != IntPtr.Zero) ;
+                    retrying = true;
                     continue;
                 }
                 else
