@@ -6,8 +6,10 @@ namespace KitWindowManager.Models
     public class RegimeConfig
     {
         public string Regime { get; set; }
-
         public string StorageTypeConfig { get; set; }
-
+        /// <summary>
+        /// Puerta Letra
+        /// </summary>
+        public bool IsOutputStorageType { get { return "S".Equals(StorageTypeConfig); } }
     }
 }
