@@ -1,5 +1,5 @@
 -- The Kit's SIM tables that WelbeTo reads and writes, in the database KitSQL. Each table holds the
--- columns of its class in 002_DraftReader/src, in the class's order (SqlBulkCopy maps by position),
+-- columns of its class in DraftReader/src, in the class's order (SqlBulkCopy maps by position),
 -- then the columns that the queries of DraftReader and KitWindowManager name besides.
 
 CREATE TABLE DDT (
