@@ -1,4 +1,4 @@
-' Stand-in for the obfuscated string table Literales that IndividualLoad.6 reads its messages, SQL and the
+' Stand-in for the obfuscated string table Literales that IndividualLoad.DeleteSubitems reads its messages, SQL and the
 ' name of a stored procedure from (see NOTES.md): its text is hidden and not decoded, each member returns
 ' its own name, never a guess at the hidden text.
 Friend Class Literales

@@ -1,7 +1,7 @@
 Imports System.IO
 
 ''' <summary>
-''' The menu's buttons that Main.3.vb leaves without a handler, in the pattern of its handlers: ask
+''' The menu's buttons that Main.MenuButtons.vb leaves without a handler, in the pattern of its handlers: ask
 ''' for the input, look up the declaration, hide the menu, open the screen.
 ''' </summary>
 Partial Public Class Main

@@ -1,4 +1,4 @@
-' Stand-ins for the short obfuscated names that ValueSheet.3 reads as strings (see NOTES.md):
+' Stand-ins for the short obfuscated names that ValueSheet.Fields reads as strings (see NOTES.md):
 ' each returns its own name, never a guess at the hidden text.
 
 Friend Class ci
@@ -108,7 +108,7 @@ End Class
 
 Namespace Global.b
     ''' <summary>
-    ''' A value and its display text for a bound combo box (ValueSheet.3 binds with ValueMember aaa.hoo
+    ''' A value and its display text for a bound combo box (ValueSheet.Fields binds with ValueMember aaa.hoo
     ''' and DisplayMember aaa.hop).
     ''' </summary>
     Public Class g(Of TValue, TText)

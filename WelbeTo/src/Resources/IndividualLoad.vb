@@ -1,5 +1,5 @@
 ''' <summary>
-''' The suffix cell of an item in IndividualLoad's summary (IndividualLoad.5 reads them as Resources.*):
+''' The suffix cell of an item in IndividualLoad's summary (IndividualLoad.Detail reads them as Resources.*):
 ''' its sub-items differ, or are the same.
 ''' </summary>
 Partial Friend Class Resources

@@ -1,5 +1,5 @@
 ''' <summary>
-''' The texts and queries of Main's menu (Main.3.vb reads them as Resources.Language).
+''' The texts and queries of Main's menu (Main.MenuButtons.vb reads them as Resources.Language).
 ''' </summary>
 Partial Friend Class Resources
 

@@ -1,5 +1,5 @@
 ''' <summary>
-''' The messages of the value sheets' totals check, sending and list (ValueSheet.5 reads them as
+''' The messages of the value sheets' totals check, sending and list (ValueSheet.Send reads them as
 ''' Resources.*); the {n} receive the totals as the check formats them.
 ''' </summary>
 Partial Friend Class Resources

@@ -1,5 +1,5 @@
 ''' <summary>
-''' The menu's buttons that Main.3.vb handles: each opens its screen as the others do, and the stop
+''' The menu's buttons that Main.MenuButtons.vb handles: each opens its screen as the others do, and the stop
 ''' button gives the menu back; the exit of the side menu asks first; the tray button hides the window.
 ''' </summary>
 Partial Public Class MainMenuTests

@@ -213,7 +213,7 @@ Partial Public Class ValueSheet
 End Class
 
 ''' <summary>
-''' The lists a new adjustment is checked against (ValueSheet.6): which concepts of the sheet give
+''' The lists a new adjustment is checked against (ValueSheet.Buttons): which concepts of the sheet give
 ''' its currency.
 ''' </summary>
 Friend Class Estado

@@ -125,7 +125,7 @@ Partial Friend Class hy
         Return If(gsd(1320), gse(1320))
     End Function
 
-    ' Named in ValueSheet's parts (ValueSheet.2 as A40.*, ValueSheet.6 unqualified).
+    ' Named in ValueSheet's parts (ValueSheet.State as A40.*, ValueSheet.Buttons unqualified).
     Public Shared Function gxf() As String
         Return If(gsd(129), gse(129))
     End Function

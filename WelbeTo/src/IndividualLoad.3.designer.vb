@@ -1,4 +1,0 @@
-Partial Class IndividualLoad
-    Inherits System.Windows.Forms.Form
-
-End Class

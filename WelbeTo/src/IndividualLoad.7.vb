@@ -1,4 +1,0 @@
-Partial Public Class IndividualLoad
-    Inherits System.Windows.Forms.Form
-
-End Class
