@@ -377,7 +377,7 @@ Public Class AVC
                                                         txtLocalidad.Text,
                                                         txtTelefono.Text,
                                                         GetKitID.GetKITID(),
-                                                        b.ab.ko,
+                                                        b.Client.NroCliente,
                                                         ETADDT,
                                                         txtFOfic.Text,
                                                         txtObs.Text)

@@ -35,7 +35,7 @@ Public Class BULService
         model.DecSumaria = DecSumaria
         model.Aduana = pBUR
         model.CUITDesp = CUITDesp
-        model.Cliente = CStr(b.ab.ko)
+        model.Cliente = CStr(b.Client.NroCliente)
         model.KitID = KitID
         Return WebRequestEncryped.WSpostJson(Of BULActualizar, jsonGenericResponse)(ServiceUrl + "actualizar", model, 300000)
     End Function

@@ -166,7 +166,7 @@ Public Class Bultos
 
                 Cursor = Cursors.WaitCursor
                 Dim bulsrv As New BULService
-                bulsrv.RegistrarTitulo(cboDocumento.SelectedValue, txtNumero.Text, txtMani.Text, cboAduana.SelectedValue, cuit, GetKitID.GetKITID(), b.ab.ko)
+                bulsrv.RegistrarTitulo(cboDocumento.SelectedValue, txtNumero.Text, txtMani.Text, cboAduana.SelectedValue, cuit, GetKitID.GetKITID(), b.Client.NroCliente)
                 Cursor = Cursors.Default
 
                 ScreenUtils.ShowMessageInfo(My.Resources.MSJ_BUL_AGREGADO)

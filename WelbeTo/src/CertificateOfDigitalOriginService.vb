@@ -11,7 +11,7 @@ Public Class CertificateOfDigitalOriginService
         model.CUITImpoExpo = cuitImpo
         model.Referencia = referencia
         model.IdentPuesto = GetKitID.GetKITID()
-        model.NroCliente = CType(b.ab.ko, Decimal?)
+        model.NroCliente = CType(b.Client.NroCliente, Decimal?)
         model.File = Convert.ToBase64String(file)
         Return WebRequestEncryped.WSpostJson(Of CODRegistrar, jsonGenericResponse)(ServiceUrl + "registrarCOD", model, 300000)
     End Function
@@ -37,7 +37,7 @@ Public Class CertificateOfDigitalOriginService
     Public Sub EnviarAFIPCOD(cuit As String, clave As String, token As String, cods As String)
         Dim model As New CODEnviar
         model.CUITDespachante = cuit
-        model.Cliente = CStr(b.ab.ko)
+        model.Cliente = CStr(b.Client.NroCliente)
         model.IdentPuesto = GetKitID.GetKITID()
         model.Clave = clave
         model.Token = token

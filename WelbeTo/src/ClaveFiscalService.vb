@@ -24,7 +24,7 @@ Public Class ClaveFiscalService
             .CUITDespachante = CuitDesp,
             .CUITAConectar = CuitAConectar,
             .Clave = Clave,
-            .Cliente = b.ab.ko
+            .Cliente = b.Client.NroCliente
         }
 
         Return WSpostJson(Of ClaveFiscalRegistrar, jsonGenericResponse)(ApiRegistrar, reg, 300000)

@@ -58,7 +58,7 @@ Public Class Importadores
 
                 Me.Cursor = Cursors.WaitCursor
                 Dim importService = New IMPOService()
-                importService.RegistrarImportador(txtImpo.Text, cuit, GetKitID.GetKITID(), b.ab.ko)
+                importService.RegistrarImportador(txtImpo.Text, cuit, GetKitID.GetKITID(), b.Client.NroCliente)
                 Me.Cursor = Cursors.Default
                 ShowMessageInfo($"Se registró correctamente el importador {txtImpo.Text}")
                 txtImpo.Text = Nothing

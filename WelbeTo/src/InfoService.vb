@@ -10,7 +10,7 @@ Public Class InfoService
 
         Dim model As New jsonTerminalsInfo With {
             .IdentPuesto = GetKitID.GetKITID(),
-            .NroClienteSIF = b.ab.ko,
+            .NroClienteSIF = b.Client.NroCliente,
             .NombreEquipo = Environment.MachineName,
             .VersionOS = Environment.OSVersion.ToString(),
             .VersionWelbeTo = My.Application.Info.Version.ToString(),
@@ -26,7 +26,7 @@ Public Class InfoService
         Dim model As New UsoRegistrar With {
             .Funcion = funcion.ToString(),
             .Detalle = detalle,
-            .Cliente = b.ab.ko,
+            .Cliente = b.Client.NroCliente,
             .IdentPuesto = GetKitID.GetKITID()
         }
 
@@ -37,7 +37,7 @@ Public Class InfoService
     Public Shared Function GetAllTerminals() As List(Of jsonTerminalsInfo)
 
         Dim model As New PuestosConsultarTodos With {
-            .Cliente = b.ab.ko
+            .Cliente = b.Client.NroCliente
         }
 
         Return WebRequestEncryped.WSget(Of PuestosConsultarTodos, List(Of jsonTerminalsInfo))(endPoint & "ConsultarTodos", model, 300000)

@@ -17,7 +17,7 @@ Public Class LNAService
             .Iddtext = Iddtext,
             .IdentPuesto = GetKitID.GetKITID(),
             .CUITDespachante = CUITDespachante,
-            .NroCliente = b.ab.ko,
+            .NroCliente = b.Client.NroCliente,
             .FechaOficializacion = FechaOficializacion,
             .Observaciones = Observaciones,
             .FileAnexo = Convert.ToBase64String(fileAnexo),
@@ -42,7 +42,7 @@ Public Class LNAService
 
         Dim model As New LNAEnviar With {
             .CUITDespachante = cuit,
-            .Cliente = b.ab.ko,
+            .Cliente = b.Client.NroCliente,
             .IdentPuesto = GetKitID.GetKITID(),
             .Clave = clave,
             .Token = token,

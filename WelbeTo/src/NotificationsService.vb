@@ -8,7 +8,7 @@ Public Class NotificationsService
     Public Shared Function GetNotifications() As jsonNotificacionesConsultar
 
         Dim model As New NotificationsConsultar With {
-            .Cliente = b.ab.ko,
+            .Cliente = b.Client.NroCliente,
             .IdentPuesto = GetKitID.GetKITID()
         }
 
@@ -20,7 +20,7 @@ Public Class NotificationsService
 
         Dim model As New NotificationsMarkRead With {
             .ID = id,
-            .Cliente = b.ab.ko,
+            .Cliente = b.Client.NroCliente,
             .IdentPuesto = GetKitID.GetKITID()
         }
 

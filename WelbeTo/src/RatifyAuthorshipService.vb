@@ -12,7 +12,7 @@ Public Class RatifyAuthorshipService
     Public Function RegistrarDeclaracionesParaAutoria(declaration As String) As jsonGenericResponse
 
         Dim model As New RatificarAutoriaRegistrar With {
-            .Cliente = b.ab.ko,
+            .Cliente = b.Client.NroCliente,
             .Iddtext = declaration,
             .IdentPuesto = GetKitID.GetKITID()
         }
@@ -72,7 +72,7 @@ Public Class RatifyAuthorshipService
 
         Dim model As New RatificarAutoriaEnviar With {
             .CUITDespachante = cuit,
-            .Cliente = b.ab.ko,
+            .Cliente = b.Client.NroCliente,
             .IdentPuesto = GetKitID.GetKITID(),
             .Clave = clave,
             .Token = token,

@@ -63,7 +63,7 @@ Public Class ReflexForm
 
     Private Sub Transferencia(pIddt As jsonReflexDeclaracion, pADu As String, pDest As String, pId As String)
         Dim consIDDT = New ReflexService
-        Dim detGene = consIDDT.GenerateFile(pIddt.CuitDespDst, pIddt.Aduana, pIddt.Iddt, b.ab.ko, pADu, pDest, pIddt.AutoCancelable)
+        Dim detGene = consIDDT.GenerateFile(pIddt.CuitDespDst, pIddt.Aduana, pIddt.Iddt, b.Client.NroCliente, pADu, pDest, pIddt.AutoCancelable)
         ' A missing generation result ends the transfer quietly and shows no message.
         If detGene Is Nothing Then
             Return
@@ -151,7 +151,7 @@ Public Class ReflexForm
                 If Not String.IsNullOrEmpty(txtIDDTTransf.Text) Then
                     consIDDT.ConsultaTransferencia(pIDDT, cuit)
                 Else
-                    consIDDT.Transferir(pIDDT, b.ab.ko, cuit, cuit)
+                    consIDDT.Transferir(pIDDT, b.Client.NroCliente, cuit, cuit)
                 End If
                 ' The status is saved before the server is queried again, so the declaration
                 ' appears in the list even if the later steps fail.

@@ -105,7 +105,7 @@ Public Class ReflexTransferirForm
             Try
                 Me.Cursor = Cursors.WaitCursor
                 Dim _service As ReflexService = New ReflexService()
-                _service.Transferir(txtIDDT.Text, b.ab.ko, cuit, txtCuit.Text)
+                _service.Transferir(txtIDDT.Text, b.Client.NroCliente, cuit, txtCuit.Text)
 
                 txtIDDT.Clear()
                 txtCuit.Clear()

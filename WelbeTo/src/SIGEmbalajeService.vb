@@ -22,7 +22,7 @@ Public Class SIGEmbalajeService
     Public Function GuardaVinculacionDeDeclaracion(ByVal data As jsonSenasaConsulta) As jsonGenericResponse
 
         Dim reg = New SenasaRegistrar With {
-            .NroCliente = b.ab.ko,
+            .NroCliente = b.Client.NroCliente,
             .CUITDespachante = data.CUITDespachante,
             .Iddtext = data.Iddtext,
             .IdentPuesto = GetKitID.GetKITID(),
@@ -105,7 +105,7 @@ Public Class SIGEmbalajeService
 
         Dim reg = New SenasaEnviar With {
             .CUITDespachante = cuit,
-            .Cliente = b.ab.ko,
+            .Cliente = b.Client.NroCliente,
             .IdentPuesto = GetKitID.GetKITID(),
             .Clave = clave,
             .Token = token,

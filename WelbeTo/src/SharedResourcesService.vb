@@ -11,7 +11,7 @@ Public Class SharedResourcesService
     Public Function ConsultarRecursos() As List(Of jsonRecursosConsultarTodos)
 
         Dim model As New RecursosConsultarTodos With {
-            .Cliente = b.ab.ko,
+            .Cliente = b.Client.NroCliente,
             .IdentPuestoDestino = GetKitID.GetKITID()
         }
 

@@ -29,7 +29,7 @@ Public Class TokenService
 
         Dim reg = New TokenVirtualConsultar With {
             .CUITDespachante = CuitDesp,
-            .Cliente = b.ab.ko
+            .Cliente = b.Client.NroCliente
         }
 
         Dim response = WSget(Of TokenVirtualConsultar, jsonTokenVirtualConsultar)(ApiTokenVirtualConsultar, reg, 300000)
@@ -42,7 +42,7 @@ Public Class TokenService
 
         Dim reg = New TokenFisicoConsultar With {
             .CUITDespachante = CuitDesp,
-            .Cliente = b.ab.ko,
+            .Cliente = b.Client.NroCliente,
             .IdentPuestoUso = GetKitID.GetKITID()
         }
 
@@ -60,7 +60,7 @@ Public Class TokenService
 
         Dim reg = New TokenFisicoConsultarCantidad With {
             .CUITDespachante = CuitDesp,
-            .Cliente = b.ab.ko
+            .Cliente = b.Client.NroCliente
         }
 
         Dim response = WSget(Of TokenFisicoConsultarCantidad, jsonTokenFisicoCantidad)(ApiTokenFisicoConsultarCant, reg, 300000)
@@ -106,7 +106,7 @@ Public Class TokenService
 
         Dim reg = New AFIPRegistrarLogin With {
             .CUIT = cuit,
-            .Cliente = b.ab.ko,
+            .Cliente = b.Client.NroCliente,
             .IdentPuesto = GetKitID.GetKITID(),
             .Token = token,
             .Clave = clave,

@@ -487,7 +487,7 @@ Partial Public Class ValueSheet
             .Estado = estado,
             .Iddtext = txtIDDT.Text,
             .IdentPuesto = GetKitID.GetKITID(),
-            .NroCliente = b.ab.ko,
+            .NroCliente = b.Client.NroCliente,
             .CUITDespachante = EP,
             .FechaOficializacion = ER,
             .CUITImpoExpo = EQ,

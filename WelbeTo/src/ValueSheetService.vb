@@ -114,7 +114,7 @@ Public Class ValueSheetService
     Public Sub EnviarAFIPHojaValor(cuit As String, clave As String, token As String, iddts As String)
         Dim oReq As New FDVEnviar
         oReq.CUITDespachante = cuit
-        oReq.Cliente = CStr(b.ab.ko)
+        oReq.Cliente = CStr(b.Client.NroCliente)
         oReq.IdentPuesto = GetKitID.GetKITID()
         oReq.Clave = clave
         oReq.Token = token
@@ -138,7 +138,7 @@ Public Class ValueSheetService
         Dim oReq As New FDVOficializarEnviar
 
         oReq.CUITDespachante = cuit
-        oReq.Cliente = CStr(b.ab.ko)
+        oReq.Cliente = CStr(b.Client.NroCliente)
         oReq.IdentPuesto = GetKitID.GetKITID()
         oReq.Clave = clave
         oReq.Token = token

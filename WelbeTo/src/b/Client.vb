@@ -4,9 +4,9 @@ Namespace Global.b
 ''' <summary>
 ''' The client number (NroCliente) that the licence answer gives; the calls to the backend send it.
 ''' </summary>
-Module ab
+Module Client
 
-    Public ReadOnly Property ko As Integer
+    Public ReadOnly Property NroCliente As Integer
         Get
             Return AppGlobals.NumberCuit
         End Get
