@@ -123,7 +123,7 @@ namespace KitWindowManager.Services
             int totalCoutRead = 0;
             Stopwatch stopWatch = new Stopwatch();
             stopWatch.Restart();
-            int timeOut = 60 * 1000;
+            int timeOut = TimeOut * 1000;
             socket.ReceiveTimeout = timeOut;
             while (totalCoutRead < len)
             {
