@@ -146,7 +146,8 @@ namespace KitWindowManager.Services
 
         /// <summary>
         /// Expects 4 to 6 fields: protocol, action code, item, then text. Options take the question
-        /// from the fifth field; messages and questions take the caption from the fifth field.
+        /// from the fifth field (the fourth when an empty caption was dropped); messages and questions
+        /// take the caption from the fifth field, or none when there are four.
         /// Empty fields are dropped, so an empty value shifts every field after it.
         /// </summary>
         private TCPDataReceived CastToTCPDataReceived(string data)
