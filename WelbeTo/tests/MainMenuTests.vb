@@ -118,38 +118,31 @@ Partial Public Class MainMenuTests
         RegistryConfig.SaveValue(RegistryConfig.RegistrySection.General, Settings.Key_PrintCheck, Settings.Si_DB)
         Sim("ALTER TABLE IMP DROP COLUMN IF EXISTS IsChecked", "DELETE FROM IMP", "INSERT INTO IMP (NRO_HOJA, TIPO, NRO_CAMPO, VALOR) VALUES " &
             $"(1, 0, '706', 'T17/PRINT'), (1, 0, '10078', '{Desp}'), (1, 0, '10015', 'PROVISORIO'), (3, 1, '1', 'A'), (5, 1, '1', 'B')")
-        Dim kitName = AppGlobals.KitExeName, manager = KitOperations.ValidationManager, flags = BindingFlags.NonPublic Or BindingFlags.Instance
-        AppGlobals.KitExeName = Process.GetCurrentProcess().ProcessName
-        KitOperations.ValidationManager = New KitWindowManager.ValidationManager(New KitWindowManager.ExecutionParameters With {.KitExeName = AppGlobals.KitExeName,
-            .AppConfig = New KitWindowManager.Config.AppConfig With {.ConnectionStringNet = Connection, .ConnectionStringVB6 = Connection}}, Logging.LogUtils.LoggerKitWindowManager())
-        Dim hook = GetType(KitWindowManager.ValidationManager).GetField("apps", flags).GetValue(KitOperations.ValidationManager)
         Try
-            Using kit As New Form With {.Text = "SIM Versión 9 - T17"}, ddt As New Form With {.Text = "DDT"}, prints As New Form With {.Text = "Impresiones"}
-                prints.Controls.Add(New ThunderRT6CommandButton With {.Text = "&Imprimir"})
-                kit.Show()
-                ddt.Show()
-                WaitFor(Function() KitOperations.ValidationManager.GetApplicationWindows().ContainsKey(ddt.Handle))
-                prints.Show()
-                Assert.Empty(Driving(Sub()
-                                         main.TimerPDF.Start()
-                                         WaitFor(Function() File.Exists(pdf))
-                                     End Sub, Sub(f)
-                                                  Dim options = CType(f, PrintOptions)
-                                                  options.cboParcialInicial.SelectedIndex = 1
-                                                  options.cboParcialHasta.SelectedIndex = 1
-                                                  options.btnPDF.PerformClick()
-                                              End Sub))
-                prints.Close()
-                WaitFor(Function() Not AppGlobals.GetIfRunnigThread())
-            End Using
+            PlayingKit(New KitWindowManager.ExecutionParameters With {.AppConfig = New KitWindowManager.Config.AppConfig With {.ConnectionStringNet = Connection, .ConnectionStringVB6 = Connection}},
+                       Sub()
+                           Using kit As New Form With {.Text = "SIM Versión 9 - T17"}, ddt As New Form With {.Text = "DDT"}, prints As New Form With {.Text = "Impresiones"}
+                               prints.Controls.Add(New ThunderRT6CommandButton With {.Text = "&Imprimir"})
+                               kit.Show()
+                               ddt.Show()
+                               WaitFor(Function() KitOperations.ValidationManager.GetApplicationWindows().ContainsKey(ddt.Handle))
+                               prints.Show()
+                               Assert.Empty(Driving(Sub()
+                                                        main.TimerPDF.Start()
+                                                        WaitFor(Function() File.Exists(pdf))
+                                                    End Sub, Sub(f)
+                                                                 Dim options = CType(f, PrintOptions)
+                                                                 options.cboParcialInicial.SelectedIndex = 1
+                                                                 options.cboParcialHasta.SelectedIndex = 1
+                                                                 options.btnPDF.PerformClick()
+                                                             End Sub))
+                               prints.Close()
+                               WaitFor(Function() Not AppGlobals.GetIfRunnigThread())
+                           End Using
+                       End Sub)
         Finally
-            ' The Kit's window hook ends as when the Kit closes: its second message loop hangs Mono's X11 driver.
-            hook.GetType().GetField("KitExeName", flags).SetValue(hook, Nothing)
-            CType(hook, IDisposable).Dispose()
             main.TimerPDF.Stop()
             Regedit.RegBorraKey(Regedit.APL.WELBETO, Settings.Key_PrintCheck)
-            AppGlobals.KitExeName = kitName
-            KitOperations.ValidationManager = manager
         End Try
         Assert.Equal(5, PdfSharp.Pdf.IO.PdfReader.Open(pdf, PdfSharp.Pdf.IO.PdfDocumentOpenMode.Import).PageCount)
     End Sub

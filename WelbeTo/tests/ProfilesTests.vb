@@ -100,27 +100,21 @@ Public Class ProfilesTests
     ''' </summary>
     <Fact>
     Public Sub KitsValidationWindowOpensThePickerAndClosingItClosesIt()
-        Dim kitName = AppGlobals.KitExeName, manager = KitOperations.ValidationManager, flags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
-        AppGlobals.KitExeName = Process.GetCurrentProcess().ProcessName
-        KitOperations.ValidationManager = New KitWindowManager.ValidationManager(New KitWindowManager.ExecutionParameters With {.KitExeName = AppGlobals.KitExeName,
-            .ActionToExecuteWithExistsArticlesValidationWindow = AddressOf KitOperations.ExistsArticlesValidationWindow}, Logging.LogUtils.LoggerKitWindowManager())
-        Dim hook = GetType(KitWindowManager.ValidationManager).GetField("apps", flags).GetValue(KitOperations.ValidationManager)
         Dim pickers = Function() Application.OpenForms.OfType(Of SelectProfile)().ToList()
-        Try
-            Using kit As New Form With {.Text = "Validación Total de Items"}
-                kit.Show()
-                WaitFor(Function() pickers().Any(Function(f) f.Visible))
-                Assert.NotEmpty(pickers())
-            End Using
-            WaitFor(Function() Not pickers().Any())
-            Assert.Empty(pickers())
-        Finally
-            pickers().ForEach(Sub(f) f.Invoke(Sub() f.Close()))
-            hook.GetType().GetField("KitExeName", flags).SetValue(hook, Nothing)
-            CType(hook, IDisposable).Dispose()
-            AppGlobals.KitExeName = kitName
-            KitOperations.ValidationManager = manager
-        End Try
+        PlayingKit(New KitWindowManager.ExecutionParameters With {.ActionToExecuteWithExistsArticlesValidationWindow = AddressOf KitOperations.ExistsArticlesValidationWindow},
+                   Sub()
+                       Try
+                           Using kit As New Form With {.Text = "Validación Total de Items"}
+                               kit.Show()
+                               WaitFor(Function() pickers().Any(Function(f) f.Visible))
+                               Assert.NotEmpty(pickers())
+                           End Using
+                           WaitFor(Function() Not pickers().Any())
+                           Assert.Empty(pickers())
+                       Finally
+                           pickers().ForEach(Sub(f) f.Invoke(Sub() f.Close()))
+                       End Try
+                   End Sub)
     End Sub
 
 End Class

@@ -129,4 +129,25 @@ Friend Module StandIns
                End Sub
     End Function
 
+    ''' <summary>
+    ''' Runs the action with this process as the Kit: Main's ValidationManager is made with these
+    ''' parameters and this process's name, and both are put back afterwards.
+    ''' </summary>
+    Friend Sub PlayingKit(parameters As KitWindowManager.ExecutionParameters, action As Action)
+        Dim kitName = AppGlobals.KitExeName, manager = KitOperations.ValidationManager, flags = BindingFlags.NonPublic Or BindingFlags.Instance
+        AppGlobals.KitExeName = Process.GetCurrentProcess().ProcessName
+        parameters.KitExeName = AppGlobals.KitExeName
+        KitOperations.ValidationManager = New KitWindowManager.ValidationManager(parameters, Logging.LogUtils.LoggerKitWindowManager())
+        Dim hook = GetType(KitWindowManager.ValidationManager).GetField("apps", flags).GetValue(KitOperations.ValidationManager)
+        Try
+            action()
+        Finally
+            ' The Kit's window hook ends as when the Kit closes: its second message loop hangs Mono's X11 driver.
+            hook.GetType().GetField("KitExeName", flags).SetValue(hook, Nothing)
+            CType(hook, IDisposable).Dispose()
+            AppGlobals.KitExeName = kitName
+            KitOperations.ValidationManager = manager
+        End Try
+    End Sub
+
 End Module
