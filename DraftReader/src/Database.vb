@@ -315,7 +315,7 @@ Public Class Database
         Dim hasSpecialChar As Boolean = source.Contains("""") OrElse source.Contains(",") OrElse source.StartsWith("0") OrElse source.Contains(Environment.NewLine) OrElse source.Contains(vbCr)
         Dim escaped As String = source.Replace("""", """""")
 
-        escaped = escaped.Replace(vbCr, vbCrLf)
+        escaped = escaped.Replace(vbCrLf, vbCr).Replace(vbCr, vbCrLf)
 
         If (hasSpecialChar) Then
             escaped = """" + escaped + """"
