@@ -111,11 +111,11 @@ Public Module Extensions
         For i = 1 To Digits
             format2 &= 0
         Next
-        ' Nothing or non-numeric text yields zero at the requested scale. The comma string is
+        ' Nothing or non-numeric text yields zero at the requested scale. The formatted string is
         ' turned back into a Decimal on return.
         Return If(str IsNot Nothing AndAlso IsNumeric(str),
-           String.Format("{0:0" & format2 & "}", CType(str, Decimal)).Replace(".", ","),
-           String.Format("{0:0" & format2 & "}", 0).Replace(".", ","))
+           String.Format("{0:0" & format2 & "}", CType(str, Decimal)).Replace(".", CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator),
+           String.Format("{0:0" & format2 & "}", 0).Replace(".", CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator))
     End Function
 
 
@@ -159,8 +159,8 @@ Public Module Extensions
             format2 &= 0
         Next
         Return If(dec IsNot Nothing AndAlso dec.HasValue AndAlso IsNumeric(CStr(dec.Value)),
-    String.Format("{0:0" & format2 & "}", dec).Replace(".", ","),
-    String.Format("{0:0" & format2 & "}", 0).Replace(".", ","))
+    String.Format("{0:0" & format2 & "}", dec).Replace(".", CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator),
+    String.Format("{0:0" & format2 & "}", 0).Replace(".", CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator))
     End Function
 
     <Extension()>
@@ -169,7 +169,7 @@ Public Module Extensions
         For i = 1 To Digits
             format2 &= 0
         Next
-        Return String.Format("{0:0" & format2 & "}", dec).Replace(".", ",")
+        Return String.Format("{0:0" & format2 & "}", dec).Replace(".", CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator)
     End Function
 
     <Extension()>
@@ -179,7 +179,8 @@ Public Module Extensions
         If aString Is Nothing OrElse Not IsNumeric(aString) Then
             Return Nothing
         Else
-            Dim convert As Decimal = Decimal.Parse(aString)
+            Dim convert As Decimal
+            If Not Decimal.TryParse(aString, convert) Then Return Nothing
             Return (New Decimal?(convert))
         End If
     End Function
