@@ -155,21 +155,21 @@ Partial Public MustInherit Class SIMFileReader
             Case "DDT"
                 Return "IDDT".Equals(pColumn)
             Case "ART"
-                Return "IDDT,NART".Contains(pColumn)
+                Return "IDDT,NART".Split(","c).Contains(pColumn)
             Case "CPL"
-                Return "ICPL,NART,CCPL".Contains(pColumn)
+                Return "ICPL,NART,CCPL".Split(","c).Contains(pColumn)
             Case "DVD"
-                Return "IDVD,NART,CDVDDOC,LDVDREFDOC".Contains(pColumn)
+                Return "IDVD,NART,CDVDDOC,LDVDREFDOC".Split(","c).Contains(pColumn)
             Case "BUL"
-                Return "IDDT,CBULEXT,NBULLIG".Contains(pColumn)
+                Return "IDDT,CBULEXT,NBULLIG".Split(","c).Contains(pColumn)
             Case "SRG"
-                Return "ISRG,NART,CSRG".Contains(pColumn)
+                Return "ISRG,NART,CSRG".Split(","c).Contains(pColumn)
             Case "TRC"
-                Return "IDDT,CTRCTIPDOC,CTRCNUMDOC".Contains(pColumn)
+                Return "IDDT,CTRCTIPDOC,CTRCNUMDOC".Split(","c).Contains(pColumn)
             Case "DCN"
-                Return "IDCN,NDCNNART,IDCNAPU,NDCNARTAPU,NDCNSBTAPU".Contains(pColumn)
+                Return "IDCN,NDCNART,IDCNAPU,NDCNARTAPU,NDCNSBTAPU".Split(","c).Contains(pColumn)
             Case "SBT"
-                Return "IDDT,NART,ISBT".Contains(pColumn)
+                Return "IDDT,NART,ISBT".Split(","c).Contains(pColumn)
             ' For sections not listed here, every field becomes part of the duplicate signature.
             Case Else
                 Return True
