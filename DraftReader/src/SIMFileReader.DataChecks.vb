@@ -1,4 +1,5 @@
 Imports System.ComponentModel
+Imports System.Globalization
 Imports DraftReader.Model
 
 Partial Public MustInherit Class SIMFileReader
@@ -32,14 +33,14 @@ Partial Public MustInherit Class SIMFileReader
                     AddError(lstNumOfItem(i).ItemNumber, "", String.Format("El valor indicado en el campo {0} debe ser menor a 9999. Línea Nº {1}.", lstNumOfItem(i).Field, lstNumOfItem(i).NumberOfLine))
                 ElseIf CDbl(lstNumOfItem(i).Value) < 0 Then
                     AddError(lstNumOfItem(i).ItemNumber, "", String.Format("El valor indicado en el campo {0} debe ser mayor a 0. Línea Nº {1}.", lstNumOfItem(i).Field, lstNumOfItem(i).NumberOfLine))
-                ElseIf Len(lstNumOfItem(i).Value) < 4 Then
-                    ' Values under four characters are left-padded with zeros, so "7" is stored as
-                    ' "0007".
-                    lstNumOfItem(i).Value = lstNumOfItem(i).Value.PadLeft(4, "0")
                 ElseIf CDbl(lstNumOfItem(i).Value) <> i + 1 Then
                     AddError(lstNumOfItem(i).ItemNumber, "", String.Format("El número de item indicado no es correlativo. Línea Nº {0}.", lstNumOfItem(i).NumberOfLine))
                     ' Only the first break in sequence is reported.
                     Exit For
+                ElseIf Len(lstNumOfItem(i).Value) < 4 Then
+                    ' Values under four characters are left-padded with zeros, so "7" is stored as
+                    ' "0007".
+                    lstNumOfItem(i).Value = lstNumOfItem(i).Value.PadLeft(4, "0")
                 End If
             Next
 
@@ -47,10 +48,10 @@ Partial Public MustInherit Class SIMFileReader
         End If
 
         'Verificacion del ítem
-        Dim lstItems As List(Of FieldIniStructure) = IniFile.OrderBy(Function(d) d.NumberOfBlock).Select(Function(d) d.Fields.Find(Function(f) f.Field.Equals("NART"))).Where(Function(y) Not y Is Nothing AndAlso Not y.ItemNumber = CDbl(y.Value)).ToList()
+        Dim lstItems As List(Of FieldIniStructure) = IniFile.OrderBy(Function(d) d.NumberOfBlock).Select(Function(d) d.Fields.Find(Function(f) f.Field.Equals("NART"))).Where(Function(y) Not y Is Nothing AndAlso (y.Value.IsNumeric = False OrElse Not y.ItemNumber = CDbl(y.Value))).ToList()
 
-        ' The query keeps only NART fields whose value differs from their own ItemNumber, so every
-        ' entry here is an error.
+        ' The query keeps only NART fields whose value is not numeric or differs from their own
+        ' ItemNumber, so every entry here is an error.
         If lstItems.Count > 0 Then
             For i As Integer = 0 To lstItems.Count - 1
                 AddError(lstItems(i).ItemNumber, "", String.Format("El ítem {0}, no es válido en esta posición. Línea Nº {1}.", lstItems(i).Value, lstItems(i).NumberOfLine))
@@ -216,16 +217,19 @@ Partial Public MustInherit Class SIMFileReader
         Dim month = pItem.Value.Split("/"c)(1).PadLeft(2, "0")
         Dim year = pItem.Value.Split("/"c)(2).PadLeft(4, "0")
 
-        Dim dDate = New DateTime(year, month, day)
+        Dim dDate As DateTime
+        If Not DateTime.TryParseExact(day & "/" & month & "/" & year, "dd/MM/yyyy", CultureInfo.InvariantCulture, DateTimeStyles.None, dDate) Then
+            AddError(pItem.ItemNumber, "", String.Format("La fecha indicada en el campo {0} de la tabla {1} no tiene el formato correcto. Línea Nº {2}.", pItem.Field, pItem.Table, pItem.NumberOfLine))
+            Exit Sub
+        End If
 
         If CStr(dDate) <> CStr(New DateTime(pItem.Value.Split("/"c)(2), pItem.Value.Split("/"c)(1), pItem.Value.Split("/"c)(0))) Then
             AddError(pItem.ItemNumber, "", String.Format("La fecha indicada en el campo {0} de la tabla {1} no tiene el formato correcto. Línea Nº {2}.", pItem.Field, pItem.Table, pItem.NumberOfLine))
             Exit Sub
         End If
 
-        ' CStr of a date follows the current culture's short date format, so the text must match
-        ' that format exactly to pass.
-        If CStr(dDate) <> pItem.Value Then
+        ' The date is written as day/month/year and must match the padded parts to pass.
+        If dDate.ToString("dd/MM/yyyy", CultureInfo.InvariantCulture) <> day & "/" & month & "/" & year Then
             AddError(pItem.ItemNumber, "", String.Format("La fecha indicada en el campo {0} de la tabla {1} no tiene el formato correcto. Línea Nº {2}.", pItem.Field, pItem.Table, pItem.NumberOfLine))
             Exit Sub
         End If
