@@ -116,7 +116,7 @@ Partial Public MustInherit Class SIMFileReader
             End If
 
             'La Validación iniciará si al menos uno de los campos está informado. En tal caso, deberan estar todos los campos necesarios informados.
-            ValidoCantidadesItems(UnidadMedidaEstadistica?.Value, CDec(CantidadEnUnidadEstadistica?.Value), UnidadMedidaI?.Value, CDec(CantidadEnUnidadFisica?.Value), UnidMedidaComercial?.Value, CDec(CantidadEnUnidadComercial?.Value), CDec(CantidadPesoNeto?.Value), article?.ItemNumber)
+            ValidoCantidadesItems(UnidadMedidaEstadistica?.Value, ConvertirCantidad(CantidadEnUnidadEstadistica, article), UnidadMedidaI?.Value, ConvertirCantidad(CantidadEnUnidadFisica, article), UnidMedidaComercial?.Value, ConvertirCantidad(CantidadEnUnidadComercial, article), ConvertirCantidad(CantidadPesoNeto, article), article?.ItemNumber)
             'P - Paginable
             If (Not IndicatorsEnum.Forbidden.Key.Equals(GetIndicator("CARTPAGREG", 0)) AndAlso WasInformed("CARTPAGREG", 0)) Then
                 Dim selementoSelec = GetItem(article, "CARTPAGREG")
@@ -225,11 +225,10 @@ Partial Public MustInherit Class SIMFileReader
         'SRG - Verificar códigos de ventaja tributaria del SIM
         Dim indicatorSrg = IndicatorsEnum.FromKey(GeaDestination.ISRG)
         If Not IndicatorsEnum.Forbidden.Key.Equals(indicatorSrg.Key) Then
-            ' Selects every record that shares the article's block number. The OrderBy uses the
-            ' same key, so records keep their original order.
-            Dim blocksSrg = IniFile.Where(Function(r) r.NumberOfBlock = article.NumberOfBlock).OrderBy(Function(r) r.NumberOfBlock).ToList()
-            ' Reports the missing SRG table only when the indicator is Required and no record
-            ' shares the block.
+            ' Selects every SRG record of the article's item, in block order.
+            Dim blocksSrg = IniFile.Where(Function(r) r.ItemNumber = article.ItemNumber AndAlso r.NameOfTable = "SRG").OrderBy(Function(r) r.NumberOfBlock).ToList()
+            ' Reports the missing SRG table only when the indicator is Required and the item has no
+            ' SRG record.
             If (IndicatorsEnum.Required.Key.Equals(indicatorSrg.Key) AndAlso blocksSrg.Count = 0) Then
                 AddError(article.ItemNumber, String.Empty, $"Es obligatorio informar la tabla {"SRG"}")
             End If
@@ -255,6 +254,18 @@ Partial Public MustInherit Class SIMFileReader
         End If
     End Sub
 
+
+    Private Function ConvertirCantidad(campo As FieldIniStructure, article As IniFile) As Decimal
+        Dim valor As Decimal
+        If campo Is Nothing OrElse String.IsNullOrEmpty(campo.Value) Then
+            Return 0
+        End If
+        If Not Decimal.TryParse(campo.Value, valor) Then
+            AddError(article.ItemNumber, String.Empty, ErrFieldInvalid(campo))
+            Return 0
+        End If
+        Return valor
+    End Function
 
     ''' <summary>
     ''' Always removes an informed MSBTUNITAR from the sub-item, whatever it returns. Returns True
