@@ -29,11 +29,11 @@ Public Class AFIPLogin
     Private Sub btnLogin_Click(sender As System.Object, e As System.EventArgs) Handles btnLogin.Click
         Try
             'Validaciones
-            If (ListaCuits Is Nothing OrElse ListaCuits.Length = 0) AndAlso Not Regex.IsMatch(txtCUIT.Text, PATTERN_CUIT()) Then
+            If (ListaCuits Is Nothing OrElse ListaCuits.Length = 0 OrElse (cboCuit.SelectedIndex <> -1 AndAlso cboCuit.SelectedValue = USE_NEW_CUIT())) AndAlso Not Regex.IsMatch(txtCUIT.Text, PATTERN_CUIT()) Then
                 Throw New WelbeToException(MensajesUI.ErrorFantasiaInvalida, txtCUIT.Text)
             End If
 
-            If (ListaCuits Is Nothing OrElse ListaCuits.Length = 0) AndAlso String.IsNullOrEmpty(txtToken.Text) Then
+            If (ListaCuits Is Nothing OrElse ListaCuits.Length = 0 OrElse (cboCuit.SelectedIndex <> -1 AndAlso cboCuit.SelectedValue = USE_NEW_CUIT())) AndAlso String.IsNullOrEmpty(txtToken.Text) Then
                 Throw New WelbeToException(MensajesUI.ErrorTokenEmpty)
             End If
 
@@ -130,8 +130,9 @@ Public Class AFIPLogin
 
     Private Sub btnGetToken_Click(sender As Object, e As EventArgs) Handles btnGetToken.Click
         Try
-            Dim frmToken As New AFIPToken()
-            frmToken.ShowDialog(True)
+            Using frmToken As New AFIPToken()
+                frmToken.ShowDialog(True)
+            End Using
         Catch ex As Exception
             ScreenUtils.ShowMessageError(ex.Message)
         End Try
@@ -159,6 +160,7 @@ Public Class AFIPLogin
                 ' Typed values are cleared so they are not returned with a saved ID.
                 txtCUIT.Clear()
                 txtCLV.Clear()
+                txtToken.Clear()
             End If
         End If
     End Sub
