@@ -45,7 +45,13 @@ Public Class WebApi
 
     Public Sub Dispose() Implements IDisposable.Dispose
         ' The server is shared, so disposing any instance closes it for all.
-        _server.CloseAsync().Wait()
+        If _server Is Nothing Then Return
+        Try
+            _server.CloseAsync().Wait()
+        Finally
+            _server.Dispose()
+            _server = Nothing
+        End Try
     End Sub
 
 End Class
