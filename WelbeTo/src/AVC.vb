@@ -157,10 +157,12 @@ Public Class AVC
             End If
 
         Catch ex As WelbeToException
+            LimpiaTextboxItemsBuscados()
             Cursor = Cursors.Default
             Me.Activate()
             ScreenUtils.ShowMessageInfo(ex.Message)
         Catch ex As Exception
+            LimpiaTextboxItemsBuscados()
             Cursor = Cursors.Default
             Me.Activate()
             ScreenUtils.ShowCriticalError(ex)
