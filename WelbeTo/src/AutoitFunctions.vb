@@ -87,7 +87,7 @@ Public Class AutoitFunctions
 
     ''' <summary>
     ''' Validation states: "-" means not yet reached, "V" passed, "X" failed. The validation steps
-    ''' overwrite them and nothing in this class sets them back to "-".
+    ''' overwrite them and ValidateIDDT sets them back to "-" when it starts.
     ''' </summary>
     Private estItem As String = "-"
     Private estIB As String = "-"
@@ -413,7 +413,7 @@ Public Class AutoitFunctions
 
         While (winhandle = IntPtr.Zero)
 
-            If timer.ElapsedMilliseconds >= timeout_msg Then ' workaround
+            If timer.ElapsedMilliseconds >= timeout_msg * 1000 Then ' workaround
                 Exit While
             End If
 
@@ -582,7 +582,7 @@ Public Class AutoitFunctions
         WindowAutomation.SendTextToControl(cajatexto, bur)
         Me.ControlClick(winingres, btnAceptar)
         Thread.Sleep(SleepingTime)
-        Dim win As IntPtr = Me.GetWindowHandleByName(GenericButtonClass)
+        Dim win As IntPtr = Me.GetWindowHandleByName(String.Format("[CLASS:{0}]", GenericButtonClass))
         'Como el control no esta identificado con un nombre tengo que usar el 
         'numero de Instance que le genera visual basic para aplicaciones.
         Dim control As IntPtr = Me.GetControlHandle(win, String.Format("[CLASS:{0};INSTANCE:2]", StaticClass))
@@ -870,6 +870,10 @@ Public Class AutoitFunctions
     End Function
 
     Public Function ValidateIDDT(ByVal perfil As String, ByVal declaration As String, ByVal lst As List(Of UserDDTs), ByVal cts As CancellationToken) As ReadFiles
+        estItem = "-"
+        estIB = "-"
+        estDOC = "-"
+        estBUL = "-"
         mainHandle = GetWindowHandleByName(mainAppTitle)
         ct = cts
         If Not WindowAutomation.PostCommandMessage(mainHandle, ItemModDestination, IntPtr.Zero) Then
@@ -1037,7 +1041,7 @@ Public Class AutoitFunctions
 
     Private Function ValidateItems(ByVal perfil As String) As ReadFiles
         'Abro la ventana Validacino total
-        If Not WindowAutomation.PostCommandMessage(mainHandle, ItemValidacionTotal, IntPtr.Zero) OrElse AutoIt.AutoItX.WinWait(validationTitle, String.Empty, SleepingTime) = 0 Then
+        If Not WindowAutomation.PostCommandMessage(mainHandle, ItemValidacionTotal, IntPtr.Zero) OrElse AutoIt.AutoItX.WinWait(validationTitle, String.Empty, CInt(Math.Ceiling(SleepingTime / 1000))) = 0 Then
 
             Throw New WelbeToException("77")
         End If
@@ -1296,7 +1300,7 @@ Public Class AutoitFunctions
     Private Function ValidateBULTOS() As ReadFiles
         Dim pReadFile As New ReadFiles
         'bultos 31
-        If Not WindowAutomation.PostCommandMessage(mainHandle, ItemBultos, IntPtr.Zero) OrElse AutoIt.AutoItX.WinWait(bulTitle, String.Empty, SleepingTime) = 0 Then
+        If Not WindowAutomation.PostCommandMessage(mainHandle, ItemBultos, IntPtr.Zero) OrElse AutoIt.AutoItX.WinWait(bulTitle, String.Empty, CInt(Math.Ceiling(SleepingTime / 1000))) = 0 Then
             Throw New WelbeToException("68")
         End If
         Dim bulto As IntPtr = WaitForWindow(bulTitle)
@@ -1460,6 +1464,10 @@ Public Class AutoitFunctions
         ' must be iddt, or 72 is thrown.
         If (lst.Count > 0 AndAlso My.Resources.DeclaracionEstadoValido.Equals(lst(0).ITEMS)) OrElse finalizetreatment Then
             FinishTreatment()
+            Dim waitTimer As Stopwatch = Stopwatch.StartNew()
+            While CheckIfSelectedDDT() AndAlso waitTimer.ElapsedMilliseconds < Timeout
+                Thread.Sleep(500)
+            End While
             CheckStartConditions(SelectedDDT.NO)
             Return True
         Else
@@ -1474,8 +1482,12 @@ Public Class AutoitFunctions
     End Function
     Public Sub DisconectUser()
         WindowAutomation.PostCommandMessage(mainHandle, ItemDesconexion, IntPtr.Zero)
-        ' A title that still has a "-" after the disconnect command means the user is still
-        ' connected.
+        Dim waitTimer As Stopwatch = Stopwatch.StartNew()
+        While GetWindowTitle(mainHandle).Contains("-") AndAlso waitTimer.ElapsedMilliseconds < Timeout
+            Thread.Sleep(500)
+        End While
+        ' A title that still has a "-" once the wait after the disconnect command ends means the
+        ' user is still connected.
         If GetWindowTitle(mainHandle).Contains("-") Then
 
             Throw New WelbeToException("73")
