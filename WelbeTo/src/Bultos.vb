@@ -296,9 +296,7 @@ Public Class Bultos
 
             Dim documentosTransporte As List(Of jsonBultosConsultaTodos) = bulsrv.ConsultarBultos(cuit)
 
-            If documentosTransporte.Count > 0 Then
-                addItemsList(documentosTransporte)
-            End If
+            addItemsList(documentosTransporte)
         Catch ex As Exception
             Cursor = Cursors.Default
             ScreenUtils.ShowMessageError(ex.Message)
