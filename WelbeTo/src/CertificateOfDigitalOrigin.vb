@@ -118,7 +118,9 @@ Public Class CertificateOfDigitalOrigin
                         lvI.SubItems.Add(If(codEnvelope.CertOrigin.CODEH.CODExporter.COD.FormA18 Is Nothing, codEnvelope.CertOrigin.CODEH.CODExporter.COD.FormA35.Importer.ImporterBusinessName, codEnvelope.CertOrigin.CODEH.CODExporter.COD.FormA18.Importer.ImporterBusinessName))
                         lvI.SubItems.Add(Me.certSist)
                         lvI.SubItems.Add(cboImporter.SelectedValue)
-                        lvI.SubItems.Add(cboImporter.SelectedItem.text.ToString.Replace(String.Format(" ({0})", cboImporter.SelectedValue), SharedWords.NullString))
+                        Dim importerText As String = cboImporter.SelectedItem.text.ToString
+                        Dim importerPrefix As String = String.Format("{0} (", cboImporter.SelectedValue)
+                        lvI.SubItems.Add(importerText.Substring(importerPrefix.Length, importerText.Length - importerPrefix.Length - 1))
                         lvI.SubItems.Add(txtRef.Text)
                         lvI.SubItems.Add(codEnvelope.CertOrigin.CODEH.CertificationEH.CertificateDate)
                         lvI.SubItems.Add(If(codEnvelope.CertOrigin.CODEH.CODExporter.COD.FormA18 Is Nothing, codEnvelope.CertOrigin.CODEH.CODExporter.COD.FormA35.Exporter.ExporterBusinessName, codEnvelope.CertOrigin.CODEH.CODExporter.COD.FormA18.Exporter.ExporterBusinessName))

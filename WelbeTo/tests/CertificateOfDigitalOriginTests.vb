@@ -31,7 +31,7 @@ Public Class CertificateOfDigitalOriginTests
             Assert.EndsWith(String.Format(SharedWords.CODExtraerDatos, bad), Assert.Single(add(bad)))
             Assert.Empty(screen.lvCodToRegister.Items)
             add(good)
-            Assert.Equal({"COD-1", "BR", "IMPO SA", Cuit, "30712345671", "30712345671 (IMPO SA)", "REF1", "2024-03-01", "EXPO LTDA"},
+            Assert.Equal({"COD-1", "BR", "IMPO SA", Cuit, "30712345671", "IMPO SA", "REF1", "2024-03-01", "EXPO LTDA"},
                          screen.lvCodToRegister.Items(0).SubItems.Cast(Of ListViewItem.ListViewSubItem).Skip(1).Take(9).Select(Function(s) s.Text))
 
             Driving(Sub() screen.btnSave.PerformClick(), AddressOf RatifyAuthorshipTests.Login)
