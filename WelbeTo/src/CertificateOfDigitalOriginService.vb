@@ -43,9 +43,9 @@ Public Class CertificateOfDigitalOriginService
         model.Token = token
         model.CertificateID = cods
 
-        Task.Factory.StartNew(Sub() WebRequestEncryped.WSpostJson(Of CODEnviar, jsonGenericResponse)(ServiceUrl + "enviarCOD", model, 20000))
+        Dim envio As Task = Task.Factory.StartNew(Sub() WebRequestEncryped.WSpostJson(Of CODEnviar, jsonGenericResponse)(ServiceUrl + "enviarCOD", model, 20000))
 
-        System.Threading.Thread.Sleep(20000)
+        envio.GetAwaiter().GetResult()
 
     End Sub
 
@@ -59,7 +59,9 @@ Public Class CertificateOfDigitalOriginService
             model.CUITDespachante = CUITDesp
             model.NroTransaccion = NroTransaction
             model.IdentPuesto = GetKitID.GetKITID()
-            WebRequestEncryped.WSpostJsonDownloadFile(Of CODDescargar)(ServiceUrl + "descargarCOD", model, filename, 300000)
+            If Not WebRequestEncryped.WSpostJsonDownloadFile(Of CODDescargar)(ServiceUrl + "descargarCOD", model, filename, 300000) Then
+                Throw New WelbeToException(a.hy.hpk())
+            End If
         Catch ex As Exception
             Throw New WelbeToException(a.hy.hpk())
         End Try
