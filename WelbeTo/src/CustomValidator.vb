@@ -31,9 +31,10 @@ Public Class CustomValidator
 
     Protected Overrides Sub Dispose(ByVal disposing As Boolean)
         If disposing Then
-            ' Detaches the Validating handler from every control that was associated.
+            ' Detaches the Validating and MouseUp handlers from every control that was associated.
             For Each ctrl As Control In AssociatedStateCollection.Keys
                 RemoveHandler ctrl.Validating, AddressOf Me.Control_Validating
+                RemoveHandler ctrl.MouseUp, AddressOf Me.Control_MouseUp
             Next
 
             If Not (components Is Nothing) Then
