@@ -81,7 +81,7 @@ Partial Public Class ExportCrossing
                     txtREINdemora.Text = DateDiff(DateInterval.Day, dFechaReingenieria, Now)
                 Else
                     Dim dFechaPagoRemanente As Date = e.DDT?.dddtpagrem.StringToDate(SRVDateFmt)
-                    txtREINdemora.Text = DateDiff(DateInterval.Day, dFechaPagoRemanente, dFechaReingenieria)
+                    txtREINdemora.Text = DateDiff(DateInterval.Day, dFechaReingenieria, dFechaPagoRemanente)
                 End If
             End If
 
