@@ -47,7 +47,7 @@ Public Class ExportToCsv
             For Each iItem As Object In collection
                 ' A property value of Nothing converts to Nothing and is written as an empty
                 ' cell.
-                strBuilder.Append(String.Join(LibSIM.Csv.OfficeSeparator, propInfoList.[Select](Function(prop) EscapeCSVSpecialChars(CStr(prop.GetValue(iItem, Nothing))))))
+                strBuilder.Append(String.Join(LibSIM.Csv.OfficeSeparator, propInfoList.[Select](Function(prop) EscapeCSVSpecialChars(ValueToString(prop.GetValue(iItem, Nothing))))))
                 strBuilder.Append(Environment.NewLine)
             Next
 
@@ -56,13 +56,20 @@ Public Class ExportToCsv
             Throw New Exception(LibSIM.Csv.ErrorExportCSV + ex.Message)
         End Try
     End Function
+    Private Function ValueToString(value As Object) As String
+        Try
+            Return CStr(value)
+        Catch ex As InvalidCastException
+            Return value.ToString()
+        End Try
+    End Function
     Public Function EscapeCSVSpecialChars(source As String) As String
 
         ' Values that are empty or only whitespace are written as empty cells.
         If String.IsNullOrWhiteSpace(source) Then Return String.Empty
         ' A value is wrapped in quotes when it holds a quote, a comma or a newline, or when it
         ' starts with LibSIM.Csv.Zero.
-        Dim containsSpecialChars As Boolean = source.Contains(LibSIM.Csv.DoubleQuoto) OrElse source.Contains(LibSIM.Csv.Comma) OrElse source.Contains(Environment.NewLine) OrElse source.StartsWith(LibSIM.Csv.Zero)
+        Dim containsSpecialChars As Boolean = source.Contains(LibSIM.Csv.DoubleQuoto) OrElse source.Contains(LibSIM.Csv.Comma) OrElse source.Contains(Environment.NewLine) OrElse source.Contains(vbCr) OrElse source.Contains(vbLf) OrElse source.StartsWith(LibSIM.Csv.Zero)
         ' Quotes are doubled even when the value is not wrapped.
         Dim builder As String = source.Replace(LibSIM.Csv.DoubleQuoto, LibSIM.Csv.DoubleDoubleQuoto)
         If containsSpecialChars Then
@@ -107,7 +114,7 @@ Public Class ExportToCsv
 
 
             For Each iItem As Object In exportData
-                strBuilder.Append(String.Join(LibSIM.Csv.OfficeSeparator, propInfoList.[Select](Function(prop) EscapeCSVSpecialChars(CStr(prop.GetValue(iItem, Nothing))))))
+                strBuilder.Append(String.Join(LibSIM.Csv.OfficeSeparator, propInfoList.[Select](Function(prop) EscapeCSVSpecialChars(ValueToString(prop.GetValue(iItem, Nothing))))))
                 strBuilder.Append(Environment.NewLine)
             Next
 
