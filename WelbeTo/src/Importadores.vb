@@ -183,6 +183,9 @@ Public Class Importadores
                 Dim todosImpo = importService.ConsultarImportadores(cuit)
                 If todosImpo.Count > 0 Then
                     llenarListView(todosImpo)
+                Else
+                    lvIMPO.Items.Clear()
+                    lvItemsSaved = New List(Of ListViewItem)
                 End If
             End If
         Catch ex As Exception
