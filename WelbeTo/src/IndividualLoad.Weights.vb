@@ -38,7 +38,7 @@ Partial Public Class IndividualLoad
         'las unidades de peso se suman para quitarlas del peso a aplicar
         Dim valoresAsignados = dictPeso.Values.Sum
         Dim diferencia = pesoXaplicar.FormaToNum(2) - valoresAsignados
-        If diferencia <> 0 Then
+        If diferencia <> 0 AndAlso dictPeso.Count > 0 Then
             Dim linea = dictPeso.FirstOrDefault(Function(e) e.Value = dictPeso.Values.Max)
             dictPeso.Remove(linea.Key)
             Dim ajustado = linea.Value + diferencia
@@ -53,8 +53,8 @@ Partial Public Class IndividualLoad
             dictPeso.Add(pair.Key, pair.Value)
         Next
 
-        If dictPeso.Min(Function(e) e.Value) = 0 OrElse
-            dictUnidades.Min(Function(e) e.Value) = 0 Then
+        If strError Is Nothing AndAlso (dictPeso.Min(Function(e) e.Value) = 0 OrElse
+            dictUnidades.Min(Function(e) e.Value) = 0) Then
             Throw New WelbeToException(Strings.ERROR_PESO_CERO)
         End If
 
