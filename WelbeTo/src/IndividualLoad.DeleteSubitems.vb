@@ -48,7 +48,7 @@ Partial Public Class IndividualLoad
                 If Not art.QARTDE.HasValue Then art.QARTDE = 0D
                 If Not art.QARTUNTDSP.HasValue Then art.QARTUNTDSP = 0D
                 If Not art.MARTUNITAR.HasValue Then art.MARTUNITAR = 0D
-                If Not art.QARTKGRNET.HasValue Then art.MARTUNITAR = 0D
+                If Not art.QARTKGRNET.HasValue Then art.QARTKGRNET = 0D
                 art.MARTFOB -= sbtmsbtfob
                 art.MARTFOBDOL -= sbtmsbtfobdol
                 art.QARTUNTDCL -= sbtqsbtuntdcl
