@@ -49,11 +49,11 @@ Public Class LNAService
             .Iddtext = declaraciones
         }
 
-        ' The post runs on a background task, and the caller is held for 20000 ms, the same as the
-        ' request timeout. The response and any exception from the task are not returned to the
-        ' caller.
-        Task.Factory.StartNew(Sub() WSpostJson(Of LNAEnviar, jsonGenericResponse)(LNAEnviar.RemoteAddress, model, 20000))
-        System.Threading.Thread.Sleep(20000)
+        ' The post runs on a background task, and the caller is held until it ends, at most the
+        ' request timeout of 20000 ms. The response is not returned to the caller; an exception from
+        ' the task is thrown to the caller.
+        Dim envio As Task = Task.Factory.StartNew(Sub() WSpostJson(Of LNAEnviar, jsonGenericResponse)(LNAEnviar.RemoteAddress, model, 20000))
+        envio.GetAwaiter().GetResult()
 
     End Sub
 
