@@ -49,7 +49,7 @@ Public Class ListViewFastPpPopulate
 
 
                 If listView.InvokeRequired Then
-                    listView.BeginInvoke(
+                    listView.Invoke(
                                    Sub()
                                        listView.BeginUpdate()
                                        listView.Items.AddRange(chunkToAdd.ToArray)
@@ -57,15 +57,15 @@ Public Class ListViewFastPpPopulate
                                        ' order can differ from listItems.
                                        listView.Sort()
                                        listView.EndUpdate()
+                                       lvItemList = listView.Items.Cast(Of ListViewItem).ToList()
                                    End Sub)
                 Else
                     listView.BeginUpdate()
                     listView.Items.AddRange(chunkToAdd.ToArray)
                     listView.Sort()
                     listView.EndUpdate()
+                    lvItemList = listView.Items.Cast(Of ListViewItem).ToList()
                 End If
-
-                lvItemList = listView.Items.Cast(Of ListViewItem).ToList()
             End If
 
         End If
