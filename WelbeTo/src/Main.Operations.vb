@@ -321,7 +321,7 @@ Partial Public Class Main
 
         Select Case resultPrevValidator.Status
             Case ReadFiles.StatusEnum.ERR
-                For Each content As ImportFileError In KitOperations.ValidationManager.Responses?.ImportFileErrors
+                For Each content As ImportFileError In If(KitOperations.ValidationManager.Responses?.ImportFileErrors, New List(Of ImportFileError))
                     resultPrevValidator.ResultFile.Add(New Result With
                                                        {
                                                        .IDDT = Settings.VoidString,
