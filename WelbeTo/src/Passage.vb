@@ -141,6 +141,8 @@ Public Class Passage
                                 Me.lvDeclaraciones_DoubleClick()
                                 Me.Cursor = Cursors.Default
                                 ShowMessageInfo(String.Format(StringResources.Passage_btnAceptar_GetDeclaracionFull, DDTNUMNEW))
+                            Else
+                                Me.Cursor = Cursors.Default
                             End If
 
                         End If
