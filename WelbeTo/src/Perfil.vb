@@ -104,7 +104,7 @@ Public Module Perfil
                                    ' Only files created on one of the last 30 calendar days are
                                    ' kept, whatever the time of day.
                                    Return (DateTime.Today - x.fileCreationTime.Date).Days <= 30
-                               End Function).OrderByDescending(Of DateTime)(Function(x)
+                               End Function).OrderBy(Of DateTime)(Function(x)
                                                                                 Return x.fileCreationTime
                                                                             End Function).[Select](Function(x)
                                                                                                        Return New With {
@@ -125,13 +125,16 @@ Public Module Perfil
                 Dim line = key.ReadLine()
                 key.Close()
                 ' The name is the first line without its first 28 and last 3 characters: a
-                ' 40-character line gives 9 characters. A shorter or missing line throws, which
-                ' aborts LoadPerfs.
+                ' 40-character line gives 9 characters. A file with a shorter or missing line is
+                ' skipped.
+                If line Is Nothing OrElse line.Length < 31 Then
+                    Continue For
+                End If
                 line = line.Substring(28)
                 porfileName = line.Substring(0, line.Length - 3)
 
-                ' Files run newest first and each match overwrites RoboPeril, so for a repeated
-                ' IDDT the oldest file in the window wins.
+                ' Files run oldest first and each match overwrites RoboPeril, so for a repeated
+                ' IDDT the newest file in the window wins.
                 If data.Exists(Function(iPerfil) iPerfil.IDDT = idDTD) Then
                     data.Find(Function(iPerfil) iPerfil.IDDT = idDTD).RoboPeril = porfileName
                 Else
