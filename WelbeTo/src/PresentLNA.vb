@@ -71,9 +71,12 @@ Public Class PresentLNA
             End If
 
         Catch ex As WelbeToException
+            ' Cleared so that closing does not look the identifier up again.
+            txtIDDT.Clear()
             ShowMessageInfo(ex.Message)
             Me.Close()
         Catch ex As Exception
+            txtIDDT.Clear()
             ShowMessageError(ex.Message)
             Me.Close()
         End Try
@@ -162,11 +165,16 @@ Public Class PresentLNA
                 Me.Cursor = Cursors.Default
 
 
-                ' Only the first match is used. With none, Declaration keeps its current values.
+                ' Only the first match is used. With none, Declaration keeps its current values only
+                ' when they belong to the typed identifier.
                 If dec.Count > 0 Then
                     Declaration.Declaracion = dec.Item(0).Declaracion
                     Declaration.Importador = dec.Item(0).Importador
                     Declaration.FechaOficializacion = dec.Item(0).FechaOficializacion
+                ElseIf Not txtIDDT.Text.Equals(Declaration.Declaracion) Then
+                    Declaration.Declaracion = txtIDDT.Text
+                    Declaration.Importador = Nothing
+                    Declaration.FechaOficializacion = Nothing
                 End If
 
             End If
@@ -176,10 +184,10 @@ Public Class PresentLNA
             ' The cursor is reset here because a failed lookup skips the reset after ConsultarLNA.
             Me.Cursor = Cursors.Default
 
-            ' When the form was opened for a given identifier, errors go back to the caller, so
-            ' Form_Load shows the message and closes the form. Otherwise the field is cleared and
-            ' the message is shown here.
-            If Me.iddtext Is Nothing Then
+            ' When the form was opened for a given identifier and this is called directly rather
+            ' than by the event, errors go back to the caller, so Form_Load shows the message and
+            ' closes the form. Otherwise the field is cleared and the message is shown here.
+            If Me.iddtext Is Nothing OrElse e IsNot Nothing Then
 
                 txtIDDT.Clear()
 
@@ -194,7 +202,7 @@ Public Class PresentLNA
         Catch ex As Exception
             Me.Cursor = Cursors.Default
 
-            If Me.iddtext Is Nothing Then
+            If Me.iddtext Is Nothing OrElse e IsNot Nothing Then
 
                 txtIDDT.Clear()
 
