@@ -173,7 +173,7 @@ Public Class PrintOptions
     Private Sub FillComboPartial(cbo As ComboBox, lst As List(Of Object), Optional selected As Integer = -1)
         If Me.InvokeRequired Then
             ' Re-runs on the UI thread, since combo boxes may only be changed there.
-            Me.Invoke(New DelegateEvent(Sub() FillComboPartial(cbo, lst)))
+            Me.Invoke(New DelegateEvent(Sub() FillComboPartial(cbo, lst, selected)))
             Exit Sub
         End If
 
@@ -190,7 +190,7 @@ Public Class PrintOptions
     Private Function ConvertPrinters(lst As List(Of String))
         Dim lstResult As New List(Of Object)
 
-        For Each item In lst
+        For Each item In If(lst, New List(Of String))
             lstResult.Add(New KeyValuePair(Of String, String)(item, item))
         Next
 
