@@ -217,7 +217,7 @@ Module PrinterToPDFService
                     Dim regitryAutoSave As Microsoft.Win32.RegistryKey =
                     My.Computer.Registry.CurrentUser.OpenSubKey(My.Resources.RegPDFCreator & "\" & key & "\AutoSave", True)
                     regitryAutoSave.SetValue("TargetDirectory", Path.GetTempPath().Replace("\", "\\"))
-                    registry.Close()
+                    regitryAutoSave.Close()
                 Else
                     registry.SetValue("TargetDirectory", Path.GetTempPath().Replace("\", "\\"))
                 End If
