@@ -209,7 +209,8 @@ Public Class ProcessFile
             ' again below.
             ReadFile.SaveInDatabase()
 
-            If ReadFile.ListOfErrors.Count = 0 AndAlso Not ct.IsCancellationRequested Then
+            If ReadFile.ListOfErrors.Count = 0 Then
+                Dim estado = ReadFiles.StatusEnum.OK
                 Try
                     ' Deletes an existing target first so the rename does not collide. RenameFile
                     ' takes only the new name, so the file stays in the same directory.
@@ -221,14 +222,15 @@ Public Class ProcessFile
                         My.Computer.FileSystem.RenameFile(lblDescDirectorio.Text & pfile,
                                                           pfile.Replace(ExtensionArchivoASP, ExtensionArchivo))
                     End If
-                Catch
-
+                Catch ex As Exception
+                    estado = ReadFiles.StatusEnum.ERR
+                    ShowCriticalError(ex)
                 End Try
 
                 rdfile.Add(New ReadFiles With {.FileName = pfile,
                            .ResultFile = New List(Of Result) From {
                                New Result With {.IDDT = ReadFile.IDDT}},
-                           .Status = ReadFiles.StatusEnum.OK})
+                           .Status = estado})
 
                 InfoService.RegistrarUso(Uso_Functions.CARGA_PREMIUM,
                                          String.Format("Declaracion Guardada {0}", ReadFile.IDDT))
@@ -333,6 +335,12 @@ Public Class ProcessFile
                     _destinationOrgBUR = _pAduanaDestinoReflex
                 End If
 
+                ' A cancel ends only the run it was pressed in, so each run starts with a fresh token.
+                If ct.IsCancellationRequested Then
+                    ct.Dispose()
+                    ct = New System.Threading.CancellationTokenSource
+                End If
+
                 Activate()
                 Dim tasks As New List(Of Task)
                 For Each file As ListViewItem In lvFiles.Items
@@ -350,6 +358,7 @@ Public Class ProcessFile
                     ' controls.
                     btnCancel.Visible = True
                     btnSelectDespacho.Enabled = False
+                    btnAceptar.Enabled = False
 
                     Await AsyncOp(file.Text)
                 Next
