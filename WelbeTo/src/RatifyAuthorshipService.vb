@@ -79,10 +79,10 @@ Public Class RatifyAuthorshipService
             .Iddtext = iddts
         }
 
-        ' Like the LNA send, the post runs in the background and the caller waits the full 20000
-        ' ms timeout. The result is not returned.
-        Task.Factory.StartNew(Sub() WSpostJson(Of RatificarAutoriaEnviar, jsonGenericResponse)(RatificarAutoriaEnviar.RemoteAddress, model, 20000))
-        System.Threading.Thread.Sleep(20000)
+        ' Like the LNA send, the post runs in the background and the caller waits until it ends, at
+        ' most the 20000 ms timeout. The result is not returned; an exception is thrown to the caller.
+        Dim envio As Task = Task.Factory.StartNew(Sub() WSpostJson(Of RatificarAutoriaEnviar, jsonGenericResponse)(RatificarAutoriaEnviar.RemoteAddress, model, 20000))
+        envio.GetAwaiter().GetResult()
 
     End Sub
 
