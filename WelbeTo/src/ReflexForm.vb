@@ -256,6 +256,7 @@ Public Class ReflexForm
                 Dim objReflex = New ReflexService()
                 For Each iddt As StatusDeclarations.StatusDeclarationsReflex In llStatus
                     Dim tmp = objReflex.ConsultarDeclaraciones(iddt.IDDT)
+                    If tmp Is Nothing Then Continue For
                     Dim itm1 As New ListViewItem(iddt.IDDT)
                     itm1.SubItems.Add(iddt.AduanaDestino)
                     itm1.SubItems.Add(iddt.DestinacionFinal)
@@ -279,6 +280,7 @@ Public Class ReflexForm
 #Region "Validaciones"
 
     Private Sub txtIDDTTransf_Validated(sender As Object, e As System.EventArgs) Handles txtIDDTTransf.Validated
+        Try
         If ValidateCombobox(cboAduana, RequiredValidator1, True) AndAlso ValidateTextbox(txtIDDTTransf, TextboxValidator1) Then
             TextboxValidator1.ErrorProvider.SetError(txtIDDT, String.Empty)
             ' Characters 2 to 4 of the IDDT must equal the selected office code. For example, a
@@ -310,6 +312,13 @@ Public Class ReflexForm
         Else
             LimpiezaControles()
         End If
+        Catch ex As WelbeToException
+            Cursor = Cursors.Default
+            ShowMessageInfo(ex.Message)
+        Catch ex As Exception
+            Cursor = Cursors.Default
+            ShowCriticalError(ex)
+        End Try
     End Sub
 
     Private Sub txtIDDT_Validated(sender As Object, e As System.EventArgs) Handles txtIDDT.Validated
