@@ -27,26 +27,26 @@ Module Regedit
                 path = My.Resources.RegWelbeTo & addPath
                 ' Creating the key first lets the writable OpenSubKey find it instead of returning
                 ' Nothing for a missing branch.
-                If create Then My.Computer.Registry.CurrentUser.CreateSubKey(path)
+                If create Then My.Computer.Registry.CurrentUser.CreateSubKey(path)?.Dispose()
                 Return Microsoft.Win32.Registry.CurrentUser.OpenSubKey(path, create)
             Case APL.SOLVELIX
                 path = My.Resources.RegSolvelix & addPath
-                If create Then My.Computer.Registry.CurrentUser.CreateSubKey(path)
+                If create Then My.Computer.Registry.CurrentUser.CreateSubKey(path)?.Dispose()
                 Return Microsoft.Win32.Registry.CurrentUser.OpenSubKey(path, create)
             Case APL.LOGINDATA
                 path = My.Resources.RegLoginData & addPath
-                If create Then My.Computer.Registry.CurrentUser.CreateSubKey(path)
+                If create Then My.Computer.Registry.CurrentUser.CreateSubKey(path)?.Dispose()
                 Return Microsoft.Win32.Registry.CurrentUser.OpenSubKey(path, create)
             Case APL.PDFCREATOR
                 path = My.Resources.RegPDFCreator & addPath
-                If create Then My.Computer.Registry.CurrentUser.CreateSubKey(path)
+                If create Then My.Computer.Registry.CurrentUser.CreateSubKey(path)?.Dispose()
                 Return Microsoft.Win32.Registry.CurrentUser.OpenSubKey(path, create)
             Case Else
                 path = My.Resources.RegKitMariax86 & addPath
                 ' KITMARIA, and any value not listed above, lives under LocalMachine, and on a
                 ' 64-bit Windows the x64 path replaces the x86 one.
                 If Environment.Is64BitOperatingSystem Then path = My.Resources.RegKitMariax64 & addPath
-                If create Then My.Computer.Registry.LocalMachine.CreateSubKey(path)
+                If create Then My.Computer.Registry.LocalMachine.CreateSubKey(path)?.Dispose()
                 Return Microsoft.Win32.Registry.LocalMachine.OpenSubKey(path, create)
         End Select
     End Function
