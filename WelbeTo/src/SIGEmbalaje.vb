@@ -322,6 +322,10 @@ Public Class SIGEmbalaje
     ''' </summary>
     Private Sub btnIDDT_Validated(sender As Object, e As EventArgs) Handles txtIDDT.Validated
         Try
+            ' A cached lookup for a different id than the one in the box no longer applies.
+            If Not IsNothing(itemWithDeclarationData) AndAlso Not String.Equals(itemWithDeclarationData.Iddtext, txtIDDT.Text) Then
+                itemWithDeclarationData = Nothing
+            End If
             ' Skips invalid input and skips the service when a lookup is already cached.
             If Not ControlExtensions.ValidateTextbox(txtIDDT, TextboxValidator1) OrElse Not IsNothing(itemWithDeclarationData) Then
                 Return
