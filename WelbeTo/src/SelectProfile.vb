@@ -134,8 +134,8 @@ Public Class SelectProfile
             frm.ShowDialog(My.Resources.strings.ProfileNew, My.Resources.strings.ProfileNameNew, My.Resources.strings.InputedProfileName, My.Resources.strings.ProfileNameQ, True, DataTypeConstants.String, frm.Result)
             Dim Results As List(Of ListViewItem) = lvPerfiles.Items.Cast(Of ListViewItem).ToList()
 
-            ' A name is accepted only when no list item has exactly that text.
-            If Not Results.Exists(Function(e1) e1.Text = frm.Result) Then
+            ' A name is accepted only when confirmed with OK and no list item has exactly that text.
+            If frm.DialogResult = Windows.Forms.DialogResult.OK AndAlso Not Results.Exists(Function(e1) e1.Text = frm.Result) Then
                 perfil = frm.Result
                 KitOperations.ValidationManager.AddProfileName(perfil)
                 Exit Do
