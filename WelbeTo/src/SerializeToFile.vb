@@ -18,16 +18,16 @@ Public Module SerializeToFile
 
             If My.Computer.FileSystem.FileExists(strPath) Then
 
-                Dim serializationStream As Stream = New FileStream(strPath, FileMode.Open)
+                Using serializationStream As Stream = New FileStream(strPath, FileMode.Open)
 
-                If serializationStream.Length > 0 Then
-                    Dim deserializer As New Runtime.Serialization.Formatters.Binary.BinaryFormatter()
-                    ' The stored object must be a List(Of T) with the same T that was used when it
-                    ' was saved.
-                    result = DirectCast(deserializer.Deserialize(serializationStream), List(Of T))
-                End If
+                    If serializationStream.Length > 0 Then
+                        Dim deserializer As New Runtime.Serialization.Formatters.Binary.BinaryFormatter()
+                        ' The stored object must be a List(Of T) with the same T that was used when it
+                        ' was saved.
+                        result = DirectCast(deserializer.Deserialize(serializationStream), List(Of T))
+                    End If
 
-                serializationStream.Close()
+                End Using
 
             End If
 
@@ -55,10 +55,10 @@ Public Module SerializeToFile
 
             DeleteFile(strPath)
 
-            Dim serializationStream As Stream = New FileStream(strPath, FileMode.Create)
-            Dim serializer As New Runtime.Serialization.Formatters.Binary.BinaryFormatter()
-            serializer.Serialize(serializationStream, data)
-            serializationStream.Close()
+            Using serializationStream As Stream = New FileStream(strPath, FileMode.Create)
+                Dim serializer As New Runtime.Serialization.Formatters.Binary.BinaryFormatter()
+                serializer.Serialize(serializationStream, data)
+            End Using
 
         Catch ex As Exception
             Throw New Exception(ValidationString.cNoSeGuardo + fileName, ex)
