@@ -116,11 +116,9 @@ Public Class SharedResources
             ScreenUtils.ShowMessageInfo("Los recurso fueron eliminados en ariin.")
             Me.Cursor = Cursors.WaitCursor
             Dim lista = service.ConsultarRecursos
-            ' When the service returns no resources, the list is not reloaded and keeps its
-            ' current rows.
-            If lista.Count > 0 Then
-                SharedResources_Load(lista)
-            End If
+            ' When the service returns no resources, the list and its filter snapshot are
+            ' emptied.
+            SharedResources_Load(lista)
             Me.Cursor = Cursors.Default
         Catch ex As Exception
             Me.Cursor = Cursors.Default
