@@ -30,6 +30,7 @@ Public Module StatusDeclarations
                     fromDeclarations = Newtonsoft.Json.JsonConvert.DeserializeObject(Of List(Of StatusDeclarationsReflex))(
                             System.IO.File.ReadAllText(file)
                                                             )
+                    If fromDeclarations Is Nothing Then fromDeclarations = New List(Of StatusDeclarationsReflex)
                 Catch ex As Exception
                     ' An unreadable file is deleted, and loading continues with an empty list.
                     If IO.File.Exists(file) Then IO.File.Delete(file)
