@@ -10,6 +10,7 @@ Public Class UpdateCsv
     ''' </summary>
     Private ReadOnly ctrolBOrdenar As New List(Of ListViewColumnSorter)
     Private connection As DraftReader.Database
+    Private ajusteInc As Boolean
 
     ''' <summary>
     ''' Constructor
@@ -371,10 +372,10 @@ Public Class UpdateCsv
 
             Cursor = Cursors.WaitCursor
             Dim procesaObject As UpdateFromWorksheet = New UpdateFromWorksheet()
-            ' The Incentivables/Descontables choice is read both when parsing and again when
-            ' applying. It must not change between Procesar and Aplicar, or the rows are written
-            ' under the other mode.
-            lvAjuste.Items.AddRange(procesaObject.ProcessAjustes(iddt, rbInc.Checked, txtAjuste.Lines).ToArray())
+            ' The Incentivables/Descontables choice is read when parsing and kept, so Aplicar
+            ' writes the rows under the same mode they were parsed with.
+            ajusteInc = rbInc.Checked
+            lvAjuste.Items.AddRange(procesaObject.ProcessAjustes(iddt, ajusteInc, txtAjuste.Lines).ToArray())
             txtAjuste.Clear()
             Cursor = Cursors.Default
         Catch ex As WelbeToException
@@ -398,8 +399,8 @@ Public Class UpdateCsv
             Dim flagAbierto As Boolean = DDTUtils.IsDDTLocked(iddt, False)
             Cursor = Cursors.WaitCursor
             Dim procesaObject As UpdateFromWorksheet = New UpdateFromWorksheet()
-            ' rbInc.Checked is read again here, at apply time, not taken from the parse.
-            connection.ModifyInDB(procesaObject.GenerateQuerysAjustes(iddt, rbInc.Checked, lvAjuste.Items))
+            ' The mode is taken from the parse, not read again at apply time.
+            connection.ModifyInDB(procesaObject.GenerateQuerysAjustes(iddt, ajusteInc, lvAjuste.Items))
             lvAjuste.Items.Clear()
             Cursor = Cursors.Default
             If flagAbierto Then
