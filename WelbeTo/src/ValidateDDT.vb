@@ -104,6 +104,13 @@ Public Class ValidateDDT
                 For i As Integer = 0 To lvDeclaration.Items.Count - 1
                     If Not String.IsNullOrEmpty(lvDeclaration.Items(i).SubItems(6).Text) Then
                         DDTSelected.Add(lvDeclaration.Items(i).SubItems(1).Text, lvDeclaration.Items(i).SubItems(6).Text)
+                        Dim rowIddt As String = lvDeclaration.Items(i).SubItems(1).Text
+                        Dim storedPerfil As Perfil.DataPerfil = dataPerfil.Find(Function(d) d.IDDT = rowIddt)
+                        If storedPerfil IsNot Nothing Then
+                            storedPerfil.RoboPeril = lvDeclaration.Items(i).SubItems(6).Text
+                        Else
+                            dataPerfil.Add(New Perfil.DataPerfil With {.IDDT = rowIddt, .RoboPeril = lvDeclaration.Items(i).SubItems(6).Text})
+                        End If
                         ' The pre-validation error check runs only when ModActivo is set and the
                         ' user type matches ModasActiva.
                         If ModActivo AndAlso tipoUsuario IsNot Nothing AndAlso tipoUsuario = ModasActiva Then
