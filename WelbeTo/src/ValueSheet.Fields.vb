@@ -439,7 +439,7 @@ Partial Public Class ValueSheet
             ' and the combo, its date and discount are restored, and the row is removed.
             lstFacturas.Add(New TableFDVFacturas With {.Factura = item.SubItems(0).Text, .Iddtext = txtIDDT.Text})
             SetComboBoxData(cboFacturas, PopulateFacturasComboBox(lstFacturas))
-            cboFacturas.SelectedIndex = cboFacturas.FindString(item.SubItems(0).Text)
+            cboFacturas.SelectedIndex = cboFacturas.FindStringExact(item.SubItems(0).Text)
             ' The date text was written with ck.fet, and CType parses it back using the current
             ' culture, so the two must agree or the conversion throws.
             dtpFacturasFecha.Value = CType(item.SubItems(1).Text, Date)
