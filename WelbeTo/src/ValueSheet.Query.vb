@@ -446,8 +446,8 @@ Partial Public Class ValueSheet
                         .SubItems.Add(HV.ErroresAFIP)
                         .SubItems.Add(HV.FechaEstado.DateToString(Context.labels.wImportarDocumentoDate))
                         ' The first character of the condition picks the display label, and any
-                        ' other value is shown as it is. An empty or Nothing condition throws.
-                        .SubItems.Add(If(HV.CondVenta5.Substring(0, 1).Equals(Context.labels.CFF), Context.labels.Property_CFF, If(HV.CondVenta5.Substring(0, 1).Equals(Context.labels.CVF), Context.labels.Property_CVF, HV.CondVenta5)))
+                        ' other value is shown as it is. An empty or Nothing condition is shown blank.
+                        .SubItems.Add(If(String.IsNullOrEmpty(HV.CondVenta5), String.Empty, If(HV.CondVenta5.Substring(0, 1).Equals(Context.labels.CFF), Context.labels.Property_CFF, If(HV.CondVenta5.Substring(0, 1).Equals(Context.labels.CVF), Context.labels.Property_CVF, HV.CondVenta5))))
                         .ImageKey = IconKey
                         ' The declaration's sheets are kept in Tag for their AFIP errors (ShowFDVErrors).
                         .Tag = lstHV.FindAll(Function(h) h.Iddtext = HV.Iddtext)
@@ -557,8 +557,8 @@ Partial Public Class ValueSheet
             End If
             ' Seller names are compared ignoring case. Two or more sheets with the same seller and
             ' the selected condition raise an error for the caller to show. A sheet whose seller
-            ' is Nothing throws on ToUpper.
-            If lstFDVResponse.FindAll(Function(e) e.Vendedor2.ToUpper() = txtVendedor?.Text.ToUpper() AndAlso e.CondVenta5 = Me.cboCondicionVta.SelectedValue).Count > 1 Then
+            ' is Nothing is compared as an empty name.
+            If lstFDVResponse.FindAll(Function(e) e.Vendedor2?.ToUpper() = txtVendedor?.Text.ToUpper() AndAlso e.CondVenta5 = Me.cboCondicionVta.SelectedValue).Count > 1 Then
                 Throw New WelbeToException(Context.messages.MasDeUnVendedor)
             End If
             ' The seller error is cleared only when every check has passed.
