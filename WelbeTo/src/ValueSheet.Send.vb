@@ -48,7 +48,7 @@ Partial Public Class ValueSheet
             ' cover all responses together.
             Dim Errores As New List(Of TableFDVConceptos)
 
-            lstFDVResponse.ForEach(Sub(e) Errores.AddRange((From s In e.Conceptos Select New TableFDVConceptos(e, s)).ToList))
+            lstFDVResponse.ForEach(Sub(e) If e.Conceptos IsNot Nothing Then Errores.AddRange((From s In e.Conceptos Select New TableFDVConceptos(e, s)).ToList))
 
             TotalConceptosDesagrir = Errores.FindAll(Function(e) ConceptosDesagrir.Contains(e.Concepto)).Sum(Function(e) e.Importe.FormaToNum(2))
             TotalConceptosAjustesIncluir = Errores.FindAll(Function(e) ConceptosAjustesIncluir.Contains(e.Concepto)).Sum(Function(e) e.Importe.FormaToNum(2))
