@@ -326,7 +326,7 @@ Partial Public Class ValueSheet
 
             Me.Cursor = Cursors.WaitCursor
             Dim currentFilCount = lstFDVResponse.Count
-            For i As Integer = 0 To Integer.Parse(InputMultiFDV.Result) - 1
+            For i As Integer = 0 To CInt(Math.Truncate(Decimal.Parse(InputMultiFDV.Result))) - 1
                 Dim itemJson = lstFDVResponse(CurrentFDV).DeepClone
                 itemJson.conceptos.Clear()
                 itemJson.facturas.Clear()
