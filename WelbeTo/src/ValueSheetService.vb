@@ -120,17 +120,17 @@ Public Class ValueSheetService
         oReq.Token = token
         oReq.Iddtext = iddts
 
-        ' The post runs on a pool thread. Its response and any exception never reach the caller,
-        ' so a failed send is not reported here.
-        Task.Factory.StartNew(Sub()
+        ' The post runs on a pool thread. Its response is not returned to the caller, but any
+        ' exception it raises is rethrown to the caller after the wait below.
+        Dim envio As Task = Task.Factory.StartNew(Sub()
 
                                   WebRequestEncryped.WSpostJson(Of FDVEnviar, jsonGenericResponse)("https://b2b.example/WelbeToCoreEncrypt/FormularioValor/EnviarAFIP", oReq, 20000)
 
                               End Sub)
 
-        ' Blocks the caller for a fixed 20 s, the same as the request timeout. It does not wait on
-        ' the task, so the send may still be running when this returns.
-        System.Threading.Thread.Sleep(20000)
+        ' Blocks the caller until the task ends, at most the request timeout of 20 s, and rethrows
+        ' any exception from the send.
+        envio.GetAwaiter().GetResult()
     End Sub
 
 
@@ -145,15 +145,15 @@ Public Class ValueSheetService
         oReq.Rol = rol
         oReq.Iddtext = iddts
 
-        Task.Factory.StartNew(Sub()
+        Dim envio As Task = Task.Factory.StartNew(Sub()
 
                                   WebRequestEncryped.WSpostJson(Of FDVOficializarEnviar, jsonGenericResponse)("https://b2b.example/WelbeToCoreEncrypt/FormularioValor/OficializarAFIP", oReq, 20000)
 
                               End Sub)
 
-        ' This is the same fixed 20 s block as in the plain send. The task's outcome is not
-        ' checked.
-        System.Threading.Thread.Sleep(20000)
+        ' This is the same wait as in the plain send. Any exception from the task is rethrown to
+        ' the caller.
+        envio.GetAwaiter().GetResult()
 
     End Sub
 
