@@ -177,7 +177,7 @@ Public Class ViewReport
                 lvDeclarationInVal.Items.RemoveAt(item.Index)
             Next
 
-            lvItemsInvalidSaved = lvDeclarationInVal.Items.Cast(Of ListViewItem)().ToList()
+            lvItemsInvalidSaved.RemoveAll(Function(it) xlistview.Contains(it))
 
             Cursor = Cursors.Default
             ScreenUtils.ShowMessageInfo((My.Resources.SuccessMsg))
