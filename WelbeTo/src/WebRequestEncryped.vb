@@ -190,6 +190,7 @@ Public Class WebRequestEncryped
                 End Using
                 Return True
             Else
+                response.Close()
                 Return False
             End If
 
