@@ -75,6 +75,7 @@ Module DBCommon
 
                     rs.Save(String.Format("{0}/{1}.adtg", folder, table), PersistFormatEnum.adPersistXML)
                 End If
+                rs.Close()
             Next
 
             Return True
@@ -86,9 +87,9 @@ Module DBCommon
 
     Public Function ReadDataTexts(ByVal folder As String) As List(Of Object)
 
+        Dim rs As New Recordset()
         Try
             Dim result As List(Of Object) = New List(Of Object)()
-            Dim rs As New Recordset()
             ' The folder must end with a path separator.
             rs.Open(folder & "TAB_INS_OBS.adtg")
             While Not rs.EOF
@@ -135,6 +136,8 @@ Module DBCommon
             Logger?.LogError(ex, "Falha ao ler dados e textos do BMD.")
 
             Throw New Exception("Falha ao ler dados e textos do BMD. Erro:" + ex.Message, ex)
+        Finally
+            If rs.State <> ADODB.ObjectStateEnum.adStateClosed Then rs.Close()
         End Try
 
     End Function
@@ -165,7 +168,7 @@ Module DBCommon
                     Dim fieldsRs As Recordset = New Recordset()
                     ' Only columns listed for this file in TAB_EXT_DT are copied. Unlisted columns
                     ' go into ignoredFields.
-                    GetRecordset("SELECT * FROM [{TAB_EXT_DT}] WHERE NOMTAB = '" + tableFile + "'", fieldsRs)
+                    GetRecordset("SELECT * FROM TAB_EXT_DT WHERE NOMTAB = '" + tableFile + "'", fieldsRs)
                     Dim sourceRs As Recordset = New Recordset()
                     sourceRs.Open(folder + tableFile)
                     For Each fld As Field In sourceRs.Fields
@@ -181,7 +184,7 @@ Module DBCommon
                     ' Skipped for an empty file, because MoveFirst fails on an empty recordset.
                     If Not sourceRs.EOF And Not sourceRs.BOF Then sourceRs.MoveFirst()
                     Dim targetRs As Recordset = New Recordset()
-                    GetRecordset(String.Format("SELECT * FROM {0} ", tableFile), targetRs, AdoCommandType.E_CMD_TEXT, AdoRecordsetType.E_RS_READ_WRITE)
+                    GetRecordset(String.Format("SELECT * FROM {0} ", Path.GetFileNameWithoutExtension(tableFile)), targetRs, AdoCommandType.E_CMD_TEXT, AdoRecordsetType.E_RS_READ_WRITE)
                     While Not sourceRs.EOF
                         ' The row key is the value of the first of IDDT or IDDTREF01 to IDDTREF11
                         ' in field order. A table with rows but none of these columns yields
@@ -234,6 +237,8 @@ Module DBCommon
                     ' The rows added for this table are sent to the database together here.
                     targetRs.UpdateBatch()
                     targetRs.Close()
+                    sourceRs.Close()
+                    fieldsRs.Close()
                 End If
             Next
 
