@@ -127,9 +127,12 @@ Module Printing
 
                     If declaration.HasPrint Then
                         SetDefaultPrinter(declaration.PrinterToPrint)
-                        PrintPDF(pdfFilename)
-                        ' The default is restored only if PrintPDF returns normally.
-                        SetDefaultPrinter(declaration.DefaultPrinter)
+                        Try
+                            PrintPDF(pdfFilename)
+                        Finally
+                            ' The default is restored whether or not PrintPDF returns normally.
+                            SetDefaultPrinter(declaration.DefaultPrinter)
+                        End Try
                     End If
                 End If
 
@@ -153,23 +156,24 @@ Module Printing
         info.CreateNoWindow = True
         info.WindowStyle = ProcessWindowStyle.Hidden
 
-        Dim p As New Process()
-        p.StartInfo = info
-        p.Start()
+        Using p As New Process()
+            p.StartInfo = info
+            p.Start()
 
-        ' -1 never equals a Ticks count, which cannot be negative, so the loop always runs at
-        ' least once.
-        Dim processId As Long = -1
-        While processId <> p.TotalProcessorTime.Ticks
-            processId = p.TotalProcessorTime.Ticks
-            Threading.Thread.Sleep(500)
-        End While
+            ' -1 never equals a Ticks count, which cannot be negative, so the loop always runs at
+            ' least once.
+            Dim processId As Long = -1
+            While processId <> p.TotalProcessorTime.Ticks
+                processId = p.TotalProcessorTime.Ticks
+                Threading.Thread.Sleep(500)
+            End While
 
-        ' CloseMainWindow returns False when the process has no main window, and in that case the
-        ' process is killed.
-        If Not p.CloseMainWindow() Then
-            p.Kill()
-        End If
+            ' CloseMainWindow returns False when the process has no main window, and in that case the
+            ' process is killed.
+            If Not p.CloseMainWindow() Then
+                p.Kill()
+            End If
+        End Using
 
     End Sub
 
