@@ -46,31 +46,31 @@ Module RegistryUtils
                 sr = RegWelbeTo & neighbour
                 ' CreateSubKey runs first, so a writable open finds the key even if it did not
                 ' exist before.
-                If writable Then My.Computer.Registry.CurrentUser.CreateSubKey(sr)
+                If writable Then My.Computer.Registry.CurrentUser.CreateSubKey(sr)?.Dispose()
                 Return Registry.CurrentUser.OpenSubKey(sr, writable)
             Case RegistryCommon.Solvelix
                 sr = RegSolvelix & neighbour
-                If writable Then My.Computer.Registry.CurrentUser.CreateSubKey(sr)
+                If writable Then My.Computer.Registry.CurrentUser.CreateSubKey(sr)?.Dispose()
                 Return Registry.CurrentUser.OpenSubKey(sr, writable)
             Case RegistryCommon.Terms_VPN
                 sr = RegVPNx86 & neighbour
                 ' The 64-bit path constant replaces the default on 64-bit Windows.
                 If Environment.Is64BitOperatingSystem Then sr = RegVPNx64 & neighbour
-                If writable Then My.Computer.Registry.LocalMachine.CreateSubKey(sr)
+                If writable Then My.Computer.Registry.LocalMachine.CreateSubKey(sr)?.Dispose()
                 Return Registry.LocalMachine.OpenSubKey(sr, writable)
             Case RegistryCommon.PDFCreator
                 sr = RegPDFCreator & neighbour
-                If writable Then My.Computer.Registry.CurrentUser.CreateSubKey(sr)
+                If writable Then My.Computer.Registry.CurrentUser.CreateSubKey(sr)?.Dispose()
                 Return Registry.CurrentUser.OpenSubKey(sr, writable)
             Case RegistryCommon.ProfilePrevious
                 sr = RegLoginData & neighbour
-                If writable Then My.Computer.Registry.CurrentUser.CreateSubKey(sr)
+                If writable Then My.Computer.Registry.CurrentUser.CreateSubKey(sr)?.Dispose()
                 Return Registry.CurrentUser.OpenSubKey(sr, writable)
             ' Profile has no case of its own, so its values are read from this LocalMachine path.
             Case Else
                 sr = RegKitMariax86 & neighbour
                 If System.Environment.Is64BitOperatingSystem Then sr = RegKitMariax64 & neighbour
-                If writable Then My.Computer.Registry.LocalMachine.CreateSubKey(sr)
+                If writable Then My.Computer.Registry.LocalMachine.CreateSubKey(sr)?.Dispose()
                 Return Registry.LocalMachine.OpenSubKey(sr, writable)
         End Select
     End Function
