@@ -82,4 +82,11 @@ Public Class DatabaseTests
         Assert.Empty(db.QueryDB(Of DDT)("SELECT * FROM DDT WHERE IDDT = '24001IC04000043@'"))
     End Sub
 
+    <Fact>
+    Public Sub ExecuteAndConvertToCsv_KeepsALineBreakInAText()
+        db.ModifyInDB(New List(Of String) From {"INSERT INTO DDT (IDDT, LDDTNOMIOE) VALUES ('DBT4', 'LINEA 1" & vbCrLf & "LINEA 2')"})
+        Assert.Equal({"IDDT;LDDTNOMIOE" & Environment.NewLine & "DBT4;""LINEA 1" & vbCrLf & "LINEA 2"""},
+                     db.ExecuteAndConvertToCsv("SELECT IDDT, LDDTNOMIOE FROM DDT WHERE IDDT = 'DBT4'"))
+    End Sub
+
 End Class

@@ -41,6 +41,12 @@ Public Class ExtensionsTests
     End Sub
 
     <Fact>
+    Public Sub StringToNum_KeepsTheDecimalsUnderADotCulture()
+        CultureInfo.CurrentCulture = New CultureInfo("en-US")
+        Assert.Equal(1.5D, "1.5".StringToNum())
+    End Sub
+
+    <Fact>
     Public Sub FormatStringSRVToNumber_TurnsServerNumbersIntoDisplayText()
         Assert.Equal("1.234,50", "1234.5".FormatStringSRVToNumber())
         Assert.Equal("0,50", ".5".FormatStringSRVToNumber())
