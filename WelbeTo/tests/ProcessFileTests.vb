@@ -146,6 +146,8 @@ IESPNCE=8471.30.12.000B
     <InlineData("QDDTREGSUS=1", "QDDTREGSUS=1" & vbCrLf & "DDDTDJV=2024-03-15", "La fecha indicada en el campo DDDTDJV de la tabla DDT no tiene el formato correcto. Línea Nº 8.")>
     <InlineData("[ART]", "[TRC]" & vbCrLf & "CTRCNUMDOC=1" & vbCrLf & "[TRC]" & vbCrLf & "CTRCNUMDOC=1" & vbCrLf & "[ART]", "Existen registros repetidos en la tabla TRC")>
     <InlineData("NARTEXT=0002", "NARTEXT=0003", "El número de item indicado no es correlativo. Línea Nº 14.")>
+    <InlineData("NARTEXT=0002", "NARTEXT=3", "El número de item indicado no es correlativo. Línea Nº 14.")>
+    <InlineData("QDDTREGSUS=1", "QDDTREGSUS=1" & vbCrLf & "DDDTDJV=31/02/2024", "La fecha indicada en el campo DDDTDJV de la tabla DDT no tiene el formato correcto. Línea Nº 8.")>
     <InlineData("IESPNCE=8471.30.12.000B" & vbCrLf & "LISTA", "IESPNCE=8471.30.12.000C" & vbCrLf & "LISTA", "84 - Dígito verificador inválido de la posición arancelaria. Línea Nº 11.")>
     <InlineData("CDDTAGR=20123456786", "CDDTAGR=20123456780", "El valor 20123456780 indicado en el campo CDDTAGR de la tabla DDT, no es un CUIT válido. Línea Nº 4.")>
     Public Sub FaultyDraftIsReportedWithItsLine(find As String, replacement As String, expected As String)
@@ -153,6 +155,16 @@ IESPNCE=8471.30.12.000B
         Assert.Contains(find, text)
         Dim reader = Check(Write(text.Replace(find, replacement)))
         Assert.Equal(expected, reader.ListOfErrors.Single().Descripcion)
+    End Sub
+
+    ''' <summary>With the items' tax advantages (SRG) required, a draft that gives each item its SRG record passes.</summary>
+    <Fact>
+    Public Sub RequiredAdvantagesAreFoundUnderTheirItem()
+        Call New Database(Connection, Nothing).ModifyInDB(New List(Of String) From {
+            "UPDATE GEA SET ISRG = 'O' WHERE ISTA = 'TR13'", "DELETE FROM VEN WHERE CVEN = 'V1'",
+            "INSERT INTO VEN VALUES ('V1', 'VENTAJA DE PRUEBA', 'V1', 'V1', '2000-01-01', '2100-01-01')"})
+        Dim srg = vbCrLf & "ISRG=1" & vbCrLf & "[SRG]" & vbCrLf & "NART=1" & vbCrLf & "CSRG=V1"
+        Assert.Empty(Check(Write(Draft.Replace("LISTA=MONITOR", "LISTA=MONITOR" & srg) & srg.Replace("NART=1", "NART=2"))).ListOfErrors)
     End Sub
 
 End Class
