@@ -140,6 +140,34 @@ IESPNCE=8471.30.12.000B
         Assert.Equal("8471.30.12.000B", items(0).IESPNCE)
     End Sub
 
+    ''' <summary>A cancel pressed in an earlier run of the screen stops nothing of the next run.</summary>
+    <Fact>
+    Public Sub RunAfterACancelStillSaves()
+        Prepare("{}")
+        AppGlobals.IsPremium = True
+        Dim manager = KitOperations.ValidationManager, main = WelbeTo.My.MyProject.Forms.Main
+        Try
+            Using kit As New Form With {.Text = "SIM Versión"}
+                kit.Show()
+                KitOperations.ValidationManager = New KitWindowManager.ValidationManager(New KitWindowManager.ExecutionParameters With {
+                    .AppConfig = New KitWindowManager.Config.AppConfig With {.ConnectionStringNet = Connection}}, Logging.LogUtils.LoggerKitWindowManager())
+                Dim screen As New ProcessFile(Write(Draft), "913", Nothing, Nothing)
+                screen.GetType().GetMethod("btnCancel_Click", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(screen, {Nothing, EventArgs.Empty})
+                Assert.Empty(Driving(Sub()
+                                         main.Show()
+                                         main.OpenChildForm(screen)
+                                         WaitFor(Function() TypeOf main.PanelDesktop.Tag Is ViewProcessFile)
+                                     End Sub))
+                Assert.Equal("OK", Assert.IsType(Of ViewProcessFile)(main.PanelDesktop.Tag).lvFiles.Items(0).SubItems(2).Text)
+            End Using
+        Finally
+            main.Dispose()
+            WelbeTo.My.MyProject.Forms.Main = Nothing
+            KitOperations.ValidationManager = manager
+            AppGlobals.IsPremium = False
+        End Try
+    End Sub
+
     <Theory>
     <InlineData("LDDTNOMIOE=IMPORTADORA DE PRUEBA" & vbCrLf, "", "Debe indicar un valor para el campo LDDTNOMIOE de la tabla DDT.")>
     <InlineData("QDDTREGSUS=1", "QDDTREGSUS=1X", "El valor 1X indicado en el campo QDDTREGSUS de la tabla DDT debe ser numérico. Línea Nº 7.")>
