@@ -108,6 +108,30 @@ Public Class ValidateDDTTests
         End Try
     End Sub
 
+    ''' <summary>A profile file of Solvelix with an empty first line is passed over; the run goes on to the Kit.</summary>
+    <Fact>
+    Public Sub EmptySolvelixProfileFileDoesNotStopTheValidation()
+        Dim folder = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "wb-prf-" & Guid.NewGuid().ToString("N"))).FullName
+        File.WriteAllText(Path.Combine(folder, $"Perfil_DDT_{Invalid}.prf"), "")
+        Dim key = Microsoft.Win32.Registry.CurrentUser.CreateSubKey(LibSIM.Constantes.RegSolvelix & LibSIM.Generales.PathPerfiles)
+        key.SetValue(LibSIM.Generales.TubosFFMP, folder)
+        ChooseProfile()
+        Dim main = WelbeTo.My.MyProject.Forms.Main
+        main.TimerLicencia.Stop()
+        Try
+            Dim shown = Driving(Sub()
+                                    screen.btnValidar.PerformClick()
+                                    WaitFor(Function() Not AppGlobals.GetIfRunnigThread())
+                                End Sub)
+            Assert.Equal({String.Format(R.generalException, WelbeTo.My.Labels.KITOFF)}, shown)
+        Finally
+            WelbeTo.My.MyProject.Forms.Main = Nothing
+            key.DeleteValue(LibSIM.Generales.TubosFFMP)
+            key.Close()
+            Directory.Delete(folder, True)
+        End Try
+    End Sub
+
     <Fact>
     Public Sub ProgressDialogLoadsAndClosesWhenTheKitValidationIsGone()
         Dim progress As New ShowProgressValidation()
