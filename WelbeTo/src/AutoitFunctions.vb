@@ -1273,7 +1273,7 @@ Public Class AutoitFunctions
     Private Function ValidateIB() As Boolean
         ' When gross income is not declared, the step is skipped and still recorded as passed.
         If DeclaraIngresosBrutos Then
-            If Not WindowAutomation.PostCommandMessage(mainHandle, ItemIngresosBrutos, IntPtr.Zero) OrElse AutoIt.AutoItX.WinWait(ibTitle, String.Empty, SleepingTime) = 0 Then
+            If Not WindowAutomation.PostCommandMessage(mainHandle, ItemIngresosBrutos, IntPtr.Zero) OrElse AutoIt.AutoItX.WinWait(ibTitle, String.Empty, CInt(Math.Ceiling(SleepingTime / 1000))) = 0 Then
                 Throw New WelbeToException("67")
             End If
             Dim bur As IntPtr = WaitForWindow(ibTitle)
@@ -1418,7 +1418,7 @@ Public Class AutoitFunctions
         Dim lst = db.QueryDB(Of UserDDTs)(String.Format("SELECT IDDT, LDDTNOMFOD,ISTA, IEXT, LDDTNOMIOE, CDDTSTUSGG, CDDTSTUBUL,(select count(*) from KitSQL.dbo.ART where IDDT=DDT.IDDT) as NITEM,(select count(*) from KitSQL.dbo.ART where IDDT=DDT.IDDT and ART.CARTETA='C') as NITEMVAL,(select count(*) from KitSQL.dbo.ART where IDDT=DDT.IDDT and ART.CARTETA='I') as NITEMINVAL, CASE WHEN (select count(*) from KitSQL.dbo.ART where IDDT=DDT.IDDT and ART.CARTETA='I')= 0 THEN 'C' ELSE 'I' END AS ITEMS, dddtoficia from KitSQL.dbo.DDT where IDDT='{0}'", SqlText(iddt)))
         ViewReport.CheckIfValid(lst)
         ct = cts
-        If Not WindowAutomation.PostCommandMessage(mainHandle, ItemModDestination, IntPtr.Zero) OrElse AutoIt.AutoItX.WinWait(selectDeclarationTitle, String.Empty, SleepingTime) = 0 Then
+        If Not WindowAutomation.PostCommandMessage(mainHandle, ItemModDestination, IntPtr.Zero) OrElse AutoIt.AutoItX.WinWait(selectDeclarationTitle, String.Empty, CInt(Math.Ceiling(SleepingTime / 1000))) = 0 Then
 
             Throw New WelbeToException("61")
         End If
