@@ -96,7 +96,9 @@ Public Class LNAService
                 .CUITDespachante = CUITDesp,
                 .Iddtext = iddtext
             }
-            WSpostJsonDownloadFile(Of LNADescarga)(LNADescarga.RemoteAddress, model, filename, 300000)
+            If Not WSpostJsonDownloadFile(Of LNADescarga)(LNADescarga.RemoteAddress, model, filename, 300000) Then
+                Throw New WelbeToException(ValidationString.WelbeToServiceNotAvailable)
+            End If
 
         Catch ex As Exception
             ' Every failure of the download is reported as service not available. The original

@@ -101,7 +101,9 @@ Public Class ValueSheetService
 
             oReq.Iddtext = iddt
 
-            WebRequestEncryped.WSpostJsonDownloadFile(Of FDVDescarga)(BaseUrl & "Descargar", oReq, filename, 300000)
+            If Not WebRequestEncryped.WSpostJsonDownloadFile(Of FDVDescarga)(BaseUrl & "Descargar", oReq, filename, 300000) Then
+                Throw New WelbeToException(ModMensajes.AFIPServiceENVFC0000)
+            End If
 
         Catch ex As Exception
             ' Any failure becomes this single message exception, and the original exception is
