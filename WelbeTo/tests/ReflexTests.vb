@@ -110,4 +110,14 @@ Public Class ReflexTests
         Assert.Equal("REFLEX-1", New DraftReader.Database(ProcessFileTests.Connection, Nothing).QueryDB(Of DraftReader.DDT)($"SELECT * FROM DDT WHERE IDDT = '{reader.IDDT}'").Single().IEXT)
     End Sub
 
+    ''' <summary>The file of the declarations followed, left empty by a write cut short: none followed.</summary>
+    <Fact>
+    Public Sub EmptyFileOfFollowedDeclarationsHoldsNone()
+        Dim followed = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData), "WelbeTo", WelbeTo.My.Resources.Cadenas.fileReflex)
+        Directory.CreateDirectory(Path.GetDirectoryName(followed))
+        File.WriteAllText(followed, "")
+        Assert.Empty(StatusDeclarations.LoadDeclarations())
+        File.Delete(followed)
+    End Sub
+
 End Class

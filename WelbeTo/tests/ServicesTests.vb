@@ -85,4 +85,22 @@ Public Class ServicesTests
         End Try
     End Sub
 
+    ''' <summary>A send to AFIP that fails reaches the screen, which shows it instead of "sent".</summary>
+    <Fact>
+    Public Sub AFIPSendWithNoServerSurfacesAsConnectionProblem()
+        Dim host = Environment.GetEnvironmentVariable("WELBETO_SERVICE_HOST")
+        Environment.SetEnvironmentVariable("WELBETO_SERVICE_HOST", "http://127.0.0.1:1")
+        Try
+            For Each send As Action In {Sub() Call New LNAService().EnviarAFIPLNA("20123456786", "clave", "TOKEN1", "24001IC04000001A"),
+                                        Sub() Call New RatifyAuthorshipService().EnviarAFIPRatificarAutoria("20123456786", "clave", "TOKEN1", "24001IC04000001A"),
+                                        Sub() Call New CertificateOfDigitalOriginService().EnviarAFIPCOD("20123456786", "clave", "TOKEN1", "COD-1"),
+                                        Sub() Call New ValueSheetService().EnviarAFIPHojaValor("20123456786", "clave", "TOKEN1", "24001IC04000001A"),
+                                        Sub() Call New ValueSheetService().OficializarAFIPHojaValor("20123456786", "clave", "TOKEN1", "rol", "24001IC04000001A")}
+                Assert.Equal(Constants.Exceptions.ConnectionProblem, Assert.Throws(Of ApplicationException)(send).Message)
+            Next
+        Finally
+            Environment.SetEnvironmentVariable("WELBETO_SERVICE_HOST", host)
+        End Try
+    End Sub
+
 End Class
