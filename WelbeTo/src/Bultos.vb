@@ -252,10 +252,7 @@ Public Class Bultos
 
             Dim documentosTransporte As List(Of jsonBultosConsultaTodos) = bulsrv.ConsultarBultos(cuit)
 
-            ' An empty reply keeps the rows already shown.
-            If documentosTransporte.Count > 0 Then
-                addItemsList(documentosTransporte)
-            End If
+            addItemsList(documentosTransporte)
 
         Catch ex As Exception
             Cursor = Cursors.Default
