@@ -48,6 +48,14 @@ Public Class ExportCrossingTests
     End Sub
 
     <Fact>
+    Public Sub ReengineeringDelayRunsUpToTheRemainderPayment()
+        Prepare("{""CruceExportacion"":[{""CUITDespachante"":""20111111112"",""Iddtext"":""24081EC01000001A""," &
+                """DDT"":{""cddteta"":""SAL"",""dddtbloqop"":""N"",""dddtcruser"":""N"",""dddtpagrem"":""11/03/2024""},""DEO"":{""ddeocre"":""01/03/2024""}}]}")
+        Assert.Empty(Ask("24081EC01000001A"))
+        Assert.Equal("10", screen.txtREINdemora.Text)
+    End Sub
+
+    <Fact>
     Public Sub EmptyMalformedOrOtherOfficesDeclarationIsRefused()
         For Each iddt In {"", "24081EC01"}
             Assert.Empty(Ask(iddt))
