@@ -84,4 +84,19 @@ Public Class AFIPTokenTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub NewIdChosenBesideTheSavedOnesNeedsAToken()
+        Using login As New AFIPLogin()
+            Dim messages = Driving(Sub() login.ShowDialog({"20222222223"}),
+                                   Sub(f) f.BeginInvoke(Sub()
+                                                            login.cboCuit.SelectedIndex = 0
+                                                            login.txtCUIT.Text = "20111111112"
+                                                            login.btnLogin.PerformClick()
+                                                            login.btnExit.PerformClick()
+                                                        End Sub))
+            Assert.Equal({MensajesUI.ErrorTokenEmpty}, messages)
+            Assert.Null(login.User)
+        End Using
+    End Sub
+
 End Class
