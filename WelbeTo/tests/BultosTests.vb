@@ -53,6 +53,7 @@ Public Class BultosTests
         row.Checked = True
         Assert.Equal({R.MSJ_PARARBULTOS, R.MSJ_PROCESANDO}, Driving(Sub() screen.btnStop.PerformClick()))
         Assert.Empty(New BULService().ConsultarBultos(ConsDeclarationsTests.Desp))
+        Assert.Empty(screen.lvBUL.Items)
     End Sub
 
     <Fact>
