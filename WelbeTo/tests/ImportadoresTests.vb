@@ -42,6 +42,14 @@ Public Class ImportadoresTests
     End Sub
 
     <Fact>
+    Public Sub StoppingTheOnlyImporterEmptiesTheList()
+        Register("30700000001")
+        screen.lvIMPO.Items(0).Checked = True
+        Driving(Sub() screen.btnStop.PerformClick())
+        Assert.Empty(screen.lvIMPO.Items)
+    End Sub
+
+    <Fact>
     Public Sub EmptyOrNonNumericCuitIsRefused()
         Assert.Empty(Register(""))
         Assert.Equal(WelbeTo.ValidatorStrings.RequiredField("CUIT Nro."), screen.TextboxValidator1.ErrorProvider.GetError(screen.txtImpo))
