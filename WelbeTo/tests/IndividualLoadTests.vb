@@ -104,4 +104,13 @@ Public Class IndividualLoadTests
         Assert.Equal({"0001 600 10", "0002 400 5"}, Rows($"SELECT * FROM ART WHERE IDDT = '{Iddt}' ORDER BY NART", Function(a As ART) $"{a.NART} {a.MARTFOB:0.##} {a.QARTKGRNET:0.##}"))
     End Sub
 
+    <Fact>
+    Public Sub WeightOfItemsDeclaredInKilogramsIsTheirQuantity()
+        Sim($"UPDATE ART SET CARTUNTDCL = '01', QARTUNTDCL = 10 WHERE IDDT = '{Iddt}'")
+        Check(screen.lvItemsPeso)
+        screen.txtPeso.Text = "30"
+        Driving(Sub() screen.btnProrratearPeso.PerformClick())
+        Assert.Equal({"10", "10"}, screen.lvPeso.Items.Cast(Of ListViewItem)().Select(Function(i) CDec(i.SubItems(1).Text).ToString("0.##")))
+    End Sub
+
 End Class
