@@ -137,4 +137,25 @@ Public Class PresentLNATests
         Assert.False(File.Exists(saved))
     End Sub
 
+    <Fact>
+    Public Sub RequestForAnotherDeclarationNotFoundKeepsItsNumber()
+        Open($"{{{Declarations}}}")
+        AddRow(Nothing, "PRIMERA")
+        screen.txtIDDT.Text = "24001IC04000002B"
+        screen.ValidateChildren()
+        Driving(Sub() screen.btnSelectAnexo.PerformClick(), Sub(d) Choose(d, annex))
+        screen.txtObservaciones.Text = "SEGUNDA"
+        Driving(Sub() screen.btnSaveLNA.PerformClick())
+        Assert.Equal({"24001IC04000002B", ""}, screen.lvLNAToRegister.Items(0).SubItems.Cast(Of ListViewItem.ListViewSubItem).Take(2).Select(Function(s) s.Text))
+    End Sub
+
+    <Fact>
+    Public Sub WrongIdentifierTypedInTheFormOpenedOnItsOwnIsRefused()
+        Prepare("{}")
+        screen = New PresentLNA(Cuit, "001", String.Empty)
+        screen.Show()
+        screen.txtIDDT.Text = "X1"
+        Assert.Equal({ResourcesMessages.EX_valIdDT}, Driving(Sub() screen.ValidateChildren()))
+    End Sub
+
 End Class
