@@ -80,4 +80,20 @@ Public Class SIGEmbalajeTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub DeclarationTypedAfterALookupIsTheOneAdded()
+        Dim ids = {Iddt, "24001IC04000002B"}
+        Prepare($"{{""SenasaDeclaraciones"": [{String.Join(", ", ids.Select(Function(i) $"{{""Iddtext"": ""{i}"", ""CUITDespachante"": ""{Cuit}""}}"))}]}}")
+        Using screen As New SIGEmbalaje(Cuit, "001")
+            screen.Show()
+            screen.txtDDJJSenasa.Text = "DDJJ77"
+            For Each id In ids
+                screen.txtIDDT.Text = id
+                screen.ValidateChildren()
+            Next
+            screen.btnSIGInsertar.PerformClick()
+            Assert.Equal(ids(1), screen.lvDeclarationToVincular.Items.Cast(Of ListViewItem).Single().Text)
+        End Using
+    End Sub
+
 End Class
