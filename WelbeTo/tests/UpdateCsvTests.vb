@@ -95,6 +95,16 @@ Public Class UpdateCsvTests
     End Sub
 
     <Fact>
+    Public Sub AdjustmentsAreAppliedUnderTheModeTheyWereProcessedWith()
+        screen.tpCancelaciones.SelectedTab = screen.tpCancelaciones.TabPages.Cast(Of TabPage)().First(Function(p) p.Contains(screen.txtAjuste))
+        screen.txtAjuste.Text = $"1{vbTab}10,5"
+        Driving(Sub() screen.btnProcesarAjuste.PerformClick())
+        screen.rbDed.Checked = True
+        Assert.Equal({R.MsgDocApplyConfirm, R.MsgDocApplyOK}, Driving(Sub() screen.btnAplicarAjuste.PerformClick()))
+        Assert.Equal({"10.500000"}, Rows("SELECT CONCAT_WS(' ', MARTAJUINC, MARTAJUDED) FROM ART WHERE IDDT = '" & Iddt & "' AND NART = '1'"))
+    End Sub
+
+    <Fact>
     Public Sub NetWeightIsWrittenAndIsTheQuantityOfAnItemInKilograms()
         Assert.Equal({R.MsgDocApplyNetWeightsConfirm, R.MsgDocApplyOK}, Apply(screen.txtPesoNeto, $"1{vbTab}12,5{vbCrLf}2{vbTab}3,25", screen.btnProcesarPesoNeto, screen.btnAplicarPesoNeto))
         Assert.Equal({"1 12.500000", "2 3.250000 3.250000"}, Rows("SELECT CONCAT_WS(' ', NART, QARTKGRNET, QARTUNTEST) FROM ART WHERE IDDT = '" & Iddt & "' ORDER BY NART"))
