@@ -47,4 +47,20 @@ Public Class ViewReportTests
         Assert.Empty(New DraftReader.Database(Connection, Nothing).QueryDB(Of DraftReader.DDT)($"SELECT * FROM DDT WHERE IDDT = '{Invalid}'"))
     End Sub
 
+    <Fact>
+    Public Sub DeletingWhileFilteredKeepsTheInvalidOnesFilteredOut()
+        Const Other As String = "16T17IC04000003C"
+        Sim("INSERT INTO DDT (IDDT, IEXT, CDDTAGR, CDDTBUR, LDDTNOMIOE, LDDTNOMFOD, CDDTSTUSGG, CDDTSTUBUL, CDDTSTUDEV, DDDTOFICIA) VALUES " &
+            $"('{Other}', 'E3', 'T17AGR', 'T17', '2033', 'IMPO TRES', 'C', 'C', 'C', '2024-03-10')")
+        Using report As New ViewReport("T17AGR", "T17")
+            Driving(Sub() report.Show())
+            report.txtFilterInValid.Text = Invalid
+            report.lvDeclarationInVal.Items(0).Checked = True
+            RegistryConfig.SaveValue(RegistryConfig.RegistrySection.General, "Rol", "Supervisor")
+            Assert.Equal({R.DeleteMsg, R.SuccessMsg}, Driving(Sub() report.btnBorrar.PerformClick()))
+            report.txtFilterInValid.Text = ""
+            Assert.Equal({Other}, report.lvDeclarationInVal.Items.Cast(Of ListViewItem)().Select(Function(i) i.SubItems(2).Text))
+        End Using
+    End Sub
+
 End Class
