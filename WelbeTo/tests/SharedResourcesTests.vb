@@ -42,6 +42,18 @@ Public Class SharedResourcesTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub ListIsEmptiedWhenItsLastResourceIsDeleted()
+        CloneDeclarationTests.Declaration()
+        Call New SharedResourcesService().RegisterProvisorioResource("PC2-" & Iddt, GetKitID.GetKITID(), "{}", "NOTA", Nothing, "30712345671")
+        Using screen As New SharedResources(CloneDeclarationTests.Desp, "T12")
+            Driving(Sub() screen.Show())
+            screen.lvResources.Items(0).Checked = True
+            Driving(Sub() screen.btnEliminar.PerformClick())
+            Assert.Empty(screen.lvResources.Items)
+        End Using
+    End Sub
+
     ''' <summary>
     ''' The test plays the Kit: its process is this one (AppGlobals.KitExeName) and its main window a
     ''' form titled as the Kit's, connected to office T12.
