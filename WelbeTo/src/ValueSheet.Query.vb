@@ -326,7 +326,7 @@ Partial Public Class ValueSheet
             lstConceptos.Clear()
             Dim lstConc = New List(Of TableFDVConceptos)
             lstFDVResponse.ForEach(Sub(jsonResponse)
-                                       lstConc.AddRange(jsonResponse.Conceptos)
+                                       If jsonResponse.Conceptos IsNot Nothing Then lstConc.AddRange(jsonResponse.Conceptos)
                                    End Sub)
             lstConceptos.AddRange(lstConc)
 
