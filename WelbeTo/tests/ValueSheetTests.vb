@@ -181,6 +181,16 @@ Public Class ValueSheetTests
     End Sub
 
     <Fact>
+    Public Sub SheetWithoutSellerOrConceptsIsCheckedAndPagedTo()
+        Prepare(Data(Sheet(0, "ACME INC"), Sheet(1, "BETA LLC").Replace("""BETA LLC""", "null").Replace($"[{{""Iddtext"":""{Iddt}"",""Concepto"":""hy#2236"",""Moneda"":""DOL"",""Importe"":150.0}}]", "null")))
+        Driving(Sub() screen.btnIDDT.PerformClick(), ConsDeclarationsTests.Pick(0))
+        AnswerAll()
+        Assert.NotEqual("", screen.RequiredValidator1.ErrorProvider.GetError(screen.lvConcepto))
+        screen.btnNext.PerformClick()
+        Assert.Equal({"", "MAIN ST 2"}, {screen.txtVendedor.Text, screen.txtDomicilioVendedor.Text})
+    End Sub
+
+    <Fact>
     Public Sub QuestionFourAnsweredYesLeavesTheSheetWorking()
         Prepare(Data(Sheet(0, "ACME INC"), Sheet(1, "BETA LLC")))
         Driving(Sub() screen.btnIDDT.PerformClick(), ConsDeclarationsTests.Pick(0))
