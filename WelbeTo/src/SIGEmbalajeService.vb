@@ -134,7 +134,9 @@ Public Class SIGEmbalajeService
             .Iddtext = iddt
         }
 
-        Call WSpostJsonDownloadFile(Of SenasaDescargaPDF)(ApiDownloadPDF, data, filename, 300000)
+        If Not WSpostJsonDownloadFile(Of SenasaDescargaPDF)(ApiDownloadPDF, data, filename, 300000) Then
+            Throw New WelbeToException(ValidationString.WelbeToServiceNotAvailable)
+        End If
 
     End Sub
 
