@@ -138,35 +138,35 @@ Partial Public Class Main
 #End Region
 
 #Region "Exception handlers"
-    Private Sub UIThreadExceptionHandler(ByVal e As Object, ByVal f As System.Threading.ThreadExceptionEventArgs)
+    Private Sub UIThreadExceptionHandler(ByVal sender As Object, ByVal e As System.Threading.ThreadExceptionEventArgs)
         Dim logg = LogUtils.Logger(GetType(Main))
 
-        logg.LogError(f.Exception, f.ToString())
+        logg.LogError(e.Exception, e.ToString())
 
         ' Exceptions from the application's own types show their message as information. Every
         ' other exception is shown as a critical error.
-        If TypeOf f.Exception Is WelbeToException Then
-            ScreenUtils.ShowMessageInfo(f.Exception.Message)
-        ElseIf TypeOf f.Exception Is KitWindowManager.Models.KitWindowManagerServiceException Then
-            ScreenUtils.ShowMessageInfo(f.Exception.Message)
+        If TypeOf e.Exception Is WelbeToException Then
+            ScreenUtils.ShowMessageInfo(e.Exception.Message)
+        ElseIf TypeOf e.Exception Is KitWindowManager.Models.KitWindowManagerServiceException Then
+            ScreenUtils.ShowMessageInfo(e.Exception.Message)
         Else
-            ScreenUtils.ShowCriticalError(f.Exception)
+            ScreenUtils.ShowCriticalError(e.Exception)
         End If
     End Sub
 
-    Private Sub UnhandledExceptionHandler(ByVal e As Object, ByVal f As UnhandledExceptionEventArgs)
+    Private Sub UnhandledExceptionHandler(ByVal sender As Object, ByVal e As UnhandledExceptionEventArgs)
         Dim logg = LogUtils.Logger(GetType(Main))
 
         ' After this handler returns, the runtime still ends the process. The message only informs
         ' the user.
-        logg.LogError(CType(f.ExceptionObject, Exception), f.ToString)
+        logg.LogError(CType(e.ExceptionObject, Exception), e.ToString)
 
-        If TypeOf f.ExceptionObject Is WelbeToException Then
-            ScreenUtils.ShowMessageInfo(f.ExceptionObject.Message)
-        ElseIf TypeOf f.ExceptionObject Is KitWindowManager.Models.KitWindowManagerServiceException Then
-            ScreenUtils.ShowMessageInfo(f.ExceptionObject.Message)
+        If TypeOf e.ExceptionObject Is WelbeToException Then
+            ScreenUtils.ShowMessageInfo(e.ExceptionObject.Message)
+        ElseIf TypeOf e.ExceptionObject Is KitWindowManager.Models.KitWindowManagerServiceException Then
+            ScreenUtils.ShowMessageInfo(e.ExceptionObject.Message)
         Else
-            ScreenUtils.ShowCriticalError(CType(f.ExceptionObject, Exception))
+            ScreenUtils.ShowCriticalError(CType(e.ExceptionObject, Exception))
         End If
     End Sub
 #End Region
@@ -338,7 +338,7 @@ Partial Public Class Main
     ''' Also handles mouse presses on PanelTitle, so every press on the title bar reruns this whole
     ''' sequence, including the AddHandler below, which adds another subscription each time.
     ''' </summary>
-    Private Sub Main_Load(e As Object, f As EventArgs) Handles MyBase.Load, PanelTitle.MouseDown
+    Private Sub Main_Load(sender As Object, e As EventArgs) Handles MyBase.Load, PanelTitle.MouseDown
         Try
             'Panels
             PanelActualizaciones.Visible = False

@@ -43,11 +43,11 @@ Public Class PresentLNA
     ''' <summary>
     ''' The form has no border, so dragging the title panel is the way to move it.
     ''' </summary>
-    Private Sub PanelTitle_MouseDown(e As Object, f As System.Windows.Forms.MouseEventArgs) Handles PanelTitle.MouseDown
+    Private Sub PanelTitle_MouseDown(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles PanelTitle.MouseDown
         ReleaseCapture()
         MoveForm(Handle)
     End Sub
-    Private Sub Form_Load(e As Object, f As EventArgs) Handles Me.Load
+    Private Sub Form_Load(sender As Object, e As EventArgs) Handles Me.Load
         Try
 
             Dim agenyServ As New AduanasService
@@ -83,11 +83,11 @@ Public Class PresentLNA
 
     End Sub
 
-    Private Sub btnExit_Click(e As Object, f As EventArgs) Handles btnExit.Click
+    Private Sub btnExit_Click(sender As Object, e As EventArgs) Handles btnExit.Click
         Me.Close()
     End Sub
 
-    Private Sub btnInfo_Click(e As Object, f As EventArgs) Handles btnShowStatus.Click
+    Private Sub btnInfo_Click(sender As Object, e As EventArgs) Handles btnShowStatus.Click
         Dim si As New ShowInfo
         si.ShowDialog(ResourcesMessages.DT_01_LNA, InfoLNAText)
     End Sub
@@ -105,7 +105,7 @@ Public Class PresentLNA
 
     End Function
 
-    Private Sub btnSelectAnexo_Click(e As Object, f As EventArgs) Handles btnSelectAnexo.Click
+    Private Sub btnSelectAnexo_Click(sender As Object, e As EventArgs) Handles btnSelectAnexo.Click
         Try
             ' FileName is cleared first, so cancelling the dialog leaves no annex chosen.
             openFileDialogAnexo.FileName = Nothing
@@ -117,7 +117,7 @@ Public Class PresentLNA
         End Try
 
     End Sub
-    Private Sub btnSelectAdicional_Click(e As Object, f As EventArgs) Handles btnSelectAdicional.Click
+    Private Sub btnSelectAdicional_Click(sender As Object, e As EventArgs) Handles btnSelectAdicional.Click
         Try
             openFileDialogAdicional.FileName = Nothing
             openFileDialogAdicional.Filter = ResourcesMessages.Openfd_Filter
@@ -131,7 +131,7 @@ Public Class PresentLNA
     ''' <summary>
     ''' With nothing selected, the first row is removed. The list allows a single selection only.
     ''' </summary>
-    Private Sub btnDeleteDeclaration_Click(e As Object, f As EventArgs) Handles btnDeleteDeclaration.Click
+    Private Sub btnDeleteDeclaration_Click(sender As Object, e As EventArgs) Handles btnDeleteDeclaration.Click
         Dim lvItem As ListViewItem
         If lvLNAToRegister.Items.Count > 0 Then
             If lvLNAToRegister.SelectedItems.Count = 0 Then
@@ -143,7 +143,7 @@ Public Class PresentLNA
 
         End If
     End Sub
-    Private Sub txtIDDT_Validated(e As Object, f As EventArgs) Handles txtIDDT.Validated
+    Private Sub txtIDDT_Validated(sender As Object, e As EventArgs) Handles txtIDDT.Validated
         Try
 
             If Not String.IsNullOrEmpty(txtIDDT.Text) Then
@@ -187,7 +187,7 @@ Public Class PresentLNA
             ' When the form was opened for a given identifier and this is called directly rather
             ' than by the event, errors go back to the caller, so Form_Load shows the message and
             ' closes the form. Otherwise the field is cleared and the message is shown here.
-            If Me.iddtext Is Nothing OrElse e IsNot Nothing Then
+            If Me.iddtext Is Nothing OrElse sender IsNot Nothing Then
 
                 txtIDDT.Clear()
 
@@ -202,7 +202,7 @@ Public Class PresentLNA
         Catch ex As Exception
             Me.Cursor = Cursors.Default
 
-            If Me.iddtext Is Nothing OrElse e IsNot Nothing Then
+            If Me.iddtext Is Nothing OrElse sender IsNot Nothing Then
 
                 txtIDDT.Clear()
 
@@ -218,7 +218,7 @@ Public Class PresentLNA
 
     End Sub
 
-    Private Sub btnIDDT_Click(e As Object, f As EventArgs) Handles btnIDDT.Click
+    Private Sub btnIDDT_Click(sender As Object, e As EventArgs) Handles btnIDDT.Click
         Try
             ' A customs office must be chosen because the lookup dialog is limited to it.
             If cboAduana.ValidateCombobox(RequiredValidator1, True) Then
@@ -246,7 +246,7 @@ Public Class PresentLNA
         End Try
     End Sub
 
-    Private Sub btnSaveLNA_Click(e As Object, f As EventArgs) Handles btnSaveLNA.Click
+    Private Sub btnSaveLNA_Click(sender As Object, e As EventArgs) Handles btnSaveLNA.Click
         Try
 
             If String.IsNullOrEmpty(txtIDDT.Text) OrElse (Not Regex.IsMatch(txtIDDT.Text, ResourcesMessages.LNAIDDTREG)) Then
@@ -321,7 +321,7 @@ Public Class PresentLNA
 
     End Sub
 
-    Private Sub btnSave_Click(e As Object, f As EventArgs) Handles btnSave.Click
+    Private Sub btnSave_Click(sender As Object, e As EventArgs) Handles btnSave.Click
         Try
             If lvLNAToRegister.Items.Count > 0 Then
 
@@ -400,7 +400,7 @@ Public Class PresentLNA
         End Try
     End Sub
 
-    Private Sub btnSendAfip_Click(e As Object, f As EventArgs) Handles btnSendAfip.Click
+    Private Sub btnSendAfip_Click(sender As Object, e As EventArgs) Handles btnSendAfip.Click
 
         Try
 
@@ -462,7 +462,7 @@ Public Class PresentLNA
 
     End Sub
 
-    Private Sub TabControl_SelectedIndexChanged(e As Object, f As EventArgs) Handles TabControl.SelectedIndexChanged
+    Private Sub TabControl_SelectedIndexChanged(sender As Object, e As EventArgs) Handles TabControl.SelectedIndexChanged
         Try
             ' The list loads only while the query tab is shown. Refresh, send and cancel call this
             ' to reload it.
@@ -526,7 +526,7 @@ Public Class PresentLNA
 
     End Sub
 
-    Private Sub lvLNA_DoubleClick(e As Object, f As EventArgs) Handles lvLNA.DoubleClick
+    Private Sub lvLNA_DoubleClick(sender As Object, e As EventArgs) Handles lvLNA.DoubleClick
 
         If lvLNA.SelectedItems.Count > 0 Then
             ' Only rows whose status equals lblSIM or lblSFC open the error dialog. lblSFC
@@ -544,7 +544,7 @@ Public Class PresentLNA
 
     End Sub
 
-    Private Sub txtFilter_TextChanged(e As Object, f As EventArgs) Handles txtFilter.TextChanged
+    Private Sub txtFilter_TextChanged(sender As Object, e As EventArgs) Handles txtFilter.TextChanged
         Try
             lvLNA.BeginUpdate()
             lvLNA.Items.Clear()
@@ -578,11 +578,11 @@ Public Class PresentLNA
         End Try
     End Sub
 
-    Private Sub btnRefresh_Click(e As Object, f As EventArgs) Handles btnRefresh.Click
+    Private Sub btnRefresh_Click(sender As Object, e As EventArgs) Handles btnRefresh.Click
         Call TabControl_SelectedIndexChanged(Nothing, EventArgs.Empty)
     End Sub
 
-    Private Sub btnStop_Click(e As Object, f As EventArgs) Handles btnStop.Click
+    Private Sub btnStop_Click(sender As Object, e As EventArgs) Handles btnStop.Click
         Try
             Dim lvLNAItemsSel = Me.lvLNA.Items.Cast(Of ListViewItem).ToList().FindAll(Function(ByVal ADU As ListViewItem) ADU.Checked())
 
@@ -627,7 +627,7 @@ Public Class PresentLNA
         End Try
     End Sub
 
-    Private Sub btnDownloadLNA_Click(e As Object, f As EventArgs) Handles btnDownload.Click
+    Private Sub btnDownloadLNA_Click(sender As Object, e As EventArgs) Handles btnDownload.Click
         Try
 
             Dim lvItemsSeleccionada As New List(Of ListViewItem)
@@ -687,7 +687,7 @@ Public Class PresentLNA
         End Try
     End Sub
 
-    Private Sub btnExport_Click(e As Object, f As EventArgs) Handles btnExport.Click
+    Private Sub btnExport_Click(sender As Object, e As EventArgs) Handles btnExport.Click
 
         Me.lvLNA.ExportToCsv(ResourcesMessages.ExportLNAsFileTitle, Nothing)
 

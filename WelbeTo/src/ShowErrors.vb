@@ -29,12 +29,12 @@ Public Class ShowErrors
     ''' <summary>
     ''' The form has no border, so dragging the title panel is how it gets moved.
     ''' </summary>
-    Private Sub FORM_MouseDown(ByVal e As Object, ByVal f As MouseEventArgs) Handles PanelTitle.MouseDown
+    Private Sub FORM_MouseDown(ByVal sender As Object, ByVal e As MouseEventArgs) Handles PanelTitle.MouseDown
         Native.ReleaseCapture()
         Native.MoveForm(Handle)
     End Sub
 
-    Private Sub ShowErrors_Load(ByVal e As Object, ByVal f As EventArgs) Handles MyBase.Load
+    Private Sub ShowErrors_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
 
         Try
 
@@ -83,7 +83,7 @@ Public Class ShowErrors
 
     End Sub
 
-    Private Sub btnExit_Click(ByVal e As Object, ByVal f As EventArgs) Handles btnExit.Click
+    Private Sub btnExit_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnExit.Click
         Me.Close()
     End Sub
 

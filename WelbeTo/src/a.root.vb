@@ -35,12 +35,12 @@ Public Class ConsDeclarations
 
     End Sub
 
-    Private Sub PanelTitle_MouseDown(e As Object, f As MouseEventArgs) Handles PanelTitle.MouseDown
+    Private Sub PanelTitle_MouseDown(sender As Object, e As MouseEventArgs) Handles PanelTitle.MouseDown
         WinAPI.ReleaseCapture()
         WinAPI.MoveForm(Me.Handle)
     End Sub
 
-    Private Sub ConsDeclarations_Load(e As Object, f As EventArgs) Handles MyBase.Load
+    Private Sub ConsDeclarations_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
         Try
             Activate()
@@ -87,7 +87,7 @@ Public Class ConsDeclarations
 
     End Sub
 
-    Private Sub dtpFDesde_ValueChanged(e As Object, f As EventArgs) Handles dtpFDesde.ValueChanged
+    Private Sub dtpFDesde_ValueChanged(sender As Object, e As EventArgs) Handles dtpFDesde.ValueChanged
 
         ' The value is moved before the bound, so the picker never holds a date outside its range.
         ' For example, moving Desde to 10/05 while Hasta is 01/05 lifts Hasta to 10/05.
@@ -98,7 +98,7 @@ Public Class ConsDeclarations
 
     End Sub
 
-    Private Sub dtpFHasta_ValueChanged(e As Object, f As EventArgs) Handles dtpFHasta.ValueChanged
+    Private Sub dtpFHasta_ValueChanged(sender As Object, e As EventArgs) Handles dtpFHasta.ValueChanged
 
         If dtpFDesde.Value > dtpFHasta.Value Then
             dtpFDesde.Value = dtpFHasta.Value
@@ -107,7 +107,7 @@ Public Class ConsDeclarations
 
     End Sub
 
-    Private Sub lvDec_DoubleClick(e As Object, f As EventArgs) Handles lvDec.DoubleClick
+    Private Sub lvDec_DoubleClick(sender As Object, e As EventArgs) Handles lvDec.DoubleClick
 
         If lvDec.Items.Count > 0 Then
             Declaration.Clear()
@@ -171,7 +171,7 @@ Public Class ConsDeclarations
 
     End Sub
 
-    Private Sub btnConsultar_Click(e As Object, f As EventArgs) Handles btnConsultar.Click
+    Private Sub btnConsultar_Click(sender As Object, e As EventArgs) Handles btnConsultar.Click
 
         Try
 
@@ -221,11 +221,11 @@ Public Class ConsDeclarations
     ''' <summary>
     ''' Only the title bar X is wired here. Cerrar closes through its Cancel DialogResult.
     ''' </summary>
-    Private Sub btnSalir_Click(e As Object, f As EventArgs) Handles btnExit.Click
+    Private Sub btnSalir_Click(sender As Object, e As EventArgs) Handles btnExit.Click
         Me.Close()
     End Sub
 
-    Private Sub btnSeleccionar_Click(e As Object, f As EventArgs) Handles btnSeleccionar.Click
+    Private Sub btnSeleccionar_Click(sender As Object, e As EventArgs) Handles btnSeleccionar.Click
 
         lvDec_DoubleClick(Nothing, EventArgs.Empty)
 
