@@ -168,12 +168,12 @@ Public Class CloneDeclaration
             ScreenUtils.ShowCriticalError(ex)
         End Try
     End Sub
-    Private Function Clonar(ByVal guid As String, Optional ByVal Bur As String = Nothing, Optional ByVal Ident As String = Nothing, Optional ByVal Despachante As String = Nothing) As Object
+    Private Function Clonar(ByVal guid As String, Optional ByVal Bur As String = Nothing, Optional ByVal Despachante As String = Nothing, Optional ByVal Ident As String = Nothing) As Object
         ' The counter is advanced only after BulkInsert returns, so a failed insert leaves it
         ' unchanged.
         Dim NextIdDDTEXT As Integer = db.GetNextNroInt
         ' Obtengo el Dataset completo
-        Dim ds As DataSet = db.GenerateDataSet(guid, NextIdDDTEXT, Bur, Ident, Despachante)
+        Dim ds As DataSet = db.GenerateDataSet(guid, NextIdDDTEXT, Bur, Despachante, Ident)
         db.BulkInsert(ds)
         db.UpdateNroInt(NextIdDDTEXT)
         ' The first row of the generated table supplies the new identifier shown to the user.
