@@ -13,7 +13,4 @@ Partial Class ValueSheet
         End Try
     End Sub
 
-    'Required by the Windows Form Designer
-    Private exr As System.ComponentModel.IContainer
-
 End Class
