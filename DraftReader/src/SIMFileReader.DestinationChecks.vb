@@ -162,7 +162,7 @@ Partial Public MustInherit Class SIMFileReader
             Dim CDDTIVA As FieldIniStructure = GetItem(DDT, "CDDTIVA")
             Dim CDDTIMPEXP As FieldIniStructure = GetItem(DDT, "CDDTIMPEXP")
 
-            'ISSUE 965: se obliga
+            'Se obliga
             If Not IndicatorsEnum.Forbidden.Key.Equals(CDDTDEVFOB?.Indicator.Key) AndAlso WasInformed("CDDTDEVFOB") AndAlso
                Not dicDEV.ContainsKey(CDDTDEVFOB?.Value) Then
                 AddError(0, , ErrFieldInvalid(CDDTDEVFOB))
