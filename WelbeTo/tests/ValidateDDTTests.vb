@@ -90,27 +90,9 @@ Public Class ValidateDDTTests
         Assert.DoesNotContain("RegistrarUso", Kept())
     End Sub
 
+    ''' <summary>A profile file of Solvelix with an empty first line is passed over on the way to the absent Kit.</summary>
     <Fact>
     Public Sub ValidationWithTheKitAbsentShowsItsMessageAndLeavesTheMenuUsable()
-        ChooseProfile()
-        Dim main = WelbeTo.My.MyProject.Forms.Main
-        main.TimerLicencia.Stop()
-        Try
-            Dim shown = Driving(Sub()
-                                    screen.btnValidar.PerformClick()
-                                    WaitFor(Function() Not AppGlobals.GetIfRunnigThread())
-                                End Sub)
-            Assert.Equal({String.Format(R.generalException, WelbeTo.My.Labels.KITOFF)}, shown)
-            Assert.Contains("RegistrarUso", Kept())
-            Assert.True(main.btnFiles.Enabled)
-        Finally
-            WelbeTo.My.MyProject.Forms.Main = Nothing
-        End Try
-    End Sub
-
-    ''' <summary>A profile file of Solvelix with an empty first line is passed over; the run goes on to the Kit.</summary>
-    <Fact>
-    Public Sub EmptySolvelixProfileFileDoesNotStopTheValidation()
         Dim folder = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "wb-prf-" & Guid.NewGuid().ToString("N"))).FullName
         File.WriteAllText(Path.Combine(folder, $"Perfil_DDT_{Invalid}.prf"), "")
         Dim key = Microsoft.Win32.Registry.CurrentUser.CreateSubKey(LibSIM.Constantes.RegSolvelix & LibSIM.Generales.PathPerfiles)
@@ -124,6 +106,8 @@ Public Class ValidateDDTTests
                                     WaitFor(Function() Not AppGlobals.GetIfRunnigThread())
                                 End Sub)
             Assert.Equal({String.Format(R.generalException, WelbeTo.My.Labels.KITOFF)}, shown)
+            Assert.Contains("RegistrarUso", Kept())
+            Assert.True(main.btnFiles.Enabled)
         Finally
             WelbeTo.My.MyProject.Forms.Main = Nothing
             key.DeleteValue(LibSIM.Generales.TubosFFMP)
