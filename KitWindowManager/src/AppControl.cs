@@ -122,10 +122,11 @@ namespace KitWindowManager
             {
                 case WinEventTypes.EVENT_OBJECT_CREATE:
                     // Create and show events can both arrive for one window; the first one wins
-                    // and later ones are ignored so Add does not throw on a duplicate key.
+                    // and later ones are ignored. It is stored through the indexer, since another hook
+                    // thread can add the same window between the check and the store.
                     if (appWindows.ContainsKey(handle)) return;
 
-                    appWindows.Add(handle, new WindowInfo() { Handle = handle, Title = Title, ClassName = ClassName });
+                    appWindows[handle] = new WindowInfo() { Handle = handle, Title = Title, ClassName = ClassName };
 
                     // Conditional used for the creation window using action
                     if (ActionToExecute != null && Title == ValidationTotalTitle)
@@ -137,7 +138,7 @@ namespace KitWindowManager
                 case WinEventTypes.EVENT_OBJECT_SHOW:
                     if (appWindows.ContainsKey(handle)) return;
 
-                    appWindows.Add(handle, new WindowInfo() { Handle = handle, Title = Title, ClassName = ClassName });
+                    appWindows[handle] = new WindowInfo() { Handle = handle, Title = Title, ClassName = ClassName };
 
                     break;
                 case WinEventTypes.EVENT_OBJECT_DESTROY:
@@ -169,7 +170,7 @@ namespace KitWindowManager
                     }
                     else
                     {
-                        appWindows.Add(handle, new WindowInfo() { Handle = handle, Title = Title, ClassName = ClassName });
+                        appWindows[handle] = new WindowInfo() { Handle = handle, Title = Title, ClassName = ClassName };
                     }
                     break;
                 default:
@@ -1006,7 +1007,7 @@ namespace KitWindowManager
 
                     if (winProcId == processId && !appWindows.ContainsKey(v.Key))
                     {
-                        appWindows.Add(v.Key, v.Value);
+                        appWindows[v.Key] = v.Value;
                     }
                 }
             }
