@@ -281,37 +281,37 @@ Public Class ReflexForm
 
     Private Sub txtIDDTTransf_Validated(sender As Object, e As System.EventArgs) Handles txtIDDTTransf.Validated
         Try
-        If ValidateCombobox(cboAduana, RequiredValidator1, True) AndAlso ValidateTextbox(txtIDDTTransf, TextboxValidator1) Then
-            TextboxValidator1.ErrorProvider.SetError(txtIDDT, String.Empty)
-            ' Characters 2 to 4 of the IDDT must equal the selected office code. For example, a
-            ' text with "ABC" at index 2 requires "ABC" as the selected value.
-            If cboAduana.SelectedValue <> txtIDDTTransf.Text.Substring(2, 3) Then
-                LimpiezaControles()
-                ShowMessageInfo(My.Resources.Cadenas.Cadena361)
+            If ValidateCombobox(cboAduana, RequiredValidator1, True) AndAlso ValidateTextbox(txtIDDTTransf, TextboxValidator1) Then
+                TextboxValidator1.ErrorProvider.SetError(txtIDDT, String.Empty)
+                ' Characters 2 to 4 of the IDDT must equal the selected office code. For example, a
+                ' text with "ABC" at index 2 requires "ABC" as the selected value.
+                If cboAduana.SelectedValue <> txtIDDTTransf.Text.Substring(2, 3) Then
+                    LimpiezaControles()
+                    ShowMessageInfo(My.Resources.Cadenas.Cadena361)
+                Else
+                    lblDest.Visible = True
+                    lblAdu.Visible = True
+                    cboDest.Visible = True
+                    cboAduanaDestino.Visible = True
+                    btnConfirmar.Visible = True
+
+                    lblIdent.Visible = True
+                    txtIdent.Visible = True
+
+                    txtIDDT.Clear()
+                    ' Catalogs are filtered by the database operation date, not by the local clock.
+                    OperationDate = objDatabase.GetOperationDate
+                    lstSTA = objDatabase.QueryDB(Of STA)(String.Format(DB7, OperationDate.ToIso))
+                    Dim lstBUR As List(Of BUR) = objDatabase.QueryDB(Of BUR)(String.Format(DB8, OperationDate.ToIso))
+
+                    ' The final regime is preselected from characters 5 to 8, and the destination
+                    ' office defaults to the origin office from characters 2 to 4.
+                    setCombo(cboDest, FormatSTA(lstSTA), txtIDDTTransf.Text.Substring(5, 4))
+                    setCombo(cboAduanaDestino, FormatBUR(lstBUR), txtIDDTTransf.Text.Substring(2, 3))
+                End If
             Else
-                lblDest.Visible = True
-                lblAdu.Visible = True
-                cboDest.Visible = True
-                cboAduanaDestino.Visible = True
-                btnConfirmar.Visible = True
-
-                lblIdent.Visible = True
-                txtIdent.Visible = True
-
-                txtIDDT.Clear()
-                ' Catalogs are filtered by the database operation date, not by the local clock.
-                OperationDate = objDatabase.GetOperationDate
-                lstSTA = objDatabase.QueryDB(Of STA)(String.Format(DB7, OperationDate.ToIso))
-                Dim lstBUR As List(Of BUR) = objDatabase.QueryDB(Of BUR)(String.Format(DB8, OperationDate.ToIso))
-
-                ' The final regime is preselected from characters 5 to 8, and the destination
-                ' office defaults to the origin office from characters 2 to 4.
-                setCombo(cboDest, FormatSTA(lstSTA), txtIDDTTransf.Text.Substring(5, 4))
-                setCombo(cboAduanaDestino, FormatBUR(lstBUR), txtIDDTTransf.Text.Substring(2, 3))
+                LimpiezaControles()
             End If
-        Else
-            LimpiezaControles()
-        End If
         Catch ex As WelbeToException
             Cursor = Cursors.Default
             ShowMessageInfo(ex.Message)
