@@ -105,28 +105,7 @@ IESPNCE=8471.30.12.000B
     ''' destination office, as Reflex hands over its download. The test plays the Kit's main window.</summary>
     <Fact>
     Public Sub ValidDraftIsSavedAndShownAsOK()
-        Prepare("{}")
-        AppGlobals.IsPremium = True
-        Dim manager = KitOperations.ValidationManager, main = WelbeTo.My.MyProject.Forms.Main
-        Dim row As ListViewItem
-        Try
-            Using kit As New Form With {.Text = "SIM Versión"}
-                kit.Show()
-                KitOperations.ValidationManager = New KitWindowManager.ValidationManager(New KitWindowManager.ExecutionParameters With {
-                    .AppConfig = New KitWindowManager.Config.AppConfig With {.ConnectionStringNet = Connection}}, Logging.LogUtils.LoggerKitWindowManager())
-                Assert.Empty(Driving(Sub()
-                                         main.Show()
-                                         main.DeterminateReadFileOption(Write(Draft), "913")
-                                         WaitFor(Function() TypeOf main.PanelDesktop.Tag Is ViewProcessFile)
-                                     End Sub))
-                row = Assert.IsType(Of ViewProcessFile)(main.PanelDesktop.Tag).lvFiles.Items(0)
-            End Using
-        Finally
-            main.Dispose()
-            WelbeTo.My.MyProject.Forms.Main = Nothing
-            KitOperations.ValidationManager = manager
-            AppGlobals.IsPremium = False
-        End Try
+        Dim row = FirstResultRow(Sub(main) main.DeterminateReadFileOption(Write(Draft), "913"))
         Dim iddt = row.SubItems(1).Text
         Assert.Equal({"DRAFT.TXT", iddt, "OK"}, row.SubItems.Cast(Of ListViewItem.ListViewSubItem).Select(Function(s) s.Text))
         Assert.Equal(System.Drawing.Color.Green, row.ForeColor)
@@ -143,6 +122,19 @@ IESPNCE=8471.30.12.000B
     ''' <summary>A cancel pressed in an earlier run of the screen stops nothing of the next run.</summary>
     <Fact>
     Public Sub RunAfterACancelStillSaves()
+        Dim row = FirstResultRow(Sub(main)
+                                     Dim screen As New ProcessFile(Write(Draft), "913", Nothing, Nothing)
+                                     screen.GetType().GetMethod("btnCancel_Click", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(screen, {Nothing, EventArgs.Empty})
+                                     main.OpenChildForm(screen)
+                                 End Sub)
+        Assert.Equal("OK", row.SubItems(2).Text)
+    End Sub
+
+    ''' <summary>
+    ''' Plays the Kit's main window for a premium user, lets open show ProcessFile from Main, and gives the
+    ''' first row of the results that Main then shows.
+    ''' </summary>
+    Private Function FirstResultRow(open As Action(Of WelbeTo.Main)) As ListViewItem
         Prepare("{}")
         AppGlobals.IsPremium = True
         Dim manager = KitOperations.ValidationManager, main = WelbeTo.My.MyProject.Forms.Main
@@ -151,14 +143,12 @@ IESPNCE=8471.30.12.000B
                 kit.Show()
                 KitOperations.ValidationManager = New KitWindowManager.ValidationManager(New KitWindowManager.ExecutionParameters With {
                     .AppConfig = New KitWindowManager.Config.AppConfig With {.ConnectionStringNet = Connection}}, Logging.LogUtils.LoggerKitWindowManager())
-                Dim screen As New ProcessFile(Write(Draft), "913", Nothing, Nothing)
-                screen.GetType().GetMethod("btnCancel_Click", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(screen, {Nothing, EventArgs.Empty})
                 Assert.Empty(Driving(Sub()
                                          main.Show()
-                                         main.OpenChildForm(screen)
+                                         open(main)
                                          WaitFor(Function() TypeOf main.PanelDesktop.Tag Is ViewProcessFile)
                                      End Sub))
-                Assert.Equal("OK", Assert.IsType(Of ViewProcessFile)(main.PanelDesktop.Tag).lvFiles.Items(0).SubItems(2).Text)
+                Return Assert.IsType(Of ViewProcessFile)(main.PanelDesktop.Tag).lvFiles.Items(0)
             End Using
         Finally
             main.Dispose()
@@ -166,7 +156,7 @@ IESPNCE=8471.30.12.000B
             KitOperations.ValidationManager = manager
             AppGlobals.IsPremium = False
         End Try
-    End Sub
+    End Function
 
     <Theory>
     <InlineData("LDDTNOMIOE=IMPORTADORA DE PRUEBA" & vbCrLf, "", "Debe indicar un valor para el campo LDDTNOMIOE de la tabla DDT.")>
