@@ -43,9 +43,7 @@ Public Class CertificateOfDigitalOriginService
         model.Token = token
         model.CertificateID = cods
 
-        Dim envio As Task = Task.Factory.StartNew(Sub() WebRequestEncryped.WSpostJson(Of CODEnviar, jsonGenericResponse)(ServiceUrl + "enviarCOD", model, 20000))
-
-        envio.GetAwaiter().GetResult()
+        WebRequestEncryped.WSpostJson(Of CODEnviar, jsonGenericResponse)(ServiceUrl + "enviarCOD", model, 20000)
 
     End Sub
 

@@ -49,11 +49,9 @@ Public Class LNAService
             .Iddtext = declaraciones
         }
 
-        ' The post runs on a background task, and the caller is held until it ends, at most the
-        ' request timeout of 20000 ms. The response is not returned to the caller; an exception from
-        ' the task is thrown to the caller.
-        Dim envio As Task = Task.Factory.StartNew(Sub() WSpostJson(Of LNAEnviar, jsonGenericResponse)(LNAEnviar.RemoteAddress, model, 20000))
-        envio.GetAwaiter().GetResult()
+        ' The caller is held until the post ends, at most the request timeout of 20000 ms. The
+        ' response is not returned to the caller; an exception from the post reaches the caller.
+        WSpostJson(Of LNAEnviar, jsonGenericResponse)(LNAEnviar.RemoteAddress, model, 20000)
 
     End Sub
 

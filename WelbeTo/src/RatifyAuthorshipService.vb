@@ -79,10 +79,9 @@ Public Class RatifyAuthorshipService
             .Iddtext = iddts
         }
 
-        ' Like the LNA send, the post runs in the background and the caller waits until it ends, at
-        ' most the 20000 ms timeout. The result is not returned; an exception is thrown to the caller.
-        Dim envio As Task = Task.Factory.StartNew(Sub() WSpostJson(Of RatificarAutoriaEnviar, jsonGenericResponse)(RatificarAutoriaEnviar.RemoteAddress, model, 20000))
-        envio.GetAwaiter().GetResult()
+        ' Like the LNA send, the caller waits until the post ends, at most the 20000 ms timeout. The
+        ' result is not returned; an exception reaches the caller.
+        WSpostJson(Of RatificarAutoriaEnviar, jsonGenericResponse)(RatificarAutoriaEnviar.RemoteAddress, model, 20000)
 
     End Sub
 

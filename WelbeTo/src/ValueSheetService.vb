@@ -122,17 +122,9 @@ Public Class ValueSheetService
         oReq.Token = token
         oReq.Iddtext = iddts
 
-        ' The post runs on a pool thread. Its response is not returned to the caller, but any
-        ' exception it raises is rethrown to the caller after the wait below.
-        Dim envio As Task = Task.Factory.StartNew(Sub()
-
-                                  WebRequestEncryped.WSpostJson(Of FDVEnviar, jsonGenericResponse)("https://b2b.example/WelbeToCoreEncrypt/FormularioValor/EnviarAFIP", oReq, 20000)
-
-                              End Sub)
-
-        ' Blocks the caller until the task ends, at most the request timeout of 20 s, and rethrows
-        ' any exception from the send.
-        envio.GetAwaiter().GetResult()
+        ' Blocks the caller until the post ends, at most the request timeout of 20 s. Its response is
+        ' not returned to the caller, but any exception from the send reaches the caller.
+        WebRequestEncryped.WSpostJson(Of FDVEnviar, jsonGenericResponse)("https://b2b.example/WelbeToCoreEncrypt/FormularioValor/EnviarAFIP", oReq, 20000)
     End Sub
 
 
@@ -147,15 +139,8 @@ Public Class ValueSheetService
         oReq.Rol = rol
         oReq.Iddtext = iddts
 
-        Dim envio As Task = Task.Factory.StartNew(Sub()
-
-                                  WebRequestEncryped.WSpostJson(Of FDVOficializarEnviar, jsonGenericResponse)("https://b2b.example/WelbeToCoreEncrypt/FormularioValor/OficializarAFIP", oReq, 20000)
-
-                              End Sub)
-
-        ' This is the same wait as in the plain send. Any exception from the task is rethrown to
-        ' the caller.
-        envio.GetAwaiter().GetResult()
+        ' This is the same wait as in the plain send. Any exception from the send reaches the caller.
+        WebRequestEncryped.WSpostJson(Of FDVOficializarEnviar, jsonGenericResponse)("https://b2b.example/WelbeToCoreEncrypt/FormularioValor/OficializarAFIP", oReq, 20000)
 
     End Sub
 
