@@ -181,12 +181,7 @@ Public Class Importadores
                 Me.Cursor = Cursors.Default
                 ShowMessageInfo("Se registró correctamente las fechas de finalización para los importadore(s) seleccionado(s). Se enviarán tomados como importadores en el subarchivo de exportaciones definitivas oficiales. Ver Terminos y Condiciones.")
                 Dim todosImpo = importService.ConsultarImportadores(cuit)
-                If todosImpo.Count > 0 Then
-                    llenarListView(todosImpo)
-                Else
-                    lvIMPO.Items.Clear()
-                    lvItemsSaved = New List(Of ListViewItem)
-                End If
+                llenarListView(todosImpo)
             End If
         Catch ex As Exception
             Me.Cursor = Cursors.Default
