@@ -94,6 +94,16 @@ Public Class ProfilesTests
         Assert.NotNull(KitOperations.ValidationManager.GetProfile(name))
     End Sub
 
+End Class
+
+''' <summary>
+''' Main's profile picker with the Kit's total validation window, apart from ProfilesTests: .ci/test runs each
+''' class in a process of its own, and after the window hook's second message loop Mono no longer completes the
+''' profiles screen's list filling.
+''' </summary>
+<Collection("Screens")>
+Public Class KitsValidationWindowTests
+
     ''' <summary>
     ''' The test plays the Kit (this process): its total validation window opens the profile picker, as
     ''' Main's ValidationManager is told to, and closing that window closes the picker.
@@ -114,7 +124,7 @@ Public Class ProfilesTests
                        Finally
                            pickers().ForEach(Sub(f) f.Invoke(Sub() f.Close()))
                        End Try
-                   End Sub)
+                   End Sub, hookRunning:=True)
     End Sub
 
 End Class

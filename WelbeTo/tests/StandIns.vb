@@ -131,14 +131,18 @@ Friend Module StandIns
 
     ''' <summary>
     ''' Runs the action with this process as the Kit: Main's ValidationManager is made with these
-    ''' parameters and this process's name, and both are put back afterwards.
+    ''' parameters and this process's name, and both are put back afterwards. With hookRunning the action
+    ''' starts once the Kit's window hook runs its message loop.
     ''' </summary>
-    Friend Sub PlayingKit(parameters As KitWindowManager.ExecutionParameters, action As Action)
+    Friend Sub PlayingKit(parameters As KitWindowManager.ExecutionParameters, action As Action, Optional hookRunning As Boolean = False)
         Dim kitName = AppGlobals.KitExeName, manager = KitOperations.ValidationManager, flags = BindingFlags.NonPublic Or BindingFlags.Instance
         AppGlobals.KitExeName = Process.GetCurrentProcess().ProcessName
         parameters.KitExeName = AppGlobals.KitExeName
         KitOperations.ValidationManager = New KitWindowManager.ValidationManager(parameters, Logging.LogUtils.LoggerKitWindowManager())
         Dim hook = GetType(KitWindowManager.ValidationManager).GetField("apps", flags).GetValue(KitOperations.ValidationManager)
+        ' A form made while the hook makes its own measures text in GDI+ on two threads at once, which
+        ' crashes Mono.
+        If hookRunning Then WaitFor(Function() If(CType(hook.GetType().GetField("loopForm", flags).GetValue(hook), Form)?.IsHandleCreated, False))
         Try
             action()
         Finally
