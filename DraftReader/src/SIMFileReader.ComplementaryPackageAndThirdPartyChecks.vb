@@ -7,11 +7,11 @@ Partial Public MustInherit Class SIMFileReader
     ''' throws rather than being skipped.
     ''' </summary>
     Private Function SumSubItems(pColumn As String, pNart As Long) As Double?
-        Dim invoices = IniFile.FindAll(Function(x) x.NumberOfBlock.ToString().Equals(pNart))
+        Dim invoices = IniFile.FindAll(Function(x) x.ItemNumber = pNart)
         Dim invoiceBlocks = invoices.Select(Function(x) x.NumberOfBlock).Distinct()
         Dim lstCellToSum = (From x In IniFile.FindAll(
                                 Function(x) x.IsSBT AndAlso x.Fields.Exists(Function(y) y.Field.Equals(pColumn) AndAlso
-                                                       (String.IsNullOrEmpty(pNart) OrElse invoiceBlocks.Contains(y.NumberOfBlock))))
+                                                       (pNart = 0 OrElse invoiceBlocks.Contains(y.NumberOfBlock))))
                             Select x.Fields.Find(Function(y) y.Field.Equals(pColumn))).ToList()
         ' Returns Nothing, not zero, when no row holds the column, so callers can tell an absent
         ' column from a zero total.
@@ -90,10 +90,12 @@ Partial Public MustInherit Class SIMFileReader
                     End If
                     Select Case fieldICPLDIF.Value
                         Case "D"
-                            Dim objZcp = lstZCP.Find(Function(x) x.CZCP.Equals(fieldCCPL.Value))
-                            If objZcp Is Nothing Then
+                            Dim objZcp = lstZCP.Find(Function(x) x.CZCP.Equals(fieldCCPL?.Value))
+                            If fieldCCPL Is Nothing Then
+                                ' Its absence is reported above.
+                            ElseIf objZcp Is Nothing Then
                                 AddError(pNart, "", ErrFieldInvalid(fieldCCPL))
-                            Else
+                            ElseIf fieldMCPL IsNot Nothing Then
                                 ' MCPL is trimmed before the type check, and the trimmed value is
                                 ' kept.
                                 fieldMCPL.Value = Trim(fieldMCPL.Value)

@@ -93,9 +93,11 @@ Partial Public MustInherit Class SIMFileReader
 
                     ' ISBT must run 0001, 0002, … in block order. The first gap stops the loop, so
                     ' later subitems get no checks and no unit price.
-                    If Not FieldISBT.Value.Equals(expectedNumberOfsubitem.ToString.PadLeft(4, "0"c)) Then
-                        Me.AddError(article.ItemNumber, "", ErrFieldInvalid(FieldISBT))
+                    If FieldISBT Is Nothing OrElse Not FieldISBT.Value.Equals(expectedNumberOfsubitem.ToString.PadLeft(4, "0"c)) Then
+                        Me.AddError(article.ItemNumber, "", If(FieldISBT Is Nothing, ErrRequired("ISBT", subitem.NameOfTable), ErrFieldInvalid(FieldISBT)))
                         Exit For
+                    ElseIf FieldNART Is Nothing Then
+                        Me.AddError(article.ItemNumber, "", ErrRequired("NART", subitem.NameOfTable))
                     ElseIf Not FieldNART.Value.Equals(article.ItemNumber.ToString.PadLeft(4, "0"c)) Then
                         Me.AddError(article.ItemNumber, "", ErrFieldInvalid(FieldNART))
                     End If
@@ -119,7 +121,7 @@ Partial Public MustInherit Class SIMFileReader
 
                     'Calculo el precio unitario
                     'Ejemplo: (1000 / 25) = 40    MSBTFOB / QSBTUNTDCL
-                    If FieldMSBTFOB IsNot Nothing AndAlso FieldQSBTUNTDCL IsNot Nothing AndAlso Not String.IsNullOrEmpty(FieldQSBTUNTDCL.Value) Then
+                    If FieldMSBTFOB IsNot Nothing AndAlso FieldQSBTUNTDCL IsNot Nothing AndAlso Not String.IsNullOrEmpty(FieldQSBTUNTDCL.Value) AndAlso FieldQSBTUNTDCL.Value.StringToNum(2) <> 0 Then
 
                         ' A computed MSBTUNITAR copies the subitem's table, item and block so
                         ' later lookups on that subitem find it.
@@ -158,6 +160,7 @@ Partial Public MustInherit Class SIMFileReader
         ' Only the STA row in effect on the operation date is used: DSTAEFF on or before that date
         ' and DSTAFIN after it.
         Dim objSTA As STA = db.QueryDB(Of STA)(String.Format("Select * from STA where DSTAEFF<= '{0}' AND DSTAFIN > '{0}'", FechaOperacion.ToIso())).Find(Function(r) r.ISTA = ista)
+        If objSTA Is Nothing Then Return False
         ' Called on its own (UpdateCsv), before ChargeData has read the PTR codes.
         If lstPTR.Count = 0 Then lstPTR = db.QueryDB(Of PTR)("select * from PTR")
         Dim CPTRNAT_ZFREG As String = lstPTR.FirstOrDefault(Function(r) r.CTPT = "ESN" And r.APTR = 3)?.CPTRNAT
@@ -230,13 +233,13 @@ Partial Public MustInherit Class SIMFileReader
                     If WasInformed("IDCNAPU", article.ItemNumber) Then
                         'no validamos nada. bien informado
                     Else
-                        Me.AddError(article.ItemNumber, "", ErrRequired(FieldNDCNART.Field, FieldNDCNART.Table))
+                        Me.AddError(article.ItemNumber, "", ErrRequired("IDCNAPU", rec.NameOfTable))
                     End If
                 End If
 
                 ' NDCNART must equal the article number padded to four digits, so article 7 needs
                 ' "0007".
-                If Not FieldNDCNART.Value.Equals(article.ItemNumber.ToString.PadLeft(4, "0"c)) Then
+                If FieldNDCNART IsNot Nothing AndAlso Not FieldNDCNART.Value.Equals(article.ItemNumber.ToString.PadLeft(4, "0"c)) Then
                     Me.AddError(article.ItemNumber, "", ErrFieldInvalid(FieldNDCNART))
                 End If
 
@@ -250,7 +253,7 @@ Partial Public MustInherit Class SIMFileReader
 
                 ' IDCNAPU must be 16 characters: 5 digits, 4 alphanumerics, 6 digits and a letter.
                 ' A value that does not match is accepted when CDCNNCM was informed.
-                If Not Regex.IsMatch(FieldIDCNAPU.Value, "^[0-9]{5}[0-9a-zA-Z]{4}[0-9]{6}[a-zA-Z]{1}$") Then
+                If FieldIDCNAPU IsNot Nothing AndAlso Not Regex.IsMatch(FieldIDCNAPU.Value, "^[0-9]{5}[0-9a-zA-Z]{4}[0-9]{6}[a-zA-Z]{1}$") Then
                     If WasInformed("CDCNNCM", article.ItemNumber) Then
                         'no validamos nada. bien informado
                     Else
@@ -286,7 +289,7 @@ Partial Public MustInherit Class SIMFileReader
                     Case Else
                         ' Any other prefix must be exactly four characters, with the last two read
                         ' as a number from 0 to 99.
-                        Corrupted = If(sufix.Length <> 4 OrElse (sufix.Substring(2, 2) < 0 OrElse sufix.Substring(2, 2) > 99), True, False)
+                        Corrupted = If(sufix.Length <> 4 OrElse Not IsNumeric(sufix.Substring(2, 2)) OrElse (sufix.Substring(2, 2) < 0 OrElse sufix.Substring(2, 2) > 99), True, False)
                 End Select
             End If
             ' The first bad suffix ends the scan, so the result covers every suffix only when all
@@ -351,7 +354,7 @@ Partial Public MustInherit Class SIMFileReader
             Position = $"{empty.Substring(0, 4)}.{empty.Substring(4, 2)}.{empty.Substring(6, 2)}.{empty.Substring(8, 4)}"
         End If
 
-        If Not Regex.IsMatch(Position, "[0-9]{4}.[0-9]{2}.[0-9]{2}.[0-9]{3}[A-Z]{1}") Then
+        If Not Regex.IsMatch(Position, "^[0-9]{4}\.[0-9]{2}\.[0-9]{2}\.[0-9]{3}[A-Z]{1}$") Then
             Throw New ApplicationException("83 - Formato inválido de la posición arancelaria")
         End If
 

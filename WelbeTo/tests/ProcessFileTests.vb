@@ -168,6 +168,9 @@ IESPNCE=8471.30.12.000B
     <InlineData("QDDTREGSUS=1", "QDDTREGSUS=1" & vbCrLf & "DDDTDJV=31/02/2024", "La fecha indicada en el campo DDDTDJV de la tabla DDT no tiene el formato correcto. Línea Nº 8.")>
     <InlineData("IESPNCE=8471.30.12.000B" & vbCrLf & "LISTA", "IESPNCE=8471.30.12.000C" & vbCrLf & "LISTA", "84 - Dígito verificador inválido de la posición arancelaria. Línea Nº 11.")>
     <InlineData("CDDTAGR=20123456786", "CDDTAGR=20123456780", "El valor 20123456780 indicado en el campo CDDTAGR de la tabla DDT, no es un CUIT válido. Línea Nº 4.")>
+    <InlineData("IESPNCE=8471.30.12.000B" & vbCrLf & "LISTA", "IESPNCE=8471-30-12-000B" & vbCrLf & "LISTA", "83 - Formato inválido de la posición arancelaria Línea Nº 11.")>
+    <InlineData("LISTA=MONITOR", "LISTA=MONITOR" & vbCrLf & "QARTUNTDCL=10" & vbCrLf & "[SBT]" & vbCrLf & "ISBT=0001" & vbCrLf & "QSBTUNTDCL=2" & vbCrLf & "[SBT]" & vbCrLf & "ISBT=0002" & vbCrLf & "QSBTUNTDCL=3",
+                "La suma del monto QSBTUNTDCL de los subitems, no es igual al campo QARTUNTDCL del item.")>
     Public Sub FaultyDraftIsReportedWithItsLine(find As String, replacement As String, expected As String)
         Dim text = Draft.Replace(vbCrLf, vbLf).Replace(vbLf, vbCrLf)
         Assert.Contains(find, text)
@@ -183,6 +186,26 @@ IESPNCE=8471.30.12.000B
             "INSERT INTO VEN VALUES ('V1', 'VENTAJA DE PRUEBA', 'V1', 'V1', '2000-01-01', '2100-01-01')"})
         Dim srg = vbCrLf & "ISRG=1" & vbCrLf & "[SRG]" & vbCrLf & "NART=1" & vbCrLf & "CSRG=V1"
         Assert.Empty(Check(Write(Draft.Replace("LISTA=MONITOR", "LISTA=MONITOR" & srg) & srg.Replace("NART=1", "NART=2"))).ListOfErrors)
+    End Sub
+
+    ''' <summary>With subitems and complementary data allowed, records that leave out a field are reported, and a
+    ''' zero quantity or a suffix of letters is taken without a failure.</summary>
+    <Fact>
+    Public Sub SubitemsAndComplementaryDataMissingAFieldAreReported()
+        Call New Database(Connection, Nothing).ModifyInDB(New List(Of String) From {"UPDATE GEA SET ISBT = 'F', ICPL = 'F' WHERE ISTA = 'TR13'"})
+        Dim sbt = Function(number As String) $"{vbCrLf}[SBT]{vbCrLf}NART=0001{vbCrLf}{number}MSBTFOB=10{vbCrLf}QSBTUNTDCL=0{vbCrLf}CSBTSVL=XYAB-XY01"
+        Dim text = Draft.Remove(Draft.LastIndexOf("[ART]")).Replace("LISTA=MONITOR", $"LISTA=MONITOR{vbCrLf}[CPL]{vbCrLf}NART=0001{vbCrLf}ICPLDIF=D{vbCrLf}MCPL=1" & sbt("ISBT=0001" & vbCrLf) & sbt(""))
+        Assert.Equal({"Debe indicar un valor para el campo CCPL de la tabla CPL.", "Debe indicar un valor para el campo ISBT de la tabla SBT."},
+                     Check(Write(text)).ListOfErrors.Select(Function(e) e.Descripcion))
+    End Sub
+
+    ''' <summary>Under a regime that cancels items, a cancellation (DCN) without its item or cancelled
+    ''' declaration is reported.</summary>
+    <Fact>
+    Public Sub CancellationWithoutItsItemIsReported()
+        Call New Database(Connection, Nothing).ModifyInDB(New List(Of String) From {"UPDATE STA SET CSTASUSPEN = 'T13Z' WHERE ISTA = 'TR13'"})
+        Dim reader = Check(Write(Draft.Remove(Draft.LastIndexOf("[ART]")) & $"[DCN]{vbCrLf}QDCNAPU=1"))
+        Assert.Equal({"Debe indicar un valor para el campo NDCNART de la tabla DCN."}, reader.ListOfErrors.Select(Function(e) e.Descripcion))
     End Sub
 
 End Class
