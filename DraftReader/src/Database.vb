@@ -120,6 +120,29 @@ Public Class Database
     End Function
 
     ''' <summary>
+    ''' ModifyInDB for commands that carry their values as parameters: each runs on the one open
+    ''' connection, in order, and is disposed after it.
+    ''' </summary>
+    Public Function ModifyInDB(commands As List(Of SqlCommand)) As Integer
+        Try
+            Dim rows As Integer = 0
+            Using conn As SqlConnection = Me.GetConection
+                conn.Open()
+                For Each command As SqlCommand In commands
+                    Using command
+                        command.Connection = conn
+                        rows += command.ExecuteNonQuery()
+                    End Using
+                Next
+            End Using
+            Return rows
+        Catch ex As Exception
+            Logger?.LogError(ex, "-8888 - Error general de acceso al SIM." + vbNewLine + "Querys: " + vbNewLine + String.Join(vbNewLine, commands.Select(Function(c) c.CommandText)))
+            Throw New Exception("-8888 - Error general de acceso al SIM.", ex)
+        End Try
+    End Function
+
+    ''' <summary>
     ''' Ejecuta un SP en el origen de datos SIM y retorna la cantidad
     ''' de registros afectados en la operacion. Tambien recibe el nombre y valor de los parametros
     ''' </summary>

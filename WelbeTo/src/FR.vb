@@ -96,13 +96,13 @@ Friend NotInheritable Class FR
 
     Public Const UpdateCancelationsARTMCA As String = "UPDATE [ART] SET [CARTETA]='A' WHERE [IDDT]='{0}' AND [NART] IN ('{1}')"
     ''' <summary>{1} item, {2} cancelled declaration, {3} its item, {4} its sub-item, {5} tariff
-    ''' position, {6} quantity, {7} production certificate, {8} order number, {9} weighting.</summary>
-    Public Const UpdateCancelations As String = "INSERT INTO [DCN] ([IDCN], [NDCNART], [IDCNAPU], [NDCNARTAPU], [NDCNSBTAPU], [CDCNNCM], [QDCNAPU], [CDCNEXPEDT], [NDCNORDEN], [CDCNFACPON]) VALUES ('{0}', NULLIF('{1}', ''), '{2}', NULLIF('{3}', ''), NULLIF('{4}', ''), '{5}', CAST(REPLACE('{6}', ',', '.') AS DECIMAL(18,6)), '{7}', NULLIF('{8}', ''), '{9}')"
+    ''' position, {6} quantity, @CDCNEXPEDT production certificate, {7} order number, {8} weighting.</summary>
+    Public Const UpdateCancelations As String = "INSERT INTO [DCN] ([IDCN], [NDCNART], [IDCNAPU], [NDCNARTAPU], [NDCNSBTAPU], [CDCNNCM], [QDCNAPU], [CDCNEXPEDT], [NDCNORDEN], [CDCNFACPON]) VALUES ('{0}', NULLIF('{1}', ''), '{2}', NULLIF('{3}', ''), NULLIF('{4}', ''), '{5}', CAST(REPLACE('{6}', ',', '.') AS DECIMAL(18,6)), @CDCNEXPEDT, NULLIF('{7}', ''), '{8}')"
 
     Public Const FacturasDelete As String = "DELETE FROM [FAC] WHERE [IDDT]='{0}'"
     Public Const FacturasDeleteMCA As String = "UPDATE [DDT] SET [CDDTETA]='A' WHERE [IDDT]='{0}'"
-    ''' <summary>{1} the invoice number.</summary>
-    Public Const FacturasIns As String = "INSERT INTO [FAC] ([IDDT], [NFAC]) VALUES ('{0}', '{1}')"
+    ''' <summary>@NFAC the invoice number.</summary>
+    Public Const FacturasIns As String = "INSERT INTO [FAC] ([IDDT], [NFAC]) VALUES ('{0}', @NFAC)"
 
     ''' <summary>{1} item, {2} the codes joined by Quote_Separator.</summary>
     Public Const UpdateInfoCPLConsARTMCA As String = "DELETE FROM [CPL] WHERE [ICPL]='{0}' AND [NART]='{1}' AND [CCPL] IN ('{2}')"

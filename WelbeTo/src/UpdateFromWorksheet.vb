@@ -253,18 +253,19 @@ Public Class UpdateFromWorksheet
         Return lstLVs
     End Function
 
-    Public Function GenerateQuerysCancelations(iddt As String, lv As ListView.ListViewItemCollection) As List(Of String)
-        Dim querys As New List(Of String)
+    Public Function GenerateQuerysCancelations(iddt As String, lv As ListView.ListViewItemCollection) As List(Of SqlClient.SqlCommand)
+        Dim querys As New List(Of SqlClient.SqlCommand)
         Dim lLV As List(Of ListViewItem) = lv.Cast(Of ListViewItem)().Distinct().ToList
 
-        querys.Add(String.Format(FR.UpdateCancelationsARTMCA, iddt, String.Join(FR.Quote_Separator, lLV.Select(Function(i) i.SubItems(9).Text.TrimStart("0")).Distinct())))
+        querys.Add(New SqlClient.SqlCommand(String.Format(FR.UpdateCancelationsARTMCA, iddt, String.Join(FR.Quote_Separator, lLV.Select(Function(i) i.SubItems(9).Text.TrimStart("0")).Distinct()))))
         For Each item In lv
-            querys.Add(String.Format(FR.UpdateCancelations, iddt, CLng(item.SubItems(9).Text).ToString.TrimStart("0"), CLng(item.SubItems(1).Text).ToString.TrimStart("0"), CLng(item.SubItems(2).Text).ToString.TrimStart("0"), If(FR.UpdateCancelationsPTRSINCANCELAR.Equals(item.SubItems(3).Text), 0, CLng(item.SubItems(3).Text).ToString.TrimStart("0")),
+            Dim cancelation As New SqlClient.SqlCommand(String.Format(FR.UpdateCancelations, iddt, CLng(item.SubItems(9).Text).ToString.TrimStart("0"), CLng(item.SubItems(1).Text).ToString.TrimStart("0"), CLng(item.SubItems(2).Text).ToString.TrimStart("0"), If(FR.UpdateCancelationsPTRSINCANCELAR.Equals(item.SubItems(3).Text), 0, CLng(item.SubItems(3).Text).ToString.TrimStart("0")),
                                      item.SubItems(4).Text,
                                      item.SubItems(5).Text.Replace(A_C.Punto, A_C.Coma),
-                                     If(String.IsNullOrEmpty(item.SubItems(6).Text), A_C.Zeros, item.SubItems(6).Text),
                                      If(String.IsNullOrEmpty(item.SubItems(7).Text), A_C.Zeros, CLng(item.SubItems(7).Text).ToString.TrimStart("0")),
                                      item.SubItems(8).Text))
+            cancelation.Parameters.AddWithValue("@CDCNEXPEDT", If(String.IsNullOrEmpty(item.SubItems(6).Text), A_C.Zeros, item.SubItems(6).Text))
+            querys.Add(cancelation)
         Next
 
         Return querys
@@ -288,13 +289,15 @@ Public Class UpdateFromWorksheet
         Return lstLVs
     End Function
 
-    Public Function GenerateQuerysFactures(iddt As String, lv As ListView.ListViewItemCollection) As List(Of String)
-        Dim querys As New List(Of String)
-        querys.Add(String.Format(FR.FacturasDelete, iddt))
-        querys.Add(String.Format(FR.FacturasDeleteMCA, iddt))
+    Public Function GenerateQuerysFactures(iddt As String, lv As ListView.ListViewItemCollection) As List(Of SqlClient.SqlCommand)
+        Dim querys As New List(Of SqlClient.SqlCommand)
+        querys.Add(New SqlClient.SqlCommand(String.Format(FR.FacturasDelete, iddt)))
+        querys.Add(New SqlClient.SqlCommand(String.Format(FR.FacturasDeleteMCA, iddt)))
 
         For Each item In lv
-            querys.Add(String.Format(FR.FacturasIns, iddt, item.SubItems(0).Text))
+            Dim invoice As New SqlClient.SqlCommand(String.Format(FR.FacturasIns, iddt))
+            invoice.Parameters.AddWithValue("@NFAC", item.SubItems(0).Text)
+            querys.Add(invoice)
         Next
 
         Return querys
@@ -313,8 +316,8 @@ Public Class UpdateFromWorksheet
         lARTs = lARTs.FindAll(Function(i As ART)
                                   Return info.Posiciones.Any(Function(j As JsonGetEstampillas.Positions)
                                                                  Return String.Format(FR.NARTEXTFMT, j.Posicion, j.Digito).Replace(FR.Punto, A_C.ZeroString) = i.IESPNCE.Replace(FR.Punto, A_C.ZeroString) AndAlso
-                                                                         (A_C.RP_Estamp_01.Equals(j.Rubro) OrElse A_C.RP_Estamp_02.Equals(j.Rubro)) AndAlso Not estamp.Any(Function(CARTPAYORI) CARTPAYORI = i.CARTPAYORI) OrElse
-                                 Not (A_C.RP_Estamp_01.Equals(j.Rubro) OrElse A_C.RP_Estamp_02.Equals(j.Rubro))
+                                                                         ((A_C.RP_Estamp_01.Equals(j.Rubro) OrElse A_C.RP_Estamp_02.Equals(j.Rubro)) AndAlso Not estamp.Any(Function(CARTPAYORI) CARTPAYORI = i.CARTPAYORI) OrElse
+                                 Not (A_C.RP_Estamp_01.Equals(j.Rubro) OrElse A_C.RP_Estamp_02.Equals(j.Rubro)))
                                                              End Function)
                               End Function)
         If (lARTs.Count = 0) Then Throw New WelbeToException(ERR.BTC.Estampillas_No_Payments)
@@ -413,6 +416,7 @@ Public Class UpdateFromWorksheet
         If (Not suf.CSUFTYP = FR.FechaInvoice AndAlso Not suf.CSUFTYP = FR.CTFT AndAlso Not Regex.IsMatch(items(2), format)) Then Throw New WelbeToException(ERR.BTC.InfoCPL_Line_SUF_Format, line, formatError)
         If (items(2).Length > length) Then Throw New WelbeToException(ERR.BTC.InfoCPL_Line_SUF_Length, line, length)
         If (FR.FechaInvoice.Equals(suf.CSUFTYP)) Then
+            If (Not Regex.IsMatch(items(2), "^\d{1,2}/\d{1,2}/\d{1,4}(\s|$)")) Then Throw New WelbeToException(ERR.BTC.InfoCPL_Line_SUF_Format, line, suf.CSUFREGEX)
             Dim day As String = items(2).Split("/")(0).PadLeft(2, "0")
             Dim month As String = items(2).Split("/")(1).PadLeft(2, "0")
             Dim year As String = items(2).Split("/")(2).Split(" ")(0).PadLeft(4, "0")

@@ -15,7 +15,8 @@ Public Class UpdateCsvTests
     Private ReadOnly screen As UpdateCsv
 
     Public Sub New()
-        Prepare("{""PosicionesEstampillas"": [{""Posicion"": ""8471.30.12.000"", ""Digito"": ""B"", ""Rubro"": ""01""}]}")
+        Prepare("{""PosicionesEstampillas"": [{""Posicion"": ""8471.30.12.000"", ""Digito"": ""B"", ""Rubro"": ""01""}, {""Posicion"": ""0101.21.00.000"", ""Digito"": ""X"", ""Rubro"": ""03""}], " &
+                """Sufijos"": [{""CSUF"": ""FV"", ""CSUFTYP"": ""F"", ""CSUFREGEX"": ""dd/MM/yyyy""}]}")
         Sim(Clean().Concat({"DELETE FROM PRM WHERE CPRMPARAM = 'FecUltCx'", "INSERT INTO PRM (CPRMPARAM, CPRMVAL) VALUES ('FecUltCx', '15/03/2024')",
             "INSERT INTO ART (IDDT, NART, NARTEXT, IESPNCE, CARTPAYORI, MARTFOB, MARTAJUINC, CARTUNTDCL, QARTUNTDCL, CARTUNTEST) VALUES ('" & Iddt & "', '1', '0001', '8471.30.12.000B', 'CN', 100, 0, '07', 2.6, '07'), ('" & Iddt & "', '2', '0002', NULL, NULL, 50, 0, '07', 1, '01')",
             "INSERT INTO TAX (CTAX) VALUES ('U14')", "INSERT INTO MGA (CMGA) VALUES ('U14M')", "INSERT INTO ZCP (CZCP, LZCPDESC, CZCPTYP) VALUES ('U14', 'MARCA', 'A')",
@@ -73,16 +74,16 @@ Public Class UpdateCsvTests
 
     <Fact>
     Public Sub CancellationIsWrittenAsDcnRow()
-        Assert.Equal({R.MsgDocApplyConfirm, R.MsgDocApplyOK}, Apply(screen.txtCancelaciones, $"1{vbTab}123456{vbTab}3{vbTab}0000{vbTab}8471.30.12.000B{vbTab}2.5{vbTab}CERT{vbTab}7{vbTab}50", screen.btnProcesarCancelaciones, screen.btnAplicarCancelaciones))
-        Assert.Equal({"1 123456 3.000000 0.000000 8471.30.12.000B 2.500000 CERT 7.000000 50,00"},
+        Assert.Equal({R.MsgDocApplyConfirm, R.MsgDocApplyOK}, Apply(screen.txtCancelaciones, $"1{vbTab}123456{vbTab}3{vbTab}0000{vbTab}8471.30.12.000B{vbTab}2.5{vbTab}CERT D'ANGELO{vbTab}7{vbTab}50", screen.btnProcesarCancelaciones, screen.btnAplicarCancelaciones))
+        Assert.Equal({"1 123456 3.000000 0.000000 8471.30.12.000B 2.500000 CERT D'ANGELO 7.000000 50,00"},
                      Rows("SELECT CONCAT_WS(' ', NDCNART, IDCNAPU, NDCNARTAPU, NDCNSBTAPU, CDCNNCM, QDCNAPU, CDCNEXPEDT, NDCNORDEN, CDCNFACPON) FROM DCN WHERE IDCN = '" & Iddt & "'"))
     End Sub
 
     <Fact>
     Public Sub InvoicesReplaceTheDeclarationsInvoices()
         Sim("INSERT INTO FAC (IDDT, NFAC) VALUES ('" & Iddt & "', 'OLD')")
-        Assert.Equal({R.MsgDocApplyConfirm, R.MsgDocApplyOK}, Apply(screen.txtFacturas, $"A-0001-00000123{vbCrLf}{vbCrLf}B-0002-00000456", screen.btnProcesarFacturas, screen.btnAplicarFacturas))
-        Assert.Equal({"A-0001-00000123", "B-0002-00000456"}, Rows("SELECT NFAC FROM FAC WHERE IDDT = '" & Iddt & "' ORDER BY NFAC"))
+        Assert.Equal({R.MsgDocApplyConfirm, R.MsgDocApplyOK}, Apply(screen.txtFacturas, $"A-0001-00000123{vbCrLf}{vbCrLf}B-0002-00000456{vbCrLf}O'HIGGINS 1", screen.btnProcesarFacturas, screen.btnAplicarFacturas))
+        Assert.Equal({"A-0001-00000123", "B-0002-00000456", "O'HIGGINS 1"}, Rows("SELECT NFAC FROM FAC WHERE IDDT = '" & Iddt & "' ORDER BY NFAC"))
     End Sub
 
     <Fact>
@@ -119,12 +120,18 @@ Public Class UpdateCsvTests
                      Apply(screen.txtPesoNeto, $"1{vbTab}1{vbCrLf}{vbCrLf}9{vbTab}1", screen.btnProcesarPesoNeto, screen.btnAplicarPesoNeto))
         Assert.Equal({String.Format(ERR.BTC.Cancelations_Line_Format, 1, ERR.BTC.Cancelations_Line_Example), R.MsgDocNoLinesCancelations},
                      Apply(screen.txtCancelaciones, $"1{vbTab}123456{vbTab}3{vbTab}0000{vbTab}8471.30.12.000B", screen.btnProcesarCancelaciones, screen.btnAplicarCancelaciones))
+        Assert.Equal({String.Format(ERR.BTC.InfoCPL_Line_SUF_Format, 1, "dd/MM/yyyy"), R.MsgDocNoLinesCPL},
+                     Apply(screen.txtCPL, $"1{vbTab}FV{vbTab}15032024", screen.btnProcesarCPL, screen.btnAplicarCPL))
+        Sim("UPDATE STA SET DSTAFIN = '2001-01-01' WHERE ISTA = 'UC14'")
+        Assert.Equal({R.MsgDocCannotDeleteCSV, R.MsgDocNoLinesCancelations},
+                     Apply(screen.txtCancelaciones, $"1{vbTab}123456{vbTab}3{vbTab}0000{vbTab}8471.30.12.000B{vbTab}2.5", screen.btnProcesarCancelaciones, screen.btnAplicarCancelaciones))
         Assert.Empty(Rows("SELECT NART FROM LQA WHERE ILIQ = '" & Iddt & "'"))
         Assert.Empty(Marked())
     End Sub
 
     <Fact>
     Public Sub StampsOfTheItemsAreWrittenAsLinesToProcess()
+        Sim("UPDATE ART SET IESPNCE = '8517.12.00.000K', CARTPAYORI = 'CN' WHERE IDDT = '" & Iddt & "' AND NART = '2'")
         screen.tpCancelaciones.SelectedTab = screen.tpCPL
         Dim texts = Driving(Sub() screen.btnEstampillas.PerformClick(), Sub(f)
                                                                             CType(f, InputBoxForm).txtInput.Text = "5"
