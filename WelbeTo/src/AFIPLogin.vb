@@ -54,9 +54,7 @@ Public Class AFIPLogin
             Me.Token = txtToken.Text
             ' Without ShowRol, Rol keeps whatever value it already had.
             If Me.ShowRol Then Me.Rol = Me.cboRol.SelectedItem
-            ' DialogResult is never set, so ShowDialog returns Cancel here just as after btnExit;
-            ' the result does not tell a login from an exit.
-            Me.Close()
+            Me.DialogResult = DialogResult.OK
         Catch ex As WelbeToException
             Me.Cursor = System.Windows.Forms.Cursors.Default
             ScreenUtils.ShowMessageInfo(ex.Message)

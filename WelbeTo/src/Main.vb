@@ -334,11 +334,7 @@ Partial Public Class Main
         End If
     End Sub
 
-    ''' <summary>
-    ''' Also handles mouse presses on PanelTitle, so every press on the title bar reruns this whole
-    ''' sequence, including the AddHandler below, which adds another subscription each time.
-    ''' </summary>
-    Private Sub Main_Load(sender As Object, e As EventArgs) Handles MyBase.Load, PanelTitle.MouseDown
+    Private Sub Main_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Try
             'Panels
             PanelActualizaciones.Visible = False

@@ -61,7 +61,8 @@ Public Class AFIPTokenTests
     <Fact>
     Public Sub LoginReturnsWhatWasTypedOrTheSessionChosenAndRefusesAnEmptyToken()
         Using login As New AFIPLogin()
-            Dim messages = Driving(Sub() login.ShowDialog(),
+            Dim result As DialogResult
+            Dim messages = Driving(Sub() result = login.ShowDialog(),
                                    Sub(f) f.BeginInvoke(Sub()
                                                             login.txtCUIT.Text = "20111111112"
                                                             login.btnLogin.PerformClick()
@@ -70,6 +71,7 @@ Public Class AFIPTokenTests
                                                             login.btnLogin.PerformClick()
                                                         End Sub))
             Assert.Equal({MensajesUI.ErrorTokenEmpty}, messages)
+            Assert.Equal(DialogResult.OK, result)
             Assert.Equal({"20111111112", "clave1", "123456"}, {login.User, login.Clave, login.Token})
         End Using
 

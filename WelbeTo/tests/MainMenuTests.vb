@@ -98,6 +98,10 @@ Partial Public Class MainMenuTests
         Dim desk = main.PanelDesktop.ClientSize, logo = main.imgLogoPrincipal
         Assert.Equal((desk.Width - logo.Width) \ 2, logo.Left)
         Assert.Equal((desk.Height - logo.Height) \ 2, logo.Top)
+
+        main.btnConsultas.PerformClick()
+        Assert.Empty(Driving(Sub() GetType(Control).GetMethod("OnMouseDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(main.PanelTitle, {New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0)})))
+        Assert.True(main.PanelConsultas.Visible)
     End Sub
 
     ''' <summary>The Kit's VB6 command button, by the class name AutoIt knows it by.</summary>
