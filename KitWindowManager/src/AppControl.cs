@@ -533,8 +533,8 @@ namespace KitWindowManager
         }
 
         /// <summary>
-        /// subItmId 0 searches the main text; any other value indexes SubItemTexts directly, so
-        /// subItmId 1 means the third column. The first containing match is selected and its index
+        /// subItmId is the column searched: 0 the main text, 1 the second column (SubItemTexts[0]),
+        /// and so on. The first containing match is selected and its index
         /// returned; -1 when none matches. Any failure is rethrown as WindowNotFoundException.
         /// </summary>
         public int ListViewFind(IntPtr winHnd, IntPtr ctlhnd, string text, int subItmId = 0)
@@ -556,9 +556,9 @@ namespace KitWindowManager
                     }
                     else
                     {
-                        if (subItmId < item.SubItemTexts.Count)
+                        if (subItmId <= item.SubItemTexts.Count)
                         {
-                            if (item.SubItemTexts[subItmId].Contains(text))
+                            if (item.SubItemTexts[subItmId - 1].Contains(text))
                             {
                                 ListViewAutomation.SelectItem(ctlhnd, itmId);
                                 return itmId;

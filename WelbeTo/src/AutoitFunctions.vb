@@ -1222,7 +1222,7 @@ Public Class AutoitFunctions
                     If vitem.Text.Contains(text) Then
                         Return RowId
                     End If
-                ElseIf subItmId < vitem.SubItemTexts.Count AndAlso vitem.SubItemTexts(subItmId).Contains(text) Then
+                ElseIf subItmId <= vitem.SubItemTexts.Count AndAlso vitem.SubItemTexts(subItmId - 1).Contains(text) Then
                     Return RowId
                 End If
                 RowId = RowId + 1

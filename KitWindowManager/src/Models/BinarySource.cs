@@ -1,5 +1,7 @@
 using System;
+using System.Collections.Generic;
 using System.IO;
+using System.Runtime.Serialization;
 using System.Runtime.Serialization.Formatters.Binary;
 
 namespace KitWindowManager.Models
@@ -30,7 +32,7 @@ namespace KitWindowManager.Models
             }
             try
             {
-                BinaryFormatter formatter = new BinaryFormatter();
+                BinaryFormatter formatter = new BinaryFormatter { Binder = new OwnTypesBinder() };
                 using (MemoryStream stream = new MemoryStream(data))
                 {
                     return (T)formatter.Deserialize(stream);
@@ -78,5 +80,23 @@ namespace KitWindowManager.Models
         }
 
         #endregion
+
+        /// <summary>
+        /// Lets the formatter make only the types of T's own library and lists of them, so a
+        /// file that names any other type is refused.
+        /// </summary>
+        private sealed class OwnTypesBinder : SerializationBinder
+        {
+            public override Type BindToType(string assemblyName, string typeName)
+            {
+                var type = Type.GetType($"{typeName}, {assemblyName}", true);
+                var element = type.IsGenericType && type.GetGenericTypeDefinition() == typeof(List<>) ? type.GetGenericArguments()[0] : type;
+                if (element.Assembly != typeof(T).Assembly)
+                {
+                    throw new SerializationException($"Tipo no permitido '{typeName}'");
+                }
+                return type;
+            }
+        }
     }
 }
