@@ -107,8 +107,8 @@ Friend NotInheritable Class FR
     ''' <summary>{1} item, {2} the codes joined by Quote_Separator.</summary>
     Public Const UpdateInfoCPLConsARTMCA As String = "DELETE FROM [CPL] WHERE [ICPL]='{0}' AND [NART]='{1}' AND [CCPL] IN ('{2}')"
     Public Const UpdateInfoCPLARTMCA As String = "UPDATE [ART] SET [CARTETA]='A' WHERE [IDDT]='{0}' AND [NART] IN ('{1}')"
-    ''' <summary>{1} item, {2} code, {3} its kind (BB or SERVICE), {4} value.</summary>
-    Public Const UpdateInfoCPL As String = "INSERT INTO [CPL] ([ICPL], [NART], [ICPLDIF], [CCPL], [MCPL]) VALUES ('{0}', '{1}', '{3}', '{2}', '{4}')"
+    ''' <summary>{1} item, {2} code, {3} its kind (BB or SERVICE), @MCPL value.</summary>
+    Public Const UpdateInfoCPL As String = "INSERT INTO [CPL] ([ICPL], [NART], [ICPLDIF], [CCPL], [MCPL]) VALUES ('{0}', '{1}', '{3}', '{2}', @MCPL)"
 
     Public Const UpdateInfoDVDCONSARTMCA As String = "DELETE FROM [DVD] WHERE [IDVD]='{0}' AND [NART]='{1}' AND [CDVDDOC] IN ('{2}')"
     Public Const UpdateInfoDVDARTMCA As String = "UPDATE [ART] SET [CARTETA]='A' WHERE [IDDT]='{0}' AND [NART] IN ('{1}')"

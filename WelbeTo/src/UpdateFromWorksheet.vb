@@ -474,22 +474,23 @@ Public Class UpdateFromWorksheet
         End If
     End Sub
 
-    Public Function GenerateQuerysInfoCPL(iddt As String, lv As ListView.ListViewItemCollection) As List(Of String)
-        Dim querys As New List(Of String)
+    Public Function GenerateQuerysInfoCPL(iddt As String, lv As ListView.ListViewItemCollection) As List(Of SqlClient.SqlCommand)
+        Dim querys As New List(Of SqlClient.SqlCommand)
         Dim lLV As List(Of ListViewItem) = lv.Cast(Of ListViewItem)().ToList
 
         For Each item In lLV.GroupBy(Function(i As ListViewItem) i.SubItems(3).Text).Select(Function(i) i.Key)
-            querys.Add(String.Format(FR.UpdateInfoCPLConsARTMCA, iddt, item, String.Join(FR.Quote_Separator, lLV.FindAll(Function(i As ListViewItem) i.SubItems(3).Text = item).Select(Function(i) i.SubItems(1).Text).Distinct())))
+            querys.Add(New SqlClient.SqlCommand(String.Format(FR.UpdateInfoCPLConsARTMCA, iddt, item, String.Join(FR.Quote_Separator, lLV.FindAll(Function(i As ListViewItem) i.SubItems(3).Text = item).Select(Function(i) i.SubItems(1).Text).Distinct()))))
         Next
-        querys.Add(String.Format(FR.UpdateInfoCPLARTMCA, iddt, String.Join(FR.Quote_Separator, lLV.Select(Function(i) i.SubItems(3).Text).Distinct())))
+        querys.Add(New SqlClient.SqlCommand(String.Format(FR.UpdateInfoCPLARTMCA, iddt, String.Join(FR.Quote_Separator, lLV.Select(Function(i) i.SubItems(3).Text).Distinct()))))
         For Each item In lv
-            querys.Add(String.Format(FR.UpdateInfoCPL,
+            Dim cpl As New SqlClient.SqlCommand(String.Format(FR.UpdateInfoCPL,
                                      iddt,              ' ART
                                      item.SubItems(3).Text,    ' CART
                                      item.SubItems(1).Text,   ' CSUF
-                                     item.SubItems(4).Text,  ' CTOPER
-                                     item.SubItems(2).Text.Replace(FR.Punto, FR.Coma) ' ADATOMAXMIN
+                                     item.SubItems(4).Text  ' CTOPER
                                      ))
+            cpl.Parameters.AddWithValue("@MCPL", item.SubItems(2).Text.Replace(FR.Punto, FR.Coma)) ' ADATOMAXMIN
+            querys.Add(cpl)
         Next
 
         Return querys

@@ -16,7 +16,7 @@ Public Class UpdateCsvTests
 
     Public Sub New()
         Prepare("{""PosicionesEstampillas"": [{""Posicion"": ""8471.30.12.000"", ""Digito"": ""B"", ""Rubro"": ""01""}, {""Posicion"": ""0101.21.00.000"", ""Digito"": ""X"", ""Rubro"": ""03""}], " &
-                """Sufijos"": [{""CSUF"": ""FV"", ""CSUFTYP"": ""F"", ""CSUFREGEX"": ""dd/MM/yyyy""}]}")
+                """Sufijos"": [{""CSUF"": ""FV"", ""CSUFTYP"": ""F"", ""CSUFREGEX"": ""dd/MM/yyyy""}, {""CSUF"": ""MA"", ""CSUFTYP"": ""A"", ""CSUFREGEX"": "".+""}]}")
         Sim(Clean().Concat({"DELETE FROM PRM WHERE CPRMPARAM = 'FecUltCx'", "INSERT INTO PRM (CPRMPARAM, CPRMVAL) VALUES ('FecUltCx', '15/03/2024')",
             "INSERT INTO ART (IDDT, NART, NARTEXT, IESPNCE, CARTPAYORI, MARTFOB, MARTAJUINC, CARTUNTDCL, QARTUNTDCL, CARTUNTEST) VALUES ('" & Iddt & "', '1', '0001', '8471.30.12.000B', 'CN', 100, 0, '07', 2.6, '07'), ('" & Iddt & "', '2', '0002', NULL, NULL, 50, 0, '07', 1, '01')",
             "INSERT INTO TAX (CTAX) VALUES ('U14')", "INSERT INTO MGA (CMGA) VALUES ('U14M')", "INSERT INTO ZCP (CZCP, LZCPDESC, CZCPTYP) VALUES ('U14', 'MARCA', 'A')",
@@ -67,8 +67,8 @@ Public Class UpdateCsvTests
     <Fact>
     Public Sub OriginPacAndComplementaryDataAreWrittenAsCplRows()
         Assert.Equal({R.MsgDocApplyConfirm, R.MsgDocApplyOK}, Apply(screen.txtPac, $"1{vbTab}U14P{vbTab}ab1{vbTab}12,5", screen.btnProcesarPac, screen.btnAplicarPac))
-        Assert.Equal({R.MsgDocApplyConfirm, R.MsgDocApplyOK}, Apply(screen.txtCPL, $"2{vbTab}U14{vbTab}acme", screen.btnProcesarCPL, screen.btnAplicarCPL))
-        Assert.Equal({"1 U14P AB1 12,5", "2 BB U14 ACME"}, Rows("SELECT CONCAT_WS(' ', NART, ICPLDIF, CCPL, MCPL) FROM CPL WHERE ICPL = '" & Iddt & "' ORDER BY NART"))
+        Assert.Equal({R.MsgDocApplyConfirm, R.MsgDocApplyOK}, Apply(screen.txtCPL, $"2{vbTab}U14{vbTab}acme{vbCrLf}2{vbTab}MA{vbTab}d'angelo", screen.btnProcesarCPL, screen.btnAplicarCPL))
+        Assert.Equal({"1 U14P AB1 12,5", "2 BB U14 ACME", "2 SUF MA D'ANGELO"}, Rows("SELECT CONCAT_WS(' ', NART, ICPLDIF, CCPL, MCPL) FROM CPL WHERE ICPL = '" & Iddt & "' ORDER BY NART"))
         Assert.Equal({"1", "2"}, Marked())
     End Sub
 
