@@ -85,6 +85,14 @@ Public Class Database
     ''' empty list returns 0.
     ''' </summary>
     Public Function ModifyInDB(querys As List(Of String)) As Integer
+        Return ModifyInDB(querys.Select(Function(query) New SqlCommand(query)).ToList())
+    End Function
+
+    ''' <summary>
+    ''' ModifyInDB for commands that carry their values as parameters; each command is disposed
+    ''' after it runs.
+    ''' </summary>
+    Public Function ModifyInDB(commands As List(Of SqlCommand)) As Integer
 
         Try
 
@@ -94,9 +102,10 @@ Public Class Database
 
                 conn.Open()
 
-                For Each query As String In querys
+                For Each cmd As SqlCommand In commands
                     'declaro en cada iteracion de consultas la declaracion y apertura de conectores
-                    Using cmd As SqlCommand = New SqlCommand(query, conn)
+                    Using cmd
+                        cmd.Connection = conn
 
                         Using reader As SqlDataReader = cmd.ExecuteReader()
                             rows += reader.RecordsAffected
@@ -111,35 +120,12 @@ Public Class Database
 
         Catch ex As Exception
             ' The log holds every query of the batch, one per line, not only the failing one.
-            Logger?.LogError(ex, "-8888 - Error general de acceso al SIM." + vbNewLine + "Querys: " + vbNewLine + String.Join(vbNewLine, querys))
-            Throw New Exception("-8888 - Error general de acceso al SIM.", ex)
-
-        End Try
-
-
-    End Function
-
-    ''' <summary>
-    ''' ModifyInDB for commands that carry their values as parameters: each runs on the one open
-    ''' connection, in order, and is disposed after it.
-    ''' </summary>
-    Public Function ModifyInDB(commands As List(Of SqlCommand)) As Integer
-        Try
-            Dim rows As Integer = 0
-            Using conn As SqlConnection = Me.GetConection
-                conn.Open()
-                For Each command As SqlCommand In commands
-                    Using command
-                        command.Connection = conn
-                        rows += command.ExecuteNonQuery()
-                    End Using
-                Next
-            End Using
-            Return rows
-        Catch ex As Exception
             Logger?.LogError(ex, "-8888 - Error general de acceso al SIM." + vbNewLine + "Querys: " + vbNewLine + String.Join(vbNewLine, commands.Select(Function(c) c.CommandText)))
             Throw New Exception("-8888 - Error general de acceso al SIM.", ex)
+
         End Try
+
+
     End Function
 
     ''' <summary>
